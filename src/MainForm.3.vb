@@ -1,0 +1,591 @@
+Imports System.Drawing.Imaging
+Imports Microsoft
+Imports System.ComponentModel
+
+Imports System.Runtime.Serialization.Formatters
+Imports System.IO
+Imports System.Security.Permissions
+Imports Microsoft.Win32
+Imports Microsoft.VisualBasic.Compatibility
+Imports System.Runtime.InteropServices.Marshal
+
+Partial Friend Class MainForm
+    Inherits System.Windows.Forms.Form
+    ''' <summary>
+    ''' Recreates the form when none exists or the last one was disposed. _initializingDefault is
+    ''' True only while the constructor runs.
+    ''' </summary>
+    Public Shared Function GetInstance() As MainForm
+        If _defaultInstance Is Nothing OrElse _defaultInstance.IsDisposed Then
+            _initializingDefault = True
+            _defaultInstance = New MainForm
+            _initializingDefault = False
+        End If
+        Return _defaultInstance
+    End Function
+
+    ''' <summary>
+    ''' Replaces the stored instance without disposing the old one. Passing Nothing makes the next
+    ''' GetInstance build a new form.
+    ''' </summary>
+    Public Shared Sub SetInstance(ByVal Val As MainForm)
+        _defaultInstance = Val
+    End Sub
+
+
+    ''' <summary>
+    ''' Under On Error Resume Next, a failing step leaves the later fields holding their previous
+    ''' values. The args are ignored and the result is always "1".
+    ''' </summary>
+    Private Function CaptureActiveWindowInfo(ByVal args() As Object) As String
+        On Error Resume Next
+        GetCursorPos(_cursorPosition)
+        _windowHandle = CType(GetForegroundWindow(), Integer)
+        _previousHandle = _windowHandle
+        _handleValue = CInt(Hex(_windowHandle))
+        _textLength = GetWindowText(_windowHandle, _textBuffer.Value, 100)
+        ' Trims the buffer to the length GetWindowText reported. At most 100 characters are read.
+        _captionText = Strings.Left(_textBuffer.Value, _textLength)
+        _textLength = GetClassName(_windowHandle, _textBuffer.Value, 100)
+        GetWindowRect(_windowHandle, _windowRect)
+        ' For example, Left 100 and Right 900 give a width of 800.
+        _windowWidth = CInt(CStr(_windowRect.Right - _windowRect.Left))
+        _windowHeight = CInt(CStr(_windowRect.Bottom - _windowRect.Top))
+        _windowLeft = CInt(CStr(_windowRect.Left))
+        _windowTop = CInt(CStr(_windowRect.Top))
+        _foregroundWindow = GetForegroundWindow
+        _processId = 0
+        GetWindowThreadProcessId(_foregroundWindow, _processId)
+        ' MainModule can throw for processes this one cannot inspect. _extensionText then keeps
+        ' its old value.
+        _extensionText = System.Diagnostics.Process.GetProcessById(CInt(_processId)).MainModule.ModuleName
+        Return CStr(1)
+    End Function
+
+    ''' <summary>
+    ''' The result is passed through the shared _translatedText field, so two overlapping calls
+    ''' would overwrite each other.
+    ''' </summary>
+    Public Function GetResourceText(ByVal min As String, ByVal paxta As Integer) As String
+        FetchTranslation(min, CInt(paxta.ToString))
+        Return _translatedText
+    End Function
+
+    Protected Sub CaptureScreen()
+        On Error Resume Next
+        ' In this mode nothing is grabbed through GDI. TakeScreenshot reads the clipboard instead.
+        If GetMuteCheck().Checked = True Then
+            Exit Sub
+        End If
+        _screenDC = CreateDC("DISPLAY", "", "", "")
+        _memoryDC = CreateCompatibleDC(_screenDC)
+        ' 8 and 10 are HORZRES and VERTRES, the pixel width and height of the display DC.
+        _screenWidth = GetDeviceCaps(_screenDC, 8)
+        _screenHeight = GetDeviceCaps(_screenDC, 10)
+        _bitmapHandle = CreateCompatibleBitmap(_screenDC, _screenWidth, _screenHeight)
+        ' The bitmap must be selected back out of the memory DC before the DCs are deleted and
+        ' before FromHbitmap reads it. The second SelectObject returns the bitmap handle again.
+        _previousObject = SelectObject(_memoryDC, _bitmapHandle)
+        ' &HCC0020 is SRCCOPY, a plain pixel copy from the screen into the memory bitmap.
+        _apiResult = BitBlt(_memoryDC, 0, 0, _screenWidth, _screenHeight, _screenDC, 0, 0, &HCC0020)
+        _bitmapHandle = SelectObject(_memoryDC, _previousObject)
+        _apiResult = DeleteDC(_screenDC)
+        _apiResult = DeleteDC(_memoryDC)
+        ' FromHbitmap builds a separate GDI+ bitmap, so the GDI handle is deleted right after.
+        _screenImage = Image.FromHbitmap(New System.IntPtr(_bitmapHandle))
+        DeleteObject(_bitmapHandle)
+50:
+    End Sub
+
+    ''' <summary>
+    ''' The order of steps is fixed. First capture, then cursor overlay, crop, filters in a set
+    ''' order, percentage resize, then fixed resize, then format and file name, and the watermark
+    ''' last so it is not scaled. A full-screen shot waits one second first. An active-window shot
+    ''' does not.
+    ''' </summary>
+    Public Sub TakeScreenshot()
+        On Error Resume Next
+        If _activeWindowOnly = False Then
+            WaitOneSecond()
+        End If
+        CaptureScreen()
+        CaptureActiveWindowInfo(New Object(-1) {})
+        ' While _ready is False, PollHotkeys starts no new shot. It is set back only at the end of
+        ' this method.
+        _ready = False
+        GetTray().Icon = GetImage2().Icon
+        If GetMuteCheck().Checked = True Then
+            _imageControl.ImportFromClipboard()
+        Else
+            _imageControl.SetPicture(Compatibility.VB6.Support.ImageToIPicture(CType(_screenImage, Image)))
+        End If
+
+L0:
+
+100:
+        If GetEnableOption().Checked = True Then
+            ' The cursor image is drawn at the position recorded by CaptureActiveWindowInfo, which
+            ' is read after the screen grab.
+            _imageControl.DrawImage(GetSaveDialog().FileName, _cursorPosition.X, _cursorPosition.Y)
+        End If
+        ' The crop uses the window rectangle in screen coordinates. An image taken from the
+        ' clipboard is never cropped.
+        If _activeWindowOnly = True And GetRefreshTimer().Enabled = False Then
+            If GetMuteCheck().Checked = True Then
+            Else
+                _imageControl.Crop(_windowLeft, _windowTop, _windowWidth, _windowHeight)
+            End If
+        End If
+        If GetCheckBox4().Checked = True Then
+            _imageControl.Sharpen(GetTrackBar3().Value)
+        End If
+        If GetCheckBox5().Checked = True Then
+            _imageControl.GaussianBlur(GetTrackBar4().Value)
+        End If
+        If GetCheckBox6().Checked = True Then
+            _imageControl.Negative()
+        End If
+        If GetCheckBox7().Checked = True Then
+            _imageControl.Emboss()
+        End If
+        If GetCheckBox11().Checked = True Then
+            _imageControl.saturation(GetTrackBar7().Value)
+        End If
+        If GetCheckBox12().Checked = True Then
+            _imageControl.FocusRestoration()
+        End If
+        If GetCheckBox13().Checked = True Then
+            ' RGB packs R + G*256 + B*65536, so pure green (0,255,0) gives 65280.
+            _imageControl.Sepia(GetTrackBar8().Value, Convert.ToUInt32(RGB(GetColorD().Color.R, GetColorD().Color.G, GetColorD().Color.B)))
+        End If
+        If GetCheckBox9().Checked = True Then
+            _imageControl.brightness(GetTrackBar5().Value)
+        End If
+        If GetCheckBox10().Checked = True Then
+            _imageControl.contrast(GetTrackBar6().Value)
+        End If
+        If GetActiveCheck().Checked = True Then
+            ' The sizes are scaled by a percentage. For example, 1920x1080 at 50% gives 960x540.
+            _imageControl.Resize(CInt(_imageControl.width * GetVolumeTrack().Value / 100), CInt(_imageControl.height * GetVolumeTrack().Value / 100))
+        End If
+        If GetEnableCheck().Checked = True Then
+            On Error GoTo L0
+            If Len(GetSizeTextBox().Text) + Len(GetNameTextBox().Text) >= 2 Then
+                ' Width comes from the size box and height from the name box. When both resizes
+                ' are enabled, this one sets the final size.
+                _imageControl.Resize(CInt(GetSizeTextBox().Text), CInt(GetNameTextBox().Text))
+            End If
+        End If
+
+        ' Combo index to format: 0 jpg, 1 png, 2 tga, 3 tif, 4 bmp, 5 gif. Any other index keeps
+        ' the previous format and suffix. Only JPEG takes the quality slider.
+        Select Case GetModeCombo().SelectedIndex
+            Case 0
+                _imageControl.SaveFormat = 1
+                _imageControl.SaveJPEGQuality = GetScrollTrack().Value
+                _fileSuffix = ".jpg"
+            Case 4
+                _imageControl.SaveFormat = 4
+                _fileSuffix = ".bmp"
+            Case 2
+                _imageControl.SaveFormat = 6
+                _fileSuffix = ".tga"
+            Case 3
+                _imageControl.SaveFormat = 5
+                _fileSuffix = ".tif"
+            Case 1
+                _imageControl.SaveFormat = 3
+                _fileSuffix = ".png"
+            Case 5
+                _imageControl.SaveFormat = 2
+                _fileSuffix = ".gif"
+        End Select
+        BuildFileName()
+        ' Nothing is drawn unless the watermark file exists. Radios are tested in a fixed order
+        ' and the first checked one wins. With none checked, no watermark is drawn.
+        If GetOptionCheck().Checked = True Then
+            If System.IO.File.Exists(GetWatermarkDialog().FileName) = True Then
+                If GetThirdRadio().Checked = True Then
+                    DrawWatermarkTopLeft()
+                Else
+                    If GetFirstRadio().Checked = True Then
+                        DrawWatermarkBottomLeft()
+                    Else
+                        If GetSecondRadio().Checked = True Then
+                            DrawWatermarkTopRight()
+                        Else
+                            If GetFourthRadio().Checked = True Then
+                                DrawWatermarkBottomRight()
+                            End If
+                        End If
+                    End If
+                End If
+            End If
+        End If
+390:
+        If GetReadOnlyCheck().Checked = True Then
+            _imageControl.SaveBitmap(_lastFilePath.ToString)
+        End If
+        ' Saving and clipboard export are independent, and both can happen. FreeBitmap runs after
+        ' both.
+        If GetAutoCheck().Checked = True Then
+            _imageControl.ExportToClipboard()
+        End If
+        _imageControl.FreeBitmap()
+        GetTray().Icon = GetImage1().Icon
+        GetFileMenuItem().Enabled = True
+        ' The editor is launched only when a file was saved, since it opens _lastFilePath. That
+        ' path is quoted so spaces survive.
+        If GetReadOnlyCheck().Checked = True Then
+            If My.Forms.EditorForm.AutoEditCheck.Checked = True Then
+                On Error Resume Next
+                Shell(My.Forms.EditorForm.EditorPathTextBox.Text & " """ & _lastFilePath & """", AppWinStyle.NormalFocus)
+            End If
+        End If
+400:
+        GC.Collect()
+        _captureFinished = True
+410:
+        ' Setting _ready again re-enables hotkey shots.
+        _ready = True
+    End Sub
+
+    ''' <summary>
+    ''' Runs once, after which _settingsLoaded is set. Under On Error Resume Next a failing read
+    ''' leaves that control at its current value. GetSetting and SaveSetting use the per-user VB
+    ''' program-settings registry area.
+    ''' </summary>
+    Public Sub LoadSettings2()
+        On Error Resume Next
+        Dim setin As String, osa As RegistryKey
+        Dim soat As Integer
+        If _settingsLoaded = True Then
+            Exit Sub
+        End If
+        _initialized = False
+        _isLoaded = False
+        _lastFilePath = ""
+        GetScrollTrack().Value = CInt(GetSetting("AutoScreen", "Main", "Jpeg", "90"))
+        ' A stored quality of 0 is raised to 1.
+        If GetScrollTrack().Value = 0 Then
+            GetScrollTrack().Value = 1
+        End If
+        GetStatusLabel().Text = "Качество Jpeg-изображения: " & CStr(GetScrollTrack().Value) & "%"
+        GetEnableCheck().Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(GetEnableCheck().Checked)))
+        GetFilterTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text))
+        GetSizeTextBox().Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
+        GetNameTextBox().Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
+        _resizeWidth = GetSizeTextBox().Text
+        _resizeHeight = GetNameTextBox().Text
+        GetSizeTextBox().ReadOnly = False
+        GetNameTextBox().ReadOnly = False
+        GetCheckBox4().Checked = CBool(GetSetting("AutoScreen", "Filters", "Sharpen", CStr(GetCheckBox4().Checked)))
+        GetTrackBar3().Value = CInt(GetSetting("AutoScreen", "Filters", "SharpenV", CStr(GetTrackBar3().Value)))
+        GetCheckBox5().Checked = CBool(GetSetting("AutoScreen", "Filters", "Smooth", CStr(GetCheckBox5().Checked)))
+        GetTrackBar4().Value = CInt(GetSetting("AutoScreen", "Filters", "SmoothV", CStr(GetTrackBar4().Value)))
+        GetCheckBox6().Checked = CBool(GetSetting("AutoScreen", "Filters", "Negative", CStr(GetCheckBox6().Checked)))
+        GetCheckBox7().Checked = CBool(GetSetting("AutoScreen", "Filters", "Emboss", CStr(GetCheckBox7().Checked)))
+        GetCheckBox9().Checked = CBool(GetSetting("AutoScreen", "Filters", "Brightness", CStr(GetCheckBox9().Checked)))
+        GetTrackBar5().Value = CInt(GetSetting("AutoScreen", "Filters", "BrightnessVal", CStr(GetTrackBar5().Value)))
+        GetCheckBox10().Checked = CBool(GetSetting("AutoScreen", "Filters", "Contrast", CStr(GetCheckBox10().Checked)))
+        GetTrackBar6().Value = CInt(GetSetting("AutoScreen", "Filters", "ContrastVal", CStr(GetTrackBar6().Value)))
+        GetCheckBox11().Checked = CBool(GetSetting("AutoScreen", "Filters", "Saturation", CStr(GetCheckBox11().Checked)))
+        GetTrackBar7().Value = CInt(GetSetting("AutoScreen", "Filters", "SaturationVal", CStr(GetTrackBar7().Value)))
+        GetCheckBox12().Checked = CBool(GetSetting("AutoScreen", "Filters", "FocusRestoration", CStr(GetCheckBox12().Checked)))
+        GetCheckBox13().Checked = CBool(GetSetting("AutoScreen", "Filters", "Hue", CStr(GetCheckBox13().Checked)))
+        GetTrackBar8().Value = CInt(GetSetting("AutoScreen", "Filters", "HueVal", CStr(GetTrackBar8().Value)))
+        GetColorD().Color = Color.FromArgb(255, CInt(GetSetting("AutoScreen", "Filters", "HueR", "0")), CInt(GetSetting("AutoScreen", "Filters", "HueG", "255")), CInt(GetSetting("AutoScreen", "Filters", "HueB", "0")))
+        GetPictureBox2().BackColor = GetColorD().Color
+        GetLockCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "F12", CStr(GetLockCheck().Checked)))
+        GetEnableOption().Checked = CBool(GetSetting("AutoScreen", "Main", "CursorC", CStr(GetEnableOption().Checked)))
+        GetModeCombo().SelectedIndex = CInt(GetSetting("AutoScreen", "Main", "Format", "0"))
+        ' FRun1 defaults to "1", so only the first run writes the Run entry and then flips the
+        ' flag. Later runs only reflect whether that entry still exists.
+        If GetSetting("AutoScreen", "Main", "FRun1", "1") = "1" Then
+            SaveSetting("AutoScreen", "Main", "FRun1", "0")
+            osa = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+            osa.SetValue("AutoScreen", Application.ExecutablePath)
+        Else
+            osa = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            ' A missing value gives an empty string here and counts as off.
+            If Len(CStr(osa.GetValue("AutoScreen"))) > 2 Then
+                GetHideCheck().Checked = True
+            Else
+                GetHideCheck().Checked = False
+            End If
+        End If
+10:
+        osa = Nothing
+        _isLoaded = True
+        GetRunButton().Top = GetPathTextBox().Top
+        GetRunButton().Height = GetPathTextBox().Height
+        GetFilterTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text))
+        GetPathTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
+        If GetChar(GetPathTextBox().Text, Len(GetPathTextBox().Text)) <> "\" Then
+            GetInstance().GetPathTextBox().Text = GetPathTextBox().Text & "\"
+            GetPathTextBox().Text = GetPathTextBox().Text & "\"
+            SaveSetting("AutoScreen", "Main", "Patch", GetPathTextBox().Text)
+        End If
+
+        soat = 0
+        setin = vbNullString
+        _step = 1
+        _captureFinished = True
+        _elapsed = 0
+        _counter = 0
+        _initialized = True
+        _startupPath = Application.StartupPath.ToString
+        ' This runs on every load, so whenever the app runs outside the system directory the
+        ' Watermark value read further down is always this startup-folder path.
+        If _startupPath <> System.Environment.SystemDirectory Then
+            SaveSetting("AutoScreen", "Main", "Watermark", _startupPath & "\watermark1.png")
+        End If
+12:
+        ' With no stored language, the picker opens with English preselected. Otherwise the stored
+        ' language is applied directly.
+        If GetSetting("AutoScreen", "Main", "Language", "") = vbNullString Then
+            LoadLanguages()
+            On Error Resume Next
+            My.Forms.LanguageForm.LanguageComboBox.SelectedItem = "English"
+            My.Forms.LanguageForm.Show()
+            My.Forms.LanguageForm.Focus()
+            My.Forms.LanguageForm.Activate()
+        Else
+            LoadLanguages()
+            My.Forms.LanguageForm.LanguageTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
+            _languageName = My.Forms.LanguageForm.LanguageTextBox.Text
+            ApplyLanguage()
+        End If
+        GetShowCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(GetShowCheck().Checked)))
+        GetPollTimer().Enabled = True
+        _hideOnStart = False
+        ' _hideOnStart is False only while CheckBox2 is loaded from settings.
+        GetCheckBox2().Checked = CBool(GetSetting("AutoScreen", "Main", "Hide", "True"))
+        _hideOnStart = True
+        If GetCheckBox2().Checked = False Then
+            GetTimer1().Enabled = True
+            GetTimer1().Start()
+        End If
+        GetThirdRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "LeftUp", CStr(GetThirdRadio().Checked)))
+        GetSecondRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "RightUp", CStr(GetSecondRadio().Checked)))
+        GetFirstRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "LeftDown", CStr(GetFirstRadio().Checked)))
+        GetFourthRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(GetFourthRadio().Checked)))
+        GetWatermarkOffset().Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(GetWatermarkOffset().Value)))
+        GetOptionCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(GetOptionCheck().Checked)))
+        GetWatermarkDialog().FileName = CStr(GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory.ToString & "\watermark.png"))
+        LoadWatermarkImage()
+15:
+        ' If the stored cursor image is missing but arrow1.png exists, the default is stored and
+        ' this block is read again. The second pass finds the file, so it does not loop. If
+        ' neither exists, the block falls through.
+        GetSaveDialog().FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
+        GetOutputTextBox().Text = GetSaveDialog().FileName
+        If FileIO.FileSystem.FileExists(GetSaveDialog().FileName) = True Then
+            GetThumbBox().ImageLocation = GetSaveDialog().FileName
+            SaveSetting("AutoScreen", "Main", "Cursor", GetSaveDialog().FileName)
+        Else
+            If FileIO.FileSystem.FileExists(Application.StartupPath & "\arrow1.png") = True Then
+                SaveSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png")
+                GoTo 15
+            End If
+        End If
+        GetWatermarkLabel().Text = GetWatermarkDialog().FileName
+        If System.IO.Directory.Exists(GetPathTextBox().Text.ToString) = False Then
+            System.IO.Directory.CreateDirectory(GetPathTextBox().Text.ToString)
+        End If
+        _settingsLoaded = True
+        ' Numbering starts from the count of files already in the folder, with a minimum of 1. For
+        ' example, 5 files give 5, while 0 or 1 files both give 1.
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(GetPathTextBox().Text.ToString).GetFiles.Length
+        If _shotNumber = 0 Then
+            _shotNumber = 1
+        End If
+
+        My.Forms.EditorForm.EditorPathTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Path", My.Forms.EditorForm.EditorPathTextBox.Text))
+        My.Forms.EditorForm.EditorNameTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Name", My.Forms.EditorForm.EditorNameTextBox.Text))
+        My.Forms.EditorForm.AutoEditCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "AutoED", CStr(My.Forms.EditorForm.AutoEditCheck.Checked)))
+        GetReadOnlyCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(GetReadOnlyCheck().Checked)))
+        GetAutoCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(GetAutoCheck().Checked)))
+        GetVolumeTrack().Value = CInt(GetSetting("AutoScreen", "Main", "PercRes", CStr(GetVolumeTrack().Value)))
+        GetActiveCheck().Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack().Value.ToString & "%"
+        GetActiveCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "PercResEn", CStr(GetActiveCheck().Checked)))
+        GetMuteCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "OtherMonitors", CStr(GetMuteCheck().Checked)))
+        LoadSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Runs once while _languagesPending is True. Each .lng file under the startup folder, searched
+    ''' recursively, adds one combo entry at the same index, named by its own About/7 text.
+    ''' Afterwards _languageName is left at the last file scanned.
+    ''' </summary>
+    Public Sub LoadLanguages()
+        If _languagesPending = False Then
+            Exit Sub
+        End If
+        Dim soat As Integer = 0
+        For soat = 0 To CInt(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng").Count - 1)
+            My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
+        Next
+        soat = 0
+        For soat = 0 To CInt(My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1)
+            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(soat).ToString
+            FetchTranslation("About", 7)
+            My.Forms.LanguageForm.LanguageComboBox.Items.Insert(soat, _translatedText)
+        Next
+        _languagesPending = False
+    End Sub
+
+    ''' <summary>
+    ''' This saves the position and resize values, hides the tray icon, and then End stops the
+    ''' process at once without further form events. The icon is hidden first because End skips its
+    ''' disposal.
+    ''' </summary>
+    Private Sub OnMainFormResize(ByVal openi As Object, ByVal oso As EventArgs)
+        If Me.WindowState = FormWindowState.Normal Then
+            SaveSetting("AutoScreen", "Main", "Top", Me.Top)
+            SaveSetting("AutoScreen", "Main", "Left", Me.Left)
+        Else
+            ' A minimized window reports off-screen coordinates, so the window is restored to
+            ' Normal before Top and Left are saved.
+            Me.Visible = False
+            WindowState = FormWindowState.Normal
+            SaveSetting("AutoScreen", "Main", "Top", Me.Top)
+            SaveSetting("AutoScreen", "Main", "Left", Me.Left)
+        End If
+
+        SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", GetNameTextBox().Text)
+        GetTray().Visible = False
+        End
+    End Sub
+
+    ''' <summary>
+    ''' The quality label and slider are enabled only for JPEG, index 0.
+    ''' </summary>
+    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs)
+        If GetModeCombo().SelectedIndex <> 0 Then
+            GetStatusLabel().Enabled = False
+            GetScrollTrack().Enabled = False
+        Else
+            GetStatusLabel().Enabled = True
+            GetScrollTrack().Enabled = True
+        End If
+        SaveSetting("AutoScreen", "Main", "Format", CStr(GetModeCombo().SelectedIndex))
+    End Sub
+
+    ''' <summary>
+    ''' Any nonzero GetAsyncKeyState result counts, including the low bit, so a key tapped between
+    ''' two polls also reads as pressed.
+    ''' </summary>
+    Private Function IsKeyPressed(ByVal value As Integer) As Boolean
+        If value <> 0 Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    Private Sub PollHotkeys(ByVal naxi As Object, ByVal mav As EventArgs)
+1:
+        _altDown = IsKeyPressed(GetAsyncKeyState(Keys.Menu))
+        _sDown = IsKeyPressed(GetAsyncKeyState(Keys.S))
+        _printScreenDown = IsKeyPressed(GetAsyncKeyState(Keys.PrintScreen))
+        _ctrlDown = IsKeyPressed(GetAsyncKeyState(Keys.ControlKey))
+        _leftAltDown = IsKeyPressed(GetAsyncKeyState(Keys.LMenu))
+        _f12Down = IsKeyPressed(GetAsyncKeyState(Keys.F12))
+        If _altArmed = False Then
+            _altDown = False
+            _altArmed = True
+        End If
+        ' The first poll after _delayPending is cleared only re-arms the flag and reads no
+        ' hotkeys.
+        If _delayPending = False Then
+            _delayPending = True
+            Exit Sub
+        End If
+
+        ' Ctrl+PrintScreen toggles between Start2 and Stop2 depending on _running. The two-second
+        ' wait gives time to release the keys before the next poll.
+        If _running = False And _ctrlDown = True Then
+            If _printScreenDown = True Then
+                _activeWindowOnly = _altDown
+                Start2()
+                WaitTwoSeconds()
+            Else
+                ' If Ctrl is held without PrintScreen, control falls through to the single-shot
+                ' checks.
+                GoTo 10
+            End If
+        ElseIf _running = True And _ctrlDown = True AndAlso _printScreenDown = True Then
+            _activeWindowOnly = _altDown
+            Stop2()
+            WaitTwoSeconds()
+        Else
+10:         If _ready = True And _running = False Then
+                If _printScreenDown = True Then
+                    _activeWindowOnly = _altDown
+                    TakeScreenshot()
+                Else
+                    If GetLockCheck().Checked = True AndAlso _f12Down = True Then
+                        _activeWindowOnly = _altDown
+                        If _altDown = True Then
+                            SendAltPrintScreen()
+                        Else
+                            SendPrintScreen()
+                        End If
+                        ' Re-polls at once so the injected key can be read as a PrintScreen press
+                        ' and handled by the PrintScreen branch in the same tick.
+                        GoTo 1
+                    ElseIf GetShowCheck().Checked = True AndAlso (_leftAltDown And _sDown) Then
+                        ' Clearing _altArmed forces Alt off on the next poll, so the injected
+                        ' PrintScreen takes a full-screen shot even though Left Alt is still held.
+                        _altArmed = False
+                        SendPrintScreen()
+                        GoTo 1
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub SendPrintScreen()
+        ' Flag 2 is KEYEVENTF_KEYUP, so each key is pressed and then released.
+        NativeMethods.keybd_event(Keys.PrintScreen, 0, 0, 0)
+        NativeMethods.keybd_event(Keys.PrintScreen, 0, 2, 0)
+    End Sub
+
+    ''' <summary>
+    ''' Alt is held around PrintScreen and released last.
+    ''' </summary>
+    Private Sub SendAltPrintScreen()
+        NativeMethods.keybd_event(Keys.Menu, 0, 0, 0)
+        NativeMethods.keybd_event(Keys.PrintScreen, 0, 0, 0)
+        NativeMethods.keybd_event(Keys.PrintScreen, 0, 2, 0)
+        NativeMethods.keybd_event(Keys.Menu, 0, 2, 0)
+    End Sub
+    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs)
+        GetFolderDialog().SelectedPath = GetPathTextBox().Text
+        If GetFolderDialog().ShowDialog() = DialogResult.OK Then
+            GetPathTextBox().Text = GetFolderDialog().SelectedPath
+            If GetChar(GetPathTextBox().Text, Len(GetPathTextBox().Text)) <> "\" Then
+                GetPathTextBox().Text = GetPathTextBox().Text + "\"
+            End If
+            SaveSetting("AutoScreen", "Main", "Patch", GetPathTextBox().Text)
+        End If
+        ' The shot number is recounted even when the dialog is cancelled.
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(GetPathTextBox().Text.ToString).GetFiles.Length
+        If _shotNumber = 0 Then
+            _shotNumber = 1
+        End If
+    End Sub
+    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs)
+        SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(GetTrackBar3().Value))
+    End Sub
+    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs)
+        SaveSetting("AutoScreen", "Filters", "Smooth", CStr(GetCheckBox5().Checked))
+    End Sub
+    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs)
+        SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(GetTrackBar4().Value))
+    End Sub
+
+End Class
