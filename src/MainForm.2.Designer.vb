@@ -11,9 +11,9 @@ Partial Class MainForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.CancelButton = New System.Windows.Forms.Button
+        Me.CancelActionButton = New System.Windows.Forms.Button
         Me.OkButton = New System.Windows.Forms.Button
-        Me.HelpButton = New System.Windows.Forms.Button
+        Me.HelpActionButton = New System.Windows.Forms.Button
         Me.PollTimer = New System.Windows.Forms.Timer(Me.components)
         Me.FolderDialog = New System.Windows.Forms.FolderBrowserDialog()
         Me.Tray = New System.Windows.Forms.NotifyIcon(Me.components)
@@ -156,16 +156,16 @@ Partial Class MainForm
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'CancelButton
+        'CancelActionButton
         '
-        Me.CancelButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CancelButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CancelButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CancelButton.Location = New System.Drawing.Point(4, 332)
-        Me.CancelButton.Name = "Button4"
-        Me.CancelButton.Size = New System.Drawing.Size(76, 24)
-        Me.CancelButton.TabIndex = 2
-        Me.CancelButton.Text = "Справка"
+        Me.CancelActionButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.CancelActionButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.CancelActionButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.CancelActionButton.Location = New System.Drawing.Point(4, 332)
+        Me.CancelActionButton.Name = "Button4"
+        Me.CancelActionButton.Size = New System.Drawing.Size(76, 24)
+        Me.CancelActionButton.TabIndex = 2
+        Me.CancelActionButton.Text = "Справка"
         '
         'OkButton
         '
@@ -179,16 +179,16 @@ Partial Class MainForm
         Me.OkButton.TabIndex = 0
         Me.OkButton.Text = "Скрыть"
         '
-        'HelpButton
+        'HelpActionButton
         '
-        Me.HelpButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HelpButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.HelpButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.HelpButton.Location = New System.Drawing.Point(301, 332)
-        Me.HelpButton.Name = "Button6"
-        Me.HelpButton.Size = New System.Drawing.Size(76, 24)
-        Me.HelpButton.TabIndex = 1
-        Me.HelpButton.Text = "Выход"
+        Me.HelpActionButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HelpActionButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HelpActionButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.HelpActionButton.Location = New System.Drawing.Point(301, 332)
+        Me.HelpActionButton.Name = "Button6"
+        Me.HelpActionButton.Size = New System.Drawing.Size(76, 24)
+        Me.HelpActionButton.TabIndex = 1
+        Me.HelpActionButton.Text = "Выход"
         '
         'PollTimer
         '
@@ -1434,8 +1434,8 @@ Partial Class MainForm
         Me.Controls.Add(Me.Label11)
         Me.Controls.Add(Me.LabelK)
         Me.Controls.Add(Me.OkButton)
-        Me.Controls.Add(Me.CancelButton)
-        Me.Controls.Add(Me.HelpButton)
+        Me.Controls.Add(Me.CancelActionButton)
+        Me.Controls.Add(Me.HelpActionButton)
         Me.Controls.Add(Me.PictureBox1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 8.0!)

@@ -17,9 +17,9 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Shared Function GetInstance() As MainForm
         If _defaultInstance Is Nothing OrElse _defaultInstance.IsDisposed Then
-            _initializingDefault = True
+            _initializingDefaultInstance = True
             _defaultInstance = New MainForm
-            _initializingDefault = False
+            _initializingDefaultInstance = False
         End If
         Return _defaultInstance
     End Function
@@ -346,14 +346,14 @@ L0:
         If GetSetting("AutoScreen", "Main", "Language", "") = vbNullString Then
             LoadLanguages()
             On Error Resume Next
-            My.Forms.LanguageForm.LanguageComboBox.SelectedItem = "English"
+            My.Forms.LanguageForm.ListBox1.SelectedItem = "English"
             My.Forms.LanguageForm.Show()
             My.Forms.LanguageForm.Focus()
             My.Forms.LanguageForm.Activate()
         Else
             LoadLanguages()
-            My.Forms.LanguageForm.LanguageTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
-            _languageName = My.Forms.LanguageForm.LanguageTextBox.Text
+            My.Forms.LanguageForm.Label2.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
+            _languageName = My.Forms.LanguageForm.Label2.Text
             ApplyLanguage()
         End If
         GetShowCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(GetShowCheck().Checked)))
@@ -424,13 +424,13 @@ L0:
         End If
         Dim soat As Integer = 0
         For soat = 0 To CInt(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng").Count - 1)
-            My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
+            My.Forms.LanguageForm.ListBox2.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
         Next
         soat = 0
-        For soat = 0 To CInt(My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1)
-            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(soat).ToString
+        For soat = 0 To CInt(My.Forms.LanguageForm.ListBox2.Items.Count - 1)
+            _languageName = My.Forms.LanguageForm.ListBox2.Items(soat).ToString
             FetchTranslation("About", 7)
-            My.Forms.LanguageForm.LanguageComboBox.Items.Insert(soat, _translatedText)
+            My.Forms.LanguageForm.ListBox1.Items.Insert(soat, _translatedText)
         Next
         _languagesPending = False
     End Sub
@@ -440,7 +440,7 @@ L0:
     ''' process at once without further form events. The icon is hidden first because End skips its
     ''' disposal.
     ''' </summary>
-    Private Sub OnMainFormResize(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnMainFormResize(ByVal openi As Object, ByVal oso As EventArgs) Handles HelpActionButton.Click
         If Me.WindowState = FormWindowState.Normal Then
             SaveSetting("AutoScreen", "Main", "Top", Me.Top)
             SaveSetting("AutoScreen", "Main", "Left", Me.Left)
@@ -462,7 +462,7 @@ L0:
     ''' <summary>
     ''' The quality label and slider are enabled only for JPEG, index 0.
     ''' </summary>
-    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles ModeCombo.SelectedIndexChanged
         If GetModeCombo().SelectedIndex <> 0 Then
             GetStatusLabel().Enabled = False
             GetScrollTrack().Enabled = False
@@ -485,7 +485,7 @@ L0:
         End If
     End Function
 
-    Private Sub PollHotkeys(ByVal naxi As Object, ByVal mav As EventArgs)
+    Private Sub PollHotkeys(ByVal naxi As Object, ByVal mav As EventArgs) Handles PollTimer.Tick
 1:
         _altDown = IsKeyPressed(GetAsyncKeyState(Keys.Menu))
         _sDown = IsKeyPressed(GetAsyncKeyState(Keys.S))
@@ -563,7 +563,7 @@ L0:
         NativeMethods.keybd_event(Keys.PrintScreen, 0, 2, 0)
         NativeMethods.keybd_event(Keys.Menu, 0, 2, 0)
     End Sub
-    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs) Handles RunButton.Click
         GetFolderDialog().SelectedPath = GetPathTextBox().Text
         If GetFolderDialog().ShowDialog() = DialogResult.OK Then
             GetPathTextBox().Text = GetFolderDialog().SelectedPath
@@ -578,13 +578,13 @@ L0:
             _shotNumber = 1
         End If
     End Sub
-    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar3.ValueChanged
         SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(GetTrackBar3().Value))
     End Sub
-    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles CheckBox5.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Smooth", CStr(GetCheckBox5().Checked))
     End Sub
-    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs)
+    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar4.ValueChanged
         SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(GetTrackBar4().Value))
     End Sub
 

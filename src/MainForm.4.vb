@@ -18,17 +18,17 @@ Imports App.Settings
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveHideSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveHideSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If _hideOnStart Then SaveSetting("AutoScreen", "Main", "Hide", GetCheckBox2().Checked)
     End Sub
-    Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' The position is saved before hiding. RestoreWindow later reads these values back.
         SaveSetting("AutoScreen", "Main", "Top", Top)
         SaveSetting("AutoScreen", "Main", "Left", Left)
         Visible = False
         System.GC.Collect()
     End Sub
-    Private Sub ToggleAutoStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleAutoStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideCheck.CheckedChanged
         ' Changes made while the form is still loading are not written to the Run key.
         If _isLoaded Then
             Dim Startup As RegistryKey
@@ -45,7 +45,7 @@ Partial Friend Class MainForm
             Startup = Nothing
         End If
     End Sub
-    Private Sub OpenTextFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenTextFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelActionButton.Click
         ' The file name comes from the translation, so each language can point at its own file
         ' under the startup folder.
         FetchTranslation("Other", 4)
@@ -53,15 +53,15 @@ Partial Friend Class MainForm
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub ShowListWindow(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowListWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles LanguageButton.Click
         Hide()
         On Error Resume Next
-        AppHost.GetForms().GetLanguageForm().GetLanguageList().SelectedItem = GetStatusTextBox().Text
+        AppHost.GetForms().GetLanguageForm().ListBox1.SelectedItem = GetStatusTextBox().Text
         AppHost.GetForms().GetLanguageForm().Show()
         AppHost.GetForms().GetLanguageForm().Focus()
     End Sub
     Public Sub ApplyLanguage()
-        _languageName = AppHost.GetForms().GetLanguageForm().GetLanguageNameBox().Text
+        _languageName = AppHost.GetForms().GetLanguageForm().Label2.Text
         GetStatusTextBox().Text = GetResourceText("About", 7)
         ' The banner is shown only when the language entry is exactly "1".
         If GetResourceText("Other", 6) = "1" Then
@@ -127,11 +127,11 @@ Partial Friend Class MainForm
         GetOptionGroup().Text = GetResourceText("Frames", 2)
         GetOptionPanel().Text = GetResourceText("Frames", 3)
         AppHost.GetForms().GetAutoshotForm().Text = GetResourceText("Frames", 4)
-        AppHost.GetForms().GetAutoshotForm().GetOptionText1().Text = GetResourceText("Settings", 11)
-        AppHost.GetForms().GetAutoshotForm().GetOptionText2().Text = GetResourceText("Settings", 12)
-        AppHost.GetForms().GetAutoshotForm().GetOptionText3().Text = GetResourceText("Settings", 14)
-        AppHost.GetForms().GetAutoshotForm().GetAutoshotText1().Text = GetResourceText("Autoshots", 6)
-        AppHost.GetForms().GetAutoshotForm().GetAutoshotText2().Text = GetResourceText("Autoshots", 7)
+        AppHost.GetForms().GetAutoshotForm().EditorPathLabel.Text = GetResourceText("Settings", 11)
+        AppHost.GetForms().GetAutoshotForm().EditorNameLabel.Text = GetResourceText("Settings", 12)
+        AppHost.GetForms().GetAutoshotForm().AutoEditCheck.Text = GetResourceText("Settings", 14)
+        AppHost.GetForms().GetAutoshotForm().IntervalLabel.Text = GetResourceText("Autoshots", 6)
+        AppHost.GetForms().GetAutoshotForm().StopCountLabel.Text = GetResourceText("Autoshots", 7)
 
         GetActiveCheck().Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack().Value.ToString & "%"
         GetMuteCheck().Text = GetResourceText("Settings", 13)
@@ -150,32 +150,32 @@ Partial Friend Class MainForm
         _translator.LoadLanguage(_languageName)
         _translatedText = _translator.GetString(section, index)
     End Sub
-    Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Brightness", GetCheckBox9().Checked)
     End Sub
 
-    Private Sub SaveBrightnessValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveBrightnessValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar5.ValueChanged
         SaveSetting("AutoScreen", "Filters", "BrightnessVal", GetTrackBar5().Value)
     End Sub
-    Private Sub SaveContrastChecked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveContrastChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Contrast", GetCheckBox10().Checked)
     End Sub
-    Private Sub SaveContrastValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveContrastValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar6.ValueChanged
         SaveSetting("AutoScreen", "Filters", "ContrastVal", GetTrackBar6().Value)
     End Sub
-    Private Sub SaveSaturationChecked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveSaturationChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Saturation", GetCheckBox11().Checked)
     End Sub
-    Private Sub SaveSaturationValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveSaturationValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar7.ValueChanged
         SaveSetting("AutoScreen", "Filters", "SaturationVal", GetTrackBar7().Value)
     End Sub
-    Private Sub SaveHueChecked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveHueChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Hue", GetCheckBox13().Checked)
     End Sub
-    Private Sub SaveHueValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveHueValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar8.ValueChanged
         SaveSetting("AutoScreen", "Filters", "HueVal", GetTrackBar8().Value)
     End Sub
-    Private Sub PickHueColor(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PickHueColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click, PictureBox2.Click
         ' The dialog result is not checked. On cancel the dialog keeps its previous colour, and
         ' that colour is saved again.
         GetColorD().ShowDialog()
@@ -189,34 +189,34 @@ Partial Friend Class MainForm
     ''' <summary>
     ''' The raw value is saved before a zero is raised to 1. The label therefore never shows 0%.
     ''' </summary>
-    Private Sub SaveJpegQuality(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveJpegQuality(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScrollTrack.ValueChanged
         SaveSetting("AutoScreen", "Main", "Jpeg", GetScrollTrack().Value)
         If GetScrollTrack().Value = 0 Then GetScrollTrack().Value = 1
         FetchTranslation("Picture", 4)
         GetStatusLabel().Text = _translatedText & " " & GetScrollTrack().Value.ToString & "%"
     End Sub
-    Private Sub SaveNegativeSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveNegativeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Negative", GetCheckBox6().Checked)
     End Sub
-    Private Sub SaveEmbossSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveEmbossSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Emboss", GetCheckBox7().Checked)
     End Sub
-    Private Sub SaveFocusRestorationSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveFocusRestorationSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "FocusRestoration", GetCheckBox12().Checked)
     End Sub
-    Private Sub SaveSharpenSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveSharpenSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Sharpen", GetCheckBox4().Checked)
     End Sub
-    Private Sub OpenAuthorSite(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OpenAuthorSite(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         On Error Resume Next
         System.Diagnostics.Process.Start("http://author-site.example")
     End Sub
 
-    Private Sub OpenAuthorEmail(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OpenAuthorEmail(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         On Error Resume Next
         System.Diagnostics.Process.Start("mailto:author@author-site.example")
     End Sub
-    Private Sub RestoreOnLeftClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub RestoreOnLeftClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tray.MouseDown
         ' This reads the live Control.MouseButtons state, not the button carried by the event.
         If MouseButtons = System.Windows.Forms.MouseButtons.Left Then RestoreWindow()
     End Sub
@@ -253,7 +253,7 @@ Partial Friend Class MainForm
             ShowInTaskbar = True
         End If
     End Sub
-    Private Sub ToggleTimer(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleTimer(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuDisable.Click
         ' The timer, tray icon and menu caption are switched together so the menu always describes
         ' the opposite action.
         If GetPollTimer().Enabled Then
@@ -276,7 +276,7 @@ Partial Friend Class MainForm
             Stop2()
         End If
     End Sub
-    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click
         ' The resize fields are written here because End stops the program at once. Any later save
         ' step would never run.
         SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
@@ -287,7 +287,7 @@ Partial Friend Class MainForm
         End
     End Sub
 
-    Private Sub RestoreFromMenu(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RestoreFromMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewMenuItem.Click
         RestoreWindow()
     End Sub
     Public Sub MinimizeToTray()
@@ -423,23 +423,23 @@ Partial Friend Class MainForm
         _lastFilePath = _fileNameTemplate.ToString & _fileSuffix.ToString
         _shotNumber = _shotNumber + 1
     End Sub
-    Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LockCheck.CheckedChanged
         SaveSetting("AutoScreen", "Main", "F12", GetLockCheck().Checked)
         _f12Pressed = True
     End Sub
-    Private Sub OpenHelpPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OpenHelpPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HistoryLink.LinkClicked
         On Error Resume Next
         FetchTranslation("Other", 3)
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub OpenSupportPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OpenSupportPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LicenseLink.LinkClicked
         On Error Resume Next
         FetchTranslation("Other", 5)
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub RestoreStartupPosition(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RestoreStartupPosition(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClockTimer.Tick
         ' The window is restored only when FRun1 is stored as "0". A missing value defaults to
         ' "1", and the block is skipped.
         If GetSetting("AutoScreen", "Main", "FRun1", "1") = "0" Then
@@ -463,23 +463,23 @@ Partial Friend Class MainForm
         GetStartupTimer().Enabled = False
         GetStartupTimer().Stop()
     End Sub
-    Private Sub OpenBlogSite(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenBlogSite(ByVal sender As Object, ByVal e As System.EventArgs) Handles BannerBox.Click
         On Error Resume Next
         System.Diagnostics.Process.Start("http://journal.example")
     End Sub
 
-    Private Sub HideBorder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HideBorder(ByVal sender As Object, ByVal e As System.EventArgs) Handles BannerBox.MouseLeave
         GetBannerBox().BorderStyle = BorderStyle.None
     End Sub
 
-    Private Sub ShowBorder(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowBorder(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BannerBox.MouseMove
         If GetBannerBox().BorderStyle <> BorderStyle.FixedSingle Then GetBannerBox().BorderStyle = BorderStyle.FixedSingle
     End Sub
     Private Sub HideBorderOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If GetBannerBox().BorderStyle = BorderStyle.FixedSingle Then GetBannerBox().BorderStyle = BorderStyle.None
     End Sub
 
-    Private Sub ToggleMenuText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleMenuText(ByVal sender As Object, ByVal e As System.EventArgs) Handles RowContextMenu.Popup
         If GetPollTimer().Enabled Then
             FetchTranslation("Menu", 3)
             GetMenuDisable().Text = _translatedText
@@ -489,39 +489,39 @@ Partial Friend Class MainForm
         End If
     End Sub
 
-    Private Sub SaveA4TechSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveA4TechSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowCheck.CheckedChanged
         ' The write is skipped until _settingsLoaded is set. Setting the box from stored values
         ' during loading then does not write them back.
         If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "A4Tech", GetShowCheck().Checked)
     End Sub
 
-    Private Sub SaveCursorCSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveCursorCSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableOption.CheckedChanged
         If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "CursorC", GetEnableOption().Checked)
     End Sub
 
-    Private Sub SavePrefixSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SavePrefixSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterTextBox.TextChanged
         ' This uses _isLoaded, a different flag from the one guarding the other Main checkboxes.
         If _isLoaded Then
             SaveSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text)
         End If
     End Sub
 
-    Private Sub OpenLastScreenshot(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenLastScreenshot(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileMenuItem.Click
         On Error Resume Next
         ' The editor is launched only if the last saved file still exists.
         If Microsoft.VisualBasic.FileIO.FileSystem.FileExists(_lastFilePath) Then
             ' The screenshot path is wrapped in quotes so spaces in it survive the command line.
             ' Shell returns without waiting for the editor.
-            Shell(AppHost.GetForms().GetAutoshotForm().GetEditorPathBox().Text & " " & Chr(34) & _lastFilePath & Chr(34), AppWinStyle.NormalFocus, False)
+            Shell(AppHost.GetForms().GetAutoshotForm().EditorPathTextBox.Text & " " & Chr(34) & _lastFilePath & Chr(34), AppWinStyle.NormalFocus, False)
         End If
     End Sub
 
-    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         FetchTranslation("Other", 7)
         MsgBox(_translatedText, MsgBoxStyle.Information, GetBrowseButton().Text)
     End Sub
 
-    Private Sub SelectWatermark(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectWatermark(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkButton.Click
         GetWatermarkDialog().Filter = "*.png; *.bmp; *.jpg; *.gif; *.tif | *.png; *.bmp; *.jpg; *.tif; *.jpeg; *.tiff; *.gif"
         GetWatermarkDialog().ShowDialog()
         ' The path is stored only for an existing file. A cancelled dialog leaves the previous
@@ -533,45 +533,45 @@ Partial Friend Class MainForm
         LoadWatermarkImage()
     End Sub
 
-    Private Sub SaveResizeSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveResizeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableCheck.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Resize", GetEnableCheck().Checked)
     End Sub
 
-    Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck.CheckedChanged
         SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.GetOptionCheck().Checked)
     End Sub
 
-    Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstRadio.CheckedChanged
         SaveSetting("AutoScreen", "Main", "LeftDown", GetFirstRadio().Checked)
     End Sub
 
-    Private Sub SaveLeftUpSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveLeftUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdRadio.CheckedChanged
         SaveSetting("AutoScreen", "Main", "LeftUp", GetThirdRadio().Checked)
     End Sub
 
-    Private Sub SaveRightDownSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveRightDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles RightDownRadio.CheckedChanged
         SaveSetting("AutoScreen", "Main", "RightDown", GetFourthRadio().Checked)
     End Sub
 
-    Private Sub SaveRightUpSetting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveRightUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondRadio.CheckedChanged
         SaveSetting("AutoScreen", "Main", "RightUp", GetSecondRadio().Checked)
     End Sub
 
-    Private Sub SaveWatermarkLeft(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveWatermarkLeft(ByVal sender As Object, ByVal e As System.EventArgs) Handles MarginUpDown.ValueChanged
         SaveSetting("AutoScreen", "Main", "WaterMarkLeft", GetWatermarkOffset().Value)
     End Sub
 
-    Private Sub SaveResizeX(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveResizeX(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeTextBox.TextChanged
         On Error Resume Next
         SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
     End Sub
 
-    Private Sub SaveResizeY(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveResizeY(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.TextChanged
         On Error Resume Next
         SaveSetting("AutoScreen", "Filters", "ResizeY", GetNameTextBox().Text)
     End Sub
 
-    Private Sub SelectCursorFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectCursorFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportButton.Click
         If GetSaveDialog().ShowDialog <> DialogResult.Cancel Then
             GetOutputTextBox().Text = GetSaveDialog().FileName
             GetThumbBox().ImageLocation = GetSaveDialog().FileName
@@ -580,8 +580,8 @@ Partial Friend Class MainForm
     End Sub
 
 
-    Private Sub ShowOptionsWindow(ByVal sender As Object, ByVal e As System.EventArgs)
-        AppHost.GetForms().GetOptionsForm().RefreshView()
+    Private Sub ShowOptionsWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpMenuItem.Click
+        AppHost.GetForms().GetOptionsForm().LoadFileList()
         AppHost.GetForms().GetOptionsForm().Show()
         AppHost.GetForms().GetOptionsForm().Activate()
     End Sub

@@ -6,9 +6,9 @@ Partial Friend Class MainForm
     ''' on the settings window, so a missing key falls back to what that window shows.
     ''' </summary>
     Public Sub LoadSettings()
-        _autoSeconds = GetSetting("AutoScreen", "Main", "AutoSec", Global.App.Settings.AppHost.e.v().vyn().Value)
-        _autoStopCount = GetSetting("AutoScreen", "Main", "AutoStop", Global.App.Settings.AppHost.e.v().cdn().Value)
-        Dim setting As String = GetSetting("AutoScreen", "Main", "AutoSnd", Global.App.Settings.AppHost.e.v().adn().Checked)
+        _autoSeconds = GetSetting("AutoScreen", "Main", "AutoSec", Global.App.Settings.AppHost.e.v().IntervalUpDown.Value)
+        _autoStopCount = GetSetting("AutoScreen", "Main", "AutoStop", Global.App.Settings.AppHost.e.v().StopCountUpDown.Value)
+        Dim setting As String = GetSetting("AutoScreen", "Main", "AutoSnd", Global.App.Settings.AppHost.e.v().SoundsCheck.Checked)
         ' Booleans are stored as the text "True" or "False", so any other value counts as off,
         ' including a missing or edited one.
         If setting = "True" Then
@@ -17,7 +17,7 @@ Partial Friend Class MainForm
             _playSounds = False
         End If
 
-        setting = GetSetting("AutoScreen", "Main", "AutoStopEn", Global.App.Settings.AppHost.e.v().sdn().Checked)
+        setting = GetSetting("AutoScreen", "Main", "AutoStopEn", Global.App.Settings.AppHost.e.v().AutoStopCheck.Checked)
         If setting = "True" Then
             _autoStopEnabled = True
         Else
@@ -75,7 +75,7 @@ Partial Friend Class MainForm
         ' Reset so the next run counts its shots from zero.
         _shotCount = 0
     End Sub
-    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
         ' With auto-stop on, exactly _autoStopCount shots are taken and the following tick
         ' stops the run. A count of 3 shoots on ticks one to three and stops on tick four, and
         ' a count of 0 stops on the first tick without a shot.
@@ -123,7 +123,7 @@ Partial Friend Class MainForm
         Dim Y As Integer
     End Structure
 
-    Private Sub ShowSettingsForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowSettingsForm(ByVal sender As Object, ByVal e As EventArgs) Handles CloseButton.Click
         Global.App.Settings.AppHost.e.v().Left = Me.Left + 100
         Global.App.Settings.AppHost.e.v().Top = Me.Top + 100
 
@@ -133,12 +133,12 @@ Partial Friend Class MainForm
     End Sub
 
 
-    Private Sub ShowEditorForm(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowEditorForm(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
         ' The current text is the default, so a missing key leaves the field unchanged.
-        Global.App.Settings.AppHost.e.t().odn.Text = GetSetting("AutoScreen", "Editor", "Path", (Global.App.Settings.AppHost.e.t().odn.Text))
-        Global.App.Settings.AppHost.e.t().xhn.Text = GetSetting("AutoScreen", "Editor", "Name", (Global.App.Settings.AppHost.e.t().xhn.Text))
+        Global.App.Settings.AppHost.e.t().EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", (Global.App.Settings.AppHost.e.t().EditorPathTextBox.Text))
+        Global.App.Settings.AppHost.e.t().EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", (Global.App.Settings.AppHost.e.t().EditorNameTextBox.Text))
 
-        Global.App.Settings.AppHost.e.t().pdn().Checked = GetSetting("AutoScreen", "Main", "AutoED", Global.App.Settings.AppHost.e.t.pdn().Checked)
+        Global.App.Settings.AppHost.e.t().AutoEditCheck.Checked = GetSetting("AutoScreen", "Main", "AutoED", Global.App.Settings.AppHost.e.t.AutoEditCheck.Checked)
 
         Global.App.Settings.AppHost.e.t().Left = Me.Left + 100
         Global.App.Settings.AppHost.e.t().Top = Me.Top + 100
@@ -148,7 +148,7 @@ Partial Friend Class MainForm
         Global.App.Settings.AppHost.e.t().Activate()
     End Sub
 
-    Private Sub SaveFileOption(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveFileOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadOnlyCheck.CheckedChanged
         ' Saving is skipped until settings are loaded, so change events raised while the
         ' controls are filled do not write values back.
         If _settingsLoaded = True Then
@@ -156,13 +156,13 @@ Partial Friend Class MainForm
         End If
     End Sub
 
-    Private Sub SaveClipboardOption(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SaveClipboardOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoCheck.CheckedChanged
         If _settingsLoaded = True Then
             SaveSetting("AutoScreen", "Main", "SClipboard", GetAutoCheck.Checked)
         End If
     End Sub
 
-    Private Sub OnPercentChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPercentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VolumeTrack.ValueChanged
         GetActiveCheck.Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack.Value.ToString & "%"
 
         If _settingsLoaded = True Then
@@ -170,13 +170,13 @@ Partial Friend Class MainForm
         End If
     End Sub
 
-    Private Sub SavePercentOption(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SavePercentOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActiveCheck.CheckedChanged
         If _settingsLoaded = True Then
             SaveSetting("AutoScreen", "Main", "PercResEn", GetActiveCheck.Checked)
         End If
     End Sub
 
-    Private Sub OnOtherMonitorsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOtherMonitorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MuteCheck.CheckedChanged
         GetEnableOption.Enabled = Not GetMuteCheck.Checked
         GetOutputTextBox.Enabled = Not GetMuteCheck.Checked
         GetExportButton.Enabled = Not GetMuteCheck.Checked

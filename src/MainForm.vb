@@ -1,25 +1,25 @@
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
-    Private _screenBitmap As System.Drawing.Bitmap
+    Private _screenImage As System.Drawing.Bitmap
     Private _offsetX As Integer
     Private _offsetY As Integer
-    Friend WithEvents Open2 As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents Label14 As System.Windows.Forms.LinkLabel
-    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
-    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents HistoryLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents LicenseLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents AboutLabel As System.Windows.Forms.Label
     Friend WithEvents Timer3 As System.Windows.Forms.Timer
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
-    Friend WithEvents LabelICQ As System.Windows.Forms.TextBox
-    Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
-    Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents Otstup As System.Windows.Forms.NumericUpDown
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents RightDown As System.Windows.Forms.RadioButton
+    Friend WithEvents IcqTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents IcqLabel As System.Windows.Forms.Label
+    Friend WithEvents LanguageButton As System.Windows.Forms.Button
+    Friend WithEvents WatermarkGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents WatermarkBox As System.Windows.Forms.PictureBox
+    Friend WithEvents WatermarkButton As System.Windows.Forms.Button
+    Friend WithEvents WatermarkTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MarginLabel As System.Windows.Forms.Label
+    Friend WithEvents MarginUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CornerGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents RightDownRadio As System.Windows.Forms.RadioButton
     Friend WithEvents LeftDown As System.Windows.Forms.RadioButton
     Friend WithEvents RightUp As System.Windows.Forms.RadioButton
     Friend WithEvents LeftUp As System.Windows.Forms.RadioButton
@@ -74,7 +74,7 @@ Partial Friend Class MainForm
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
     Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ClockTimer As System.Windows.Forms.Timer
     Friend WithEvents Folder1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
@@ -111,7 +111,7 @@ Partial Friend Class MainForm
     Private _screenDC As Integer
     Private _memoryDC As Integer
     Private _bitmapHandle As Integer
-    Private _oldObject As Integer
+    Private _previousObject As Integer
     Private _foregroundWindow As IntPtr
     Private _processId As Integer
     Private _windowHandle As Integer
@@ -119,18 +119,18 @@ Partial Friend Class MainForm
     ''' A fixed-length string gives an already sized buffer for APIs that write text into it.
     ''' Characters past the length the API returns are padding, not part of the text.
     ''' </summary>
-    Private _windowText As Microsoft.VisualBasic.Compatibility.VB6.FixedLengthString
+    Private _textBuffer As New Microsoft.VisualBasic.Compatibility.VB6.FixedLengthString(100)
     Private _textLength As Integer
     Private _windowRect As Rect
     Private _windowWidth As Integer
     Private _windowHeight As Integer
-    Private _cursorPos As Point2
+    Private _cursorPosition As Point2
     Private _cursorX As Integer
     Private _cursorY As Integer
     Private _regionLeft As Integer
     Private _regionTop As Integer
     Private _regionSize As Integer
-    Private _captureWindow As Boolean
+    Private _activeWindowOnly As Boolean
     Private _versionNumber As String
     Private _autoSeconds As UInteger
     Private _autoStopCount As UInteger
@@ -142,6 +142,296 @@ Partial Friend Class MainForm
     Private _option6 As Boolean
     Private _option7 As Boolean
     Private _option8 As Boolean
+    Private _ready As Boolean = True
+    Private _languagesPending As Boolean = True
+    Private _altDown, _sDown, _printScreenDown, _ctrlDown, _leftAltDown, _f12Down, _altArmed As Boolean
+    Private _initialized, _captureFinished As Boolean
+    Private _screenWidth, _screenHeight, _apiResult, _windowLeft, _windowTop As Integer
+    Private _previousHandle, _handleValue, _step, _elapsed As Integer
+    Private _startupPath, _resizeWidth, _resizeHeight As String
+    ''' <summary>
+    ''' The save folder box, under the name the screenshot browser reads it by.
+    ''' </summary>
+    Friend Function SaveFolderTextBox() As TextBox
+        Return PathTextBox
+    End Function
+
+    ''' <summary>
+    ''' Each accessor hands back the one control of that name on this form.
+    ''' </summary>
+    Friend Function GetAboutLabel4() As LinkLabel
+        Return LicenseLink
+    End Function
+    Friend Function GetAboutText() As Label
+        Return AboutLabel
+    End Function
+    Friend Function GetAboutTitle() As LinkLabel
+        Return HistoryLink
+    End Function
+    Friend Function GetActiveCheck() As CheckBox
+        Return ActiveCheck
+    End Function
+    Friend Function GetApplyButton() As Button
+        Return ApplyButton
+    End Function
+    Friend Function GetAutoCheck() As CheckBox
+        Return AutoCheck
+    End Function
+    Friend Function GetBannerBox() As PictureBox
+        Return BannerBox
+    End Function
+    Friend Function GetBrowseButton() As Button
+        Return BrowseButton
+    End Function
+    Friend Function GetButton7() As Button
+        Return Button7
+    End Function
+    Friend Function GetCancelButton() As Button
+        Return CancelActionButton
+    End Function
+    Friend Function GetCheckBox10() As CheckBox
+        Return CheckBox10
+    End Function
+    Friend Function GetCheckBox11() As CheckBox
+        Return CheckBox11
+    End Function
+    Friend Function GetCheckBox12() As CheckBox
+        Return CheckBox12
+    End Function
+    Friend Function GetCheckBox13() As CheckBox
+        Return CheckBox13
+    End Function
+    Friend Function GetCheckBox2() As CheckBox
+        Return CheckBox2
+    End Function
+    Friend Function GetCheckBox4() As CheckBox
+        Return CheckBox4
+    End Function
+    Friend Function GetCheckBox5() As CheckBox
+        Return CheckBox5
+    End Function
+    Friend Function GetCheckBox6() As CheckBox
+        Return CheckBox6
+    End Function
+    Friend Function GetCheckBox7() As CheckBox
+        Return CheckBox7
+    End Function
+    Friend Function GetCheckBox9() As CheckBox
+        Return CheckBox9
+    End Function
+    Friend Function GetCloseButton() As Button
+        Return CloseButton
+    End Function
+    Friend Function GetColorD() As ColorDialog
+        Return ColorD
+    End Function
+    Friend Function GetComboLabel() As Label
+        Return ComboLabel
+    End Function
+    Friend Function GetContactLabel() As TextBox
+        Return IcqTextBox
+    End Function
+    Friend Function GetEditMenuItem() As MenuItem
+        Return EditMenuItem
+    End Function
+    Friend Function GetEnableCheck() As CheckBox
+        Return EnableCheck
+    End Function
+    Friend Function GetEnableOption() As CheckBox
+        Return EnableOption
+    End Function
+    Friend Function GetExportButton() As Button
+        Return ExportButton
+    End Function
+    Friend Function GetFileMenuItem() As MenuItem
+        Return FileMenuItem
+    End Function
+    Friend Function GetFilterLabel() As Label
+        Return FilterLabel
+    End Function
+    Friend Function GetFilterTextBox() As TextBox
+        Return FilterTextBox
+    End Function
+    Friend Function GetFirstRadio() As RadioButton
+        Return FirstRadio
+    End Function
+    Friend Function GetFolderDialog() As FolderBrowserDialog
+        Return FolderDialog
+    End Function
+    Friend Function GetFourthRadio() As RadioButton
+        Return RightDownRadio
+    End Function
+    Friend Function GetFrameGroup() As GroupBox
+        Return WatermarkGroup
+    End Function
+    Friend Function GetHelpButton() As Button
+        Return HelpActionButton
+    End Function
+    Friend Function GetHelpMenuItem() As MenuItem
+        Return HelpMenuItem
+    End Function
+    Friend Function GetHideCheck() As CheckBox
+        Return HideCheck
+    End Function
+    Friend Function GetImage1() As NotifyIcon
+        Return Image1
+    End Function
+    Friend Function GetImage2() As NotifyIcon
+        Return Image2
+    End Function
+    Friend Function GetImage3() As NotifyIcon
+        Return Image3
+    End Function
+    Friend Function GetLabel11() As Label
+        Return Label11
+    End Function
+    Friend Function GetLabel13() As Label
+        Return Label13
+    End Function
+    Friend Function GetLabel15() As Label
+        Return Label15
+    End Function
+    Friend Function GetLabel16() As Label
+        Return Label16
+    End Function
+    Friend Function GetLabel8() As Label
+        Return Label8
+    End Function
+    Friend Function GetLockCheck() As CheckBox
+        Return LockCheck
+    End Function
+    Friend Function GetMenuDisable() As MenuItem
+        Return MenuDisable
+    End Function
+    Friend Function GetModeCombo() As ComboBox
+        Return ModeCombo
+    End Function
+    Friend Function GetMuteCheck() As CheckBox
+        Return MuteCheck
+    End Function
+    Friend Function GetNameTextBox() As TextBox
+        Return NameTextBox
+    End Function
+    Friend Function GetOkButton() As Button
+        Return OkButton
+    End Function
+    Friend Function GetOptionCheck() As CheckBox
+        Return OptionCheck
+    End Function
+    Friend Function GetOptionGroup() As GroupBox
+        Return OptionGroup
+    End Function
+    Friend Function GetOptionPanel() As GroupBox
+        Return OptionPanel
+    End Function
+    Friend Function GetOutputTextBox() As TextBox
+        Return OutputTextBox
+    End Function
+    Friend Function GetPathLabel() As Label
+        Return PathLabel
+    End Function
+    Friend Function GetPathTextBox() As TextBox
+        Return PathTextBox
+    End Function
+    Friend Function GetPictureBox2() As PictureBox
+        Return PictureBox2
+    End Function
+    Friend Function GetPollTimer() As Timer
+        Return PollTimer
+    End Function
+    Friend Function GetReadOnlyCheck() As CheckBox
+        Return ReadOnlyCheck
+    End Function
+    Friend Function GetRefreshTimer() As Timer
+        Return RefreshTimer
+    End Function
+    Friend Function GetRunButton() As Button
+        Return RunButton
+    End Function
+    Friend Function GetSaveDialog() As OpenFileDialog
+        Return SaveDialog
+    End Function
+    Friend Function GetScrollTrack() As TrackBar
+        Return ScrollTrack
+    End Function
+    Friend Function GetSecondRadio() As RadioButton
+        Return SecondRadio
+    End Function
+    Friend Function GetSettingsOption3() As Button
+        Return LanguageButton
+    End Function
+    Friend Function GetSettingsOption7() As Label
+        Return MarginLabel
+    End Function
+    Friend Function GetShowCheck() As CheckBox
+        Return ShowCheck
+    End Function
+    Friend Function GetSizeTextBox() As TextBox
+        Return SizeTextBox
+    End Function
+    Friend Function GetStartupTimer() As Timer
+        Return ClockTimer
+    End Function
+    Friend Function GetStatusLabel() As Label
+        Return StatusLabel
+    End Function
+    Friend Function GetStatusTextBox() As TextBox
+        Return StatusTextBox
+    End Function
+    Friend Function GetTabControl1() As TabControl
+        Return TabControl1
+    End Function
+    Friend Function GetThirdRadio() As RadioButton
+        Return ThirdRadio
+    End Function
+    Friend Function GetThumbBox() As PictureBox
+        Return ThumbBox
+    End Function
+    Friend Function GetTimer1() As Timer
+        Return ClockTimer
+    End Function
+    Friend Function GetTrackBar3() As TrackBar
+        Return TrackBar3
+    End Function
+    Friend Function GetTrackBar4() As TrackBar
+        Return TrackBar4
+    End Function
+    Friend Function GetTrackBar5() As TrackBar
+        Return TrackBar5
+    End Function
+    Friend Function GetTrackBar6() As TrackBar
+        Return TrackBar6
+    End Function
+    Friend Function GetTrackBar7() As TrackBar
+        Return TrackBar7
+    End Function
+    Friend Function GetTrackBar8() As TrackBar
+        Return TrackBar8
+    End Function
+    Friend Function GetTray() As NotifyIcon
+        Return Tray
+    End Function
+    Friend Function GetViewMenuItem() As MenuItem
+        Return ViewMenuItem
+    End Function
+    Friend Function GetVolumeTrack() As TrackBar
+        Return VolumeTrack
+    End Function
+    Friend Function GetWatermarkDialog() As OpenFileDialog
+        Return OpenFileDialog1
+    End Function
+    Friend Function GetWatermarkLabel() As TextBox
+        Return WatermarkTextBox
+    End Function
+    Friend Function GetWatermarkOffset() As NumericUpDown
+        Return MarginUpDown
+    End Function
+    Friend Function GetWatermarkPathBox() As TextBox
+        Return WatermarkTextBox
+    End Function
+    Friend Function GetWatermarkPreview() As PictureBox
+        Return WatermarkBox
+    End Function
 
     ''' <summary>
     ''' Declare statements without Ansi or Unicode marshal strings as ANSI. The command text and

@@ -35,6 +35,7 @@ Partial Class ScreenshotBrowserForm
         '
         'ListBox1
         '
+        Me.FileListBox.DisplayMember = "Name"
         Me.FileListBox.FormattingEnabled = True
         Me.FileListBox.HorizontalScrollbar = True
         Me.FileListBox.Location = New System.Drawing.Point(12, 8)
