@@ -36,9 +36,7 @@ Namespace GflAx
             If path.ToLower().EndsWith(".tga") Then
                 _bitmap = ReadTarga(data)
             Else
-                Using image As Image = Image.FromStream(New MemoryStream(data))
-                    _bitmap = New Bitmap(image)
-                End Using
+                _bitmap = New Bitmap(Image.FromStream(New MemoryStream(data)))
             End If
         End Sub
 
@@ -88,7 +86,10 @@ Namespace GflAx
             Dim info As New ProcessStartInfo("xclip", "-selection clipboard -t image/png " & direction)
             info.UseShellExecute = False
             info.RedirectStandardInput = (direction = "-i")
-            info.RedirectStandardOutput = (direction = "-o")
+            ' Both outputs are piped here, so the copy that xclip leaves serving the clipboard holds
+            ' no one else's.
+            info.RedirectStandardOutput = True
+            info.RedirectStandardError = True
             Return Process.Start(info)
         End Function
 
@@ -96,7 +97,7 @@ Namespace GflAx
         ''' Draws an image file at its own pixel size with its top-left corner at x, y.
         ''' </summary>
         Public Sub DrawImage(ByVal path As String, ByVal x As Integer, ByVal y As Integer)
-            Using image As Image = Image.FromFile(path), g As Graphics = Graphics.FromImage(_bitmap)
+            Using image As Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(path))), g As Graphics = Graphics.FromImage(_bitmap)
                 g.DrawImage(image, x, y, image.Width, image.Height)
             End Using
         End Sub
@@ -191,24 +192,30 @@ Namespace GflAx
                       End Function)
         End Sub
 
+        ''' <summary>
+        ''' Writes through a managed stream, so the program's backslash paths work under Mono.
+        ''' </summary>
         Public Sub SaveBitmap(ByVal path As String)
-            Select Case SaveFormat
-                Case 1
-                    Dim quality As New EncoderParameters(1)
-                    quality.Param(0) = New EncoderParameter(Encoder.Quality, CLng(SaveJPEGQuality))
-                    Dim jpeg As ImageCodecInfo = Array.Find(ImageCodecInfo.GetImageEncoders(), Function(codec) codec.FormatID = ImageFormat.Jpeg.Guid)
-                    _bitmap.Save(path, jpeg, quality)
-                Case 2
-                    _bitmap.Save(path, ImageFormat.Gif)
-                Case 4
-                    _bitmap.Save(path, ImageFormat.Bmp)
-                Case 5
-                    _bitmap.Save(path, ImageFormat.Tiff)
-                Case 6
-                    File.WriteAllBytes(path, WriteTarga())
-                Case Else
-                    _bitmap.Save(path, ImageFormat.Png)
-            End Select
+            Using file As New FileStream(path, FileMode.Create)
+                Select Case SaveFormat
+                    Case 1
+                        Dim quality As New EncoderParameters(1)
+                        quality.Param(0) = New EncoderParameter(Encoder.Quality, CLng(SaveJPEGQuality))
+                        Dim jpeg As ImageCodecInfo = Array.Find(ImageCodecInfo.GetImageEncoders(), Function(codec) codec.FormatID = ImageFormat.Jpeg.Guid)
+                        _bitmap.Save(file, jpeg, quality)
+                    Case 2
+                        _bitmap.Save(file, ImageFormat.Gif)
+                    Case 4
+                        _bitmap.Save(file, ImageFormat.Bmp)
+                    Case 5
+                        _bitmap.Save(file, ImageFormat.Tiff)
+                    Case 6
+                        Dim targa() As Byte = WriteTarga()
+                        file.Write(targa, 0, targa.Length)
+                    Case Else
+                        _bitmap.Save(file, ImageFormat.Png)
+                End Select
+            End Using
         End Sub
 
         Public Sub FreeBitmap()

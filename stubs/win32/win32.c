@@ -20,6 +20,8 @@ static Display *dpy;
 static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
 /* Keys that went down since the last GetAsyncKeyState for them (the result's low bit). */
 static volatile unsigned char pressed[256];
+static pthread_t watcher;
+static volatile int stopping;
 
 static Display *display(void) { if (!dpy) { XInitThreads(); dpy = XOpenDisplay(NULL); } return dpy; }
 
@@ -28,13 +30,20 @@ static void *watch(void *unused) {
     Display *d = XOpenDisplay(NULL);
     char was[32] = {0}, now[32];
     struct timespec pause = {0, 5000000};
-    for (; d; nanosleep(&pause, NULL)) {
+    for (; d && !stopping; nanosleep(&pause, NULL)) {
         XQueryKeymap(d, now);
         for (int i = 0; i < 256; i++)
             if ((now[i / 8] >> (i % 8)) & 1 && !((was[i / 8] >> (i % 8)) & 1)) pressed[i] = 1;
         memcpy(was, now, sizeof was);
     }
+    if (d) XCloseDisplay(d);
     return unused;
+}
+
+/* The watcher stops before the process's libraries go away. */
+__attribute__((destructor)) static void stop(void) {
+    stopping = 1;
+    if (watcher) pthread_join(watcher, NULL);
 }
 
 /* The X key codes of a virtual key: Menu and ControlKey stand for either side's key. */
@@ -54,7 +63,6 @@ static int keycodes(int vk, KeyCode code[2]) {
 
 /* &H8000 while the key is down; 1 when it went down since the last call for it. */
 int GetAsyncKeyState(int vk) {
-    static pthread_t watcher;
     char keys[32];
     KeyCode code[2];
     int result = 0;

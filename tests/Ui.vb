@@ -1,0 +1,132 @@
+Imports System.Threading
+Imports App.Settings
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once for the whole run, as its Sub Main does, on a thread of its own with
+''' its message loop; tests reach its forms through Run, and press keys and fill the clipboard
+''' through the X tools, as a user would.
+''' </summary>
+Friend Module Ui
+    Private _invoker As Control
+    ''' <summary>
+    ''' The item the language picker had selected at the first start.
+    ''' </summary>
+    Friend FirstRunChoice As Object
+
+    Friend ReadOnly Property Main() As MainForm
+        Get
+            Start()
+            Return MainForm.GetInstance()
+        End Get
+    End Property
+
+    Friend Sub Start()
+        If _invoker IsNot Nothing Then Return
+        ' A second language file beside the program, so the picker offers two.
+        File.WriteAllText(Path.Combine(Application.StartupPath, "Test.lng"), File.ReadAllText(Path.Combine(Application.StartupPath, "English.lng")).Replace("7=English", "7=Test language").Replace("1=Effects", "1=Test effects"))
+        Dim ready As New ManualResetEvent(False)
+        Dim loopThread As New Thread(Sub()
+                                         _invoker = New Control
+                                         _invoker.CreateControl()
+                                         Dim handle As IntPtr = _invoker.Handle
+                                         ready.Set()
+                                         AppHost.Main()
+                                     End Sub)
+        loopThread.IsBackground = True
+        loopThread.SetApartmentState(ApartmentState.STA)
+        loopThread.Start()
+        ready.WaitOne()
+        FirstRunChoice = Run(Function() If(AppHost.Forms.LanguageForm.Visible, AppHost.Forms.LanguageForm.ListBox1.SelectedItem, Nothing))
+        Run(Sub() AppHost.Forms.LanguageForm.Button1.PerformClick())
+    End Sub
+
+    Friend Function Run(Of T)(ByVal work As Func(Of T)) As T
+        Return CType(_invoker.Invoke(work), T)
+    End Function
+
+    Friend Sub Run(ByVal work As Action)
+        _invoker.Invoke(work)
+    End Sub
+
+    ''' <summary>
+    ''' Holds the X keys down together for a moment, then lets them go.
+    ''' </summary>
+    Friend Sub Press(ByVal ParamArray keys() As String)
+        Tool("xdotool", "keydown " & Join(keys))
+        Thread.Sleep(200)
+        Array.Reverse(keys)
+        Tool("xdotool", "keyup " & Join(keys))
+    End Sub
+
+    Friend Sub Tool(ByVal name As String, ByVal arguments As String)
+        ' Its output goes to a pipe of its own, which xclip's background copy then holds.
+        Process.Start(New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}).WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' Puts a PNG picture of the given size on the X clipboard: white, with the colour in the
+    ''' top-left 10x10 square.
+    ''' </summary>
+    Friend Sub ClipboardPicture(ByVal width As Integer, ByVal height As Integer, ByVal colour As Color)
+        Dim file As String = Picture(width, height, Color.White, colour)
+        Tool("xclip", "-selection clipboard -t image/png -i """ & file & """")
+    End Sub
+
+    ''' <summary>
+    ''' Writes a PNG of one colour, with a 10x10 square of another in its top-left corner.
+    ''' </summary>
+    Friend Function Picture(ByVal width As Integer, ByVal height As Integer, ByVal back As Color, ByVal corner As Color) As String
+        Dim file As String = Path.GetTempFileName() & ".png"
+        Using image As New Bitmap(width, height), g As Graphics = Graphics.FromImage(image)
+            g.Clear(back)
+            g.FillRectangle(New SolidBrush(corner), 0, 0, 10, 10)
+            image.Save(file)
+        End Using
+        Return file
+    End Function
+
+    Friend Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>
+    ''' Waits up to the given seconds for the condition.
+    ''' </summary>
+    Friend Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do Until condition()
+            If Now > limit Then Return False
+            Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Sets up "all monitors" shots into a fresh folder, presses the keys with a picture of the
+    ''' given size on the clipboard, and hands back the files that then appear.
+    ''' </summary>
+    Friend Function Shoot(ByVal template As String, ByVal count As Integer, ByVal ParamArray keys() As String) As String()
+        Dim folder As String = NewFolder()
+        Run(Sub()
+                Main.MuteCheck.Checked = True
+                Main.ReadOnlyCheck.Checked = True
+                Main.PathTextBox.Text = folder & "\"
+                Main.FilterTextBox.Text = template
+            End Sub)
+        ClipboardPicture(200, 100, Color.Blue)
+        Press(keys)
+        WaitFor(Function() Directory.GetFiles(folder).Length >= count)
+        Thread.Sleep(300)
+        Return Directory.GetFiles(folder)
+    End Function
+
+    Friend Function Pixel(ByVal file As String, ByVal x As Integer, ByVal y As Integer) As Color
+        Using image As New Bitmap(file)
+            Return image.GetPixel(x, y)
+        End Using
+    End Function
+End Module
