@@ -24,7 +24,7 @@ Friend Module Child
     End Function
 
     Friend Function Windows(ByVal name As String) As String
-        Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & name & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --maxdepth 1 --name """ & name & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim found As String = search.StandardOutput.ReadToEnd()
         search.WaitForExit()
         Return found.Trim()

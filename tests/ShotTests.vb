@@ -1,3 +1,5 @@
+Imports System.Threading
+
 Public Class ShotTests
     <Fact>
     Public Sub PrintScreenSavesTheClipboardPictureWithEffectsResizeCursorWatermarkFormatAndName()
@@ -24,6 +26,7 @@ Public Class ShotTests
                 main.ActiveCheck.Checked = False
                 main.EnableOption.Checked = False
                 main.OptionCheck.Checked = False
+                main.ModeCombo.SelectedIndex = 0
             End Sub)
         Assert.Single(files)
         Assert.Matches("shot \d+\.png$", files(0))
@@ -38,5 +41,166 @@ Public Class ShotTests
             Assert.Equal(Color.Red.ToArgb(), image.GetPixel(6, 42).ToArgb())
             Assert.Equal(Color.Black.ToArgb(), image.GetPixel(6, 36).ToArgb())
         End Using
+    End Sub
+End Class
+
+Public Class HotKeyTests
+    <Fact>
+    Public Sub F12AndLeftAltSPressPrintScreenWhenTheirOptionsAreOn()
+        Dim main As MainForm = Ui.Main
+        Run(Sub()
+                main.LockCheck.Checked = True
+                main.ShowCheck.Checked = True
+            End Sub)
+        Try
+            Assert.Single(Ui.Shoot("f12", 1, "F12"))
+            Assert.Single(Ui.Shoot("alt s", 1, "Alt_L", "s"))
+            Run(Sub() main.LockCheck.Checked = False)
+            Assert.Empty(Ui.Shoot("f12 off", 0, "F12"))
+        Finally
+            Run(Sub()
+                    main.LockCheck.Checked = False
+                    main.ShowCheck.Checked = False
+                End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AltPrintScreenNamesTheShotAfterTheActiveWindowAndItsProgram()
+        Dim main As MainForm = Ui.Main
+        Run(Sub() main.RestoreWindow())
+        Ui.Tool("xdotool", "search --onlyvisible --name ""from Sample Author"" windowfocus --sync")
+        Dim files() As String = Ui.Shoot("[c] ([e])", 1, "Alt_L", "Print")
+        Assert.Matches("AutoScreen \.NET 5\.1 from Sample Author \(xunit\.console\.exe\)\.jpg$", Assert.Single(files))
+    End Sub
+
+    <Fact>
+    Public Sub TimedShotsStopByThemselvesAfterTheStopCount()
+        Dim main As MainForm = Ui.Main
+        SetTimedShots(1, 2, True)
+        Try
+            Dim files() As String = Ui.Shoot("timed [N]", 2, "ctrl", "Print")
+            Thread.Sleep(2500)
+            Assert.Equal(2, Directory.GetFiles(Path.GetDirectoryName(files(0))).Length)
+            Assert.False(Run(Function() main.RefreshTimer.Enabled))
+        Finally
+            Run(Sub() main.Stop2())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TimedShotsWithoutAutoStopRunUntilCtrlPrintScreenAgain()
+        Dim main As MainForm = Ui.Main
+        SetTimedShots(2, 1, False)
+        Try
+            Assert.Equal(2, Ui.Shoot("endless [N]", 2, "ctrl", "Print").Length)
+            Assert.True(Run(Function() main.RefreshTimer.Enabled))
+            Thread.Sleep(1000)
+            Ui.Press("ctrl", "Print")
+            Assert.True(WaitFor(Function() Not Run(Function() main.RefreshTimer.Enabled), 5))
+        Finally
+            Run(Sub() main.Stop2())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the timed shots through the dialog, as the "set up timed shots" button opens it.
+    ''' </summary>
+    Private Sub SetTimedShots(ByVal seconds As Integer, ByVal count As Integer, ByVal autoStop As Boolean)
+        Run(Sub() Ui.Click(Ui.Main.CloseButton, 2))
+        Run(Sub()
+                Dim dialog As EditorForm = App.Settings.AppHost.Forms.SettingsForm
+                dialog.IntervalUpDown.Value = seconds
+                dialog.StopCountUpDown.Value = count
+                dialog.AutoStopCheck.Checked = autoStop
+                dialog.OkButton.PerformClick()
+            End Sub)
+    End Sub
+End Class
+
+Public Class NameAndFormatTests
+    <Fact>
+    Public Sub TemplateFillsPlaceholdersAndReplacesIllegalCharacters()
+        Dim files() As String = Ui.Shoot("a:b?c\d|e/f<g>h*i [N] [y]-[M]-[d]", 1, "Print")
+        Assert.Matches("^a\.b\.c\.d\.e\.f\.g\.h\.i \d+ " & Today.Year & "-" & Today.Month & "-" & Today.Day & "\.jpg$", Path.GetFileName(Assert.Single(files)))
+    End Sub
+
+    <Fact>
+    Public Sub LongNamesAreCutTo254CharactersBeforeTheSuffix()
+        Dim file As String = Assert.Single(Ui.Shoot(New String("x"c, 300), 1, "Print"))
+        Assert.Equal(254 + ".jpg".Length, file.Length)
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenFolderNumbersShotsFromItsFileCount()
+        Dim main As MainForm = Ui.Main
+        Dim folder As String = Ui.NewFolder()
+        For Each name As String In {"1.txt", "2.txt", "3.txt"}
+            File.WriteAllText(Path.Combine(folder, name), "")
+        Next
+        Run(Sub() main.PathTextBox.Text = folder)
+        Ui.Post(Sub() Ui.Click(main.RunButton, 0))
+        Assert.True(Ui.Answer("Browse"))
+        Assert.True(WaitFor(Function() Run(Function() main.PathTextBox.Text) = folder & "\"))
+        Assert.Equal(folder & "\", GetSetting("AutoScreen", "Main", "Patch", ""))
+        Run(Sub()
+                main.MuteCheck.Checked = True
+                main.ReadOnlyCheck.Checked = True
+                main.FilterTextBox.Text = "[N]"
+            End Sub)
+        Ui.ClipboardPicture(200, 100, Color.Blue)
+        Ui.Press("Print")
+        WaitFor(Function() Directory.GetFiles(folder).Length = 4)
+        Assert.Contains(Path.Combine(folder, "3.jpg"), Directory.GetFiles(folder))
+    End Sub
+
+    <Fact>
+    Public Sub EachFormatGetsItsSuffixAndItsFileKind()
+        Dim main As MainForm = Ui.Main
+        Dim kinds As New Dictionary(Of Integer, String) From {{1, ".png:89504E47"}, {2, ".tga:00000200"}, {3, ".tif:49492A00"}, {4, ".bmp:424D"}, {5, ".gif:47494638"}, {0, ".jpg:FFD8FF"}}
+        Try
+            For Each kind As KeyValuePair(Of Integer, String) In kinds
+                Run(Sub() main.ModeCombo.SelectedIndex = kind.Key)
+                Dim file As String = Assert.Single(Ui.Shoot("format", 1, "Print"))
+                Assert.EndsWith(kind.Value.Split(":"c)(0), file)
+                Assert.StartsWith(kind.Value.Split(":"c)(1), BitConverter.ToString(IO.File.ReadAllBytes(file)).Replace("-", ""))
+            Next
+            ' Only JPEG takes the quality.
+            Run(Sub() main.ScrollTrack.Value = 5)
+            Dim low As Long = New FileInfo(Ui.Shoot("low", 1, "Print")(0)).Length
+            Run(Sub() main.ScrollTrack.Value = 100)
+            Assert.True(New FileInfo(Ui.Shoot("high", 1, "Print")(0)).Length > low)
+            Assert.Equal("100", GetSetting("AutoScreen", "Main", "Jpeg", ""))
+        Finally
+            Run(Sub() main.ScrollTrack.Value = 90)
+        End Try
+    End Sub
+End Class
+
+Public Class WatermarkTests
+    <Fact>
+    Public Sub TheWatermarkStandsInTheCheckedCornerAtTheOffset()
+        Dim main As MainForm = Ui.Main
+        Dim corners As New Dictionary(Of RadioButton, Point) From {{main.ThirdRadio, New Point(10, 10)}, {main.SecondRadio, New Point(189, 10)}, {main.RightDownRadio, New Point(189, 89)}}
+        Run(Sub()
+                main.OpenFileDialog1.FileName = Ui.Picture(10, 10, Color.Red, Color.Red)
+                main.LoadWatermarkImage()
+                main.MarginUpDown.Value = 5
+                main.OptionCheck.Checked = True
+                main.ModeCombo.SelectedIndex = 1
+            End Sub)
+        Try
+            For Each corner As KeyValuePair(Of RadioButton, Point) In corners
+                Run(Sub() corner.Key.Checked = True)
+                Dim file As String = Assert.Single(Ui.Shoot("mark", 1, "Print"))
+                Assert.Equal(Color.Red.ToArgb(), Ui.Pixel(file, corner.Value.X, corner.Value.Y).ToArgb())
+                Assert.Equal(Color.White.ToArgb(), Ui.Pixel(file, corner.Value.X, 99 - corner.Value.Y).ToArgb())
+            Next
+        Finally
+            Run(Sub()
+                    main.OptionCheck.Checked = False
+                    main.ModeCombo.SelectedIndex = 0
+                End Sub)
+        End Try
     End Sub
 End Class

@@ -5,7 +5,8 @@ Imports App.Settings
 
 ''' <summary>
 ''' Starts the program once for the whole run, as its Sub Main does, on a thread of its own with
-''' its message loop; tests reach its forms through Run, and press keys and fill the clipboard
+''' its message loop; tests reach its forms through Run (My.Forms keeps its forms per thread, so
+''' they are reached there too), and press keys and fill the clipboard
 ''' through the X tools, as a user would.
 ''' </summary>
 Friend Module Ui
@@ -14,6 +15,7 @@ Friend Module Ui
     ''' The item the language picker had selected at the first start.
     ''' </summary>
     Friend FirstRunChoice As Object
+    Friend FirstRunShowedMain As Boolean
 
     Friend ReadOnly Property Main() As MainForm
         Get
@@ -40,14 +42,42 @@ Friend Module Ui
         ready.WaitOne()
         FirstRunChoice = Run(Function() If(AppHost.Forms.LanguageForm.Visible, AppHost.Forms.LanguageForm.ListBox1.SelectedItem, Nothing))
         Run(Sub() AppHost.Forms.LanguageForm.Button1.PerformClick())
+        FirstRunShowedMain = Run(Function() MainForm.GetInstance().Visible)
     End Sub
 
     Friend Function Run(Of T)(ByVal work As Func(Of T)) As T
         Return CType(_invoker.Invoke(work), T)
     End Function
 
+    ''' <summary>
+    ''' Clicks a button of the main form as a user would, with the window shown and the button's
+    ''' tab chosen. Runs on the program's thread.
+    ''' </summary>
+    Friend Sub Click(ByVal button As Button, ByVal tab As Integer)
+        Main.RestoreWindow()
+        Main.TabControl1.SelectedIndex = tab
+        button.PerformClick()
+    End Sub
+
     Friend Sub Run(ByVal work As Action)
         _invoker.Invoke(work)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the work on the program's thread and does not wait, for what opens a modal dialog.
+    ''' </summary>
+    Friend Sub Post(ByVal work As Action)
+        _invoker.BeginInvoke(work)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the stored settings into the main form again, as the next start does.
+    ''' </summary>
+    Friend Sub Reload()
+        Run(Sub()
+                GetType(MainForm).GetField("_settingsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Main, False)
+                Main.LoadSettings2()
+            End Sub)
     End Sub
 
     ''' <summary>
@@ -55,10 +85,21 @@ Friend Module Ui
     ''' </summary>
     Friend Sub Press(ByVal ParamArray keys() As String)
         Tool("xdotool", "keydown " & Join(keys))
-        Thread.Sleep(200)
+        ' Ctrl is held past the next poll, at most a second away, so that poll sees Ctrl+PrintScreen
+        ' together.
+        Thread.Sleep(If(keys.Contains("ctrl"), 1200, 200))
         Array.Reverse(keys)
         Tool("xdotool", "keyup " & Join(keys))
     End Sub
+
+    ''' <summary>
+    ''' Waits for the dialog of that title, presses Return in it, and tells whether it then closed.
+    ''' </summary>
+    Friend Function Answer(ByVal title As String) As Boolean
+        If Not WaitFor(Function() Child.Windows(title) <> "") Then Return False
+        Tool("xdotool", "windowfocus --sync " & Child.Windows(title) & " key Return")
+        Return WaitFor(Function() Child.Windows(title) = "")
+    End Function
 
     Friend Sub Tool(ByVal name As String, ByVal arguments As String)
         ' Its output goes to a pipe of its own, which xclip's background copy then holds.
@@ -85,6 +126,17 @@ Friend Module Ui
             image.Save(file)
         End Using
         Return file
+    End Function
+
+    ''' <summary>
+    ''' Writes a stand-in editor: a script that notes the file it was asked to open in
+    ''' "script.opened".
+    ''' </summary>
+    Friend Function Editor() As String
+        Dim script As String = Path.Combine(NewFolder(), "editor")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "printf %s ""$1"" > """ & script & ".opened""" & vbLf)
+        Tool("chmod", "+x """ & script & """")
+        Return script
     End Function
 
     Friend Function NewFolder() As String
@@ -119,7 +171,8 @@ Friend Module Ui
             End Sub)
         ClipboardPicture(200, 100, Color.Blue)
         Press(keys)
-        WaitFor(Function() Directory.GetFiles(folder).Length >= count)
+        ' A count of 0 expects no shot, and waits less for it.
+        WaitFor(Function() Directory.GetFiles(folder).Length >= Math.Max(count, 1), If(count = 0, 3, 10))
         Thread.Sleep(300)
         Return Directory.GetFiles(folder)
     End Function

@@ -193,10 +193,11 @@ Namespace GflAx
         End Sub
 
         ''' <summary>
-        ''' Writes through a managed stream, so the program's backslash paths work under Mono.
+        ''' Writes the file only once the picture is encoded, through a managed stream, so the
+        ''' program's backslash paths work under Mono.
         ''' </summary>
         Public Sub SaveBitmap(ByVal path As String)
-            Using file As New FileStream(path, FileMode.Create)
+            Using file As New MemoryStream
                 Select Case SaveFormat
                     Case 1
                         Dim quality As New EncoderParameters(1)
@@ -215,6 +216,7 @@ Namespace GflAx
                     Case Else
                         _bitmap.Save(file, ImageFormat.Png)
                 End Select
+                IO.File.WriteAllBytes(path, file.ToArray())
             End Using
         End Sub
 

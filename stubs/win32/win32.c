@@ -8,6 +8,7 @@
 #include <X11/Xutil.h>
 #include <X11/keysym.h>
 #include <X11/extensions/XTest.h>
+#include <X11/extensions/XRes.h>
 #include <pthread.h>
 #include <string.h>
 #include <unistd.h>
@@ -18,8 +19,10 @@ typedef struct { int left, top, right, bottom; } RECT;
 
 static Display *dpy;
 static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
-/* Keys that went down since the last GetAsyncKeyState for them (the result's low bit). */
-static volatile unsigned char pressed[256];
+/* How often each key went down, and how many of those each virtual key has answered for (the
+ * result's low bit: pressed since the last call for that virtual key). */
+static volatile unsigned int presses[256];
+static unsigned int answered[256][2];
 static pthread_t watcher;
 static volatile int stopping;
 
@@ -33,7 +36,7 @@ static void *watch(void *unused) {
     for (; d && !stopping; nanosleep(&pause, NULL)) {
         XQueryKeymap(d, now);
         for (int i = 0; i < 256; i++)
-            if ((now[i / 8] >> (i % 8)) & 1 && !((was[i / 8] >> (i % 8)) & 1)) pressed[i] = 1;
+            if ((now[i / 8] >> (i % 8)) & 1 && !((was[i / 8] >> (i % 8)) & 1)) presses[i]++;
         memcpy(was, now, sizeof was);
     }
     if (d) XCloseDisplay(d);
@@ -72,7 +75,7 @@ int GetAsyncKeyState(int vk) {
         XQueryKeymap(dpy, keys);
         for (int i = 0; i < 2 && code[i]; i++) {
             if ((keys[code[i] / 8] >> (code[i] % 8)) & 1) result |= 0x8000;
-            if (pressed[code[i]]) { pressed[code[i]] = 0; result |= 1; }
+            if (answered[vk & 255][i] != presses[code[i]]) { answered[vk & 255][i] = presses[code[i]]; result |= 1; }
         }
     }
     pthread_mutex_unlock(&lock);
@@ -83,9 +86,11 @@ int GetAsyncKeyState(int vk) {
 void keybd_event(unsigned char vk, unsigned char scan, int flags, int extra) {
     KeyCode code[2];
     if (!keycodes(vk, code)) return;
-    if (!(flags & 2)) pressed[code[0]] = 1;
+    struct timespec pause = {0, 20000000};
     XTestFakeKeyEvent(dpy, code[0], !(flags & 2), CurrentTime);
-    XFlush(dpy);
+    XSync(dpy, False);
+    /* A press lasts until the watcher has seen it, so it is counted once, as a typed key is. */
+    if (!(flags & 2)) nanosleep(&pause, NULL);
 }
 
 /* The nearest window at or above w that carries the property. */
@@ -155,16 +160,16 @@ int GetCursorPos(POINT *point) {
     return XQueryPointer(dpy, DefaultRootWindow(dpy), &root, &child, &point->x, &point->y, &wx, &wy, &mask);
 }
 
-/* The process id from _NET_WM_PID; the thread id returned is 1, or 0 for no such window. */
+/* The process id of the X client that made the window (the X-Resource extension); the thread
+ * id returned is 1, or 0 for no such window. */
 int GetWindowThreadProcessId(long w, int *pid) {
-    Atom type; int format; unsigned long n, after; unsigned char *data = NULL;
-    Window with;
-    if (!w || !display()) return 0;
-    with = owner((Window)w, XInternAtom(dpy, "_NET_WM_PID", False));
-    if (with && XGetWindowProperty(dpy, with, XInternAtom(dpy, "_NET_WM_PID", False), 0, 1, False, XA_CARDINAL, &type, &format, &n, &after, &data) == Success && data) {
-        *pid = (int)*(unsigned long *)data;
-        XFree(data);
-    }
+    XResClientIdSpec spec = {(XID)w, XRES_CLIENT_ID_PID_MASK};
+    XResClientIdValue *ids;
+    long count;
+    if (!w || !display() || XResQueryClientIds(dpy, 1, &spec, &count, &ids) != Success) return 0;
+    for (long i = 0; i < count; i++)
+        if (XResGetClientPid(&ids[i]) > 0) *pid = XResGetClientPid(&ids[i]);
+    XResClientIdsDestroy(count, ids);
     return 1;
 }
 
