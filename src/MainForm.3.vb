@@ -12,7 +12,7 @@ Imports System.Runtime.InteropServices.Marshal
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
     ''' <summary>
-    ''' Recreates the form when none exists or the last one was disposed. _initializingDefault is
+    ''' Recreates the form when none exists or the last one was disposed. _initializingDefaultInstance is
     ''' True only while the constructor runs.
     ''' </summary>
     Public Shared Function GetInstance() As MainForm

@@ -26,7 +26,16 @@ static unsigned int answered[256][2];
 static pthread_t watcher;
 static volatile int stopping;
 
-static Display *display(void) { if (!dpy) { XInitThreads(); dpy = XOpenDisplay(NULL); } return dpy; }
+static XErrorHandler previous;
+
+/* An error on this library's own connection (a window gone in the meantime) only fails that
+ * call, as a stale handle does on Windows; other connections keep the handler they had. */
+static int ignore(Display *d, XErrorEvent *e) { return d == dpy ? 0 : previous(d, e); }
+
+static Display *display(void) {
+    if (!dpy) { XInitThreads(); dpy = XOpenDisplay(NULL); previous = XSetErrorHandler(ignore); }
+    return dpy;
+}
 
 /* Watches the keyboard on its own connection, so a tap between two polls is still seen. */
 static void *watch(void *unused) {
@@ -166,11 +175,12 @@ int GetWindowThreadProcessId(long w, int *pid) {
     XResClientIdSpec spec = {(XID)w, XRES_CLIENT_ID_PID_MASK};
     XResClientIdValue *ids;
     long count;
+    int found = 0;
     if (!w || !display() || XResQueryClientIds(dpy, 1, &spec, &count, &ids) != Success) return 0;
     for (long i = 0; i < count; i++)
-        if (XResGetClientPid(&ids[i]) > 0) *pid = XResGetClientPid(&ids[i]);
+        if (XResGetClientPid(&ids[i]) > 0) *pid = XResGetClientPid(&ids[i]), found = 1;
     XResClientIdsDestroy(count, ids);
-    return 1;
+    return found;
 }
 
 /* No 8.3 names here: a path that exists is copied as it is, and 0 means it does not exist. */
