@@ -1,3 +1,4 @@
+Imports System.Threading
 Imports App.Settings
 
 Public Class EditorTests
@@ -126,6 +127,8 @@ Public Class TrayTests
             Run(Sub() main.MenuDisable.PerformClick())
         End Try
         Assert.Equal("Disable", Run(Function() main.MenuDisable.Text))
+        ' The press made while disabled still counts at the first poll, as on Windows: let it pass.
+        Thread.Sleep(1500)
         Assert.Single(Ui.Shoot("enabled", 1, "Print"))
     End Sub
 End Class

@@ -18,6 +18,7 @@ Public Class ShotTests
                 main.FirstRadio.Checked = True
                 main.MarginUpDown.Value = 2
                 main.ModeCombo.SelectedIndex = 1
+                main.AutoCheck.Checked = True
             End Sub)
         Ui.Tool("xdotool", "mousemove 100 50")
         Dim files() As String = Ui.Shoot("shot [N]", 1, "Print")
@@ -27,7 +28,15 @@ Public Class ShotTests
                 main.EnableOption.Checked = False
                 main.OptionCheck.Checked = False
                 main.ModeCombo.SelectedIndex = 0
+                main.AutoCheck.Checked = False
             End Sub)
+        ' The same picture is back on the clipboard.
+        Dim copy As New IO.MemoryStream
+        Dim xclip As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard -t image/png -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        xclip.StandardOutput.BaseStream.CopyTo(copy)
+        Using image As New Bitmap(copy)
+            Assert.Equal(Color.Red.ToArgb(), image.GetPixel(6, 42).ToArgb())
+        End Using
         Assert.Single(files)
         Assert.Matches("shot \d+\.png$", files(0))
         Using image As New Bitmap(files(0))
