@@ -121,15 +121,15 @@ Namespace GflAx
         ''' </summary>
         Public Sub Sharpen(ByVal percent As Integer)
             Dim a As Single = percent / 100.0F
-            Convolve(New Single() {0, -a, 0, -a, 1 + 4 * a, -a, 0, -a, 0}, 0)
+            Convolve(New Single() {0, -a, 0, -a, 1 + 4 * a, -a, 0, -a, 0}, 3, 3, 0)
         End Sub
 
         Public Sub FocusRestoration()
-            Convolve(New Single() {-1, -1, -1, -1, 9, -1, -1, -1, -1}, 0)
+            Convolve(New Single() {-1, -1, -1, -1, 9, -1, -1, -1, -1}, 3, 3, 0)
         End Sub
 
         Public Sub Emboss()
-            Convolve(New Single() {-1, -1, 0, -1, 0, 1, 0, 1, 1}, 128)
+            Convolve(New Single() {-1, -1, 0, -1, 0, 1, 0, 1, 1}, 3, 3, 128)
         End Sub
 
         ''' <summary>
@@ -144,8 +144,8 @@ Namespace GflAx
             For i As Integer = 0 To 2 * radius
                 weights(i) /= total
             Next
-            Filter(weights, radius, 0)
-            Filter(weights, 0, radius)
+            Convolve(weights, 2 * radius + 1, 1, 0)
+            Convolve(weights, 1, 2 * radius + 1, 0)
         End Sub
 
         Public Sub Negative()
@@ -267,44 +267,22 @@ Namespace GflAx
         End Sub
 
         ''' <summary>
-        ''' Applies a 3x3 kernel (row by row) plus bias; edge pixels reuse their nearest neighbour.
+        ''' Applies a kernel of the given width and height (row by row, centred on each pixel) plus
+        ''' bias; pixels past the edge repeat the nearest edge pixel.
         ''' </summary>
-        Private Sub Convolve(ByVal kernel() As Single, ByVal bias As Single)
+        Private Sub Convolve(ByVal kernel() As Single, ByVal across As Integer, ByVal down As Integer, ByVal bias As Single)
             Dim w As Integer = _bitmap.Width, h As Integer = _bitmap.Height
             Dim source() As Integer = ReadPixels()
             Dim pixels(source.Length - 1) As Integer
             For y As Integer = 0 To h - 1
                 For x As Integer = 0 To w - 1
                     Dim sum() As Single = {bias, bias, bias}
-                    For k As Integer = 0 To 8
-                        Dim c() As Single = Channels(source(Math.Max(0, Math.Min(h - 1, y + k \ 3 - 1)) * w + Math.Max(0, Math.Min(w - 1, x + k Mod 3 - 1))))
-                        For i As Integer = 0 To 2
-                            sum(i) += kernel(k) * c(i)
-                        Next
-                    Next
-                    pixels(y * w + x) = Pack((source(y * w + x) >> 24) And 255, sum)
-                Next
-            Next
-            WritePixels(pixels)
-        End Sub
-
-        ''' <summary>
-        ''' A one-dimensional kernel run across (dx = radius) or down (dy = radius).
-        ''' </summary>
-        Private Sub Filter(ByVal weights() As Single, ByVal dx As Integer, ByVal dy As Integer)
-            Dim w As Integer = _bitmap.Width, h As Integer = _bitmap.Height
-            Dim radius As Integer = Math.Max(dx, dy)
-            Dim source() As Integer = ReadPixels()
-            Dim pixels(source.Length - 1) As Integer
-            For y As Integer = 0 To h - 1
-                For x As Integer = 0 To w - 1
-                    Dim sum() As Single = {0, 0, 0}
-                    For k As Integer = -radius To radius
-                        Dim sx As Integer = Math.Max(0, Math.Min(w - 1, x + If(dx > 0, k, 0)))
-                        Dim sy As Integer = Math.Max(0, Math.Min(h - 1, y + If(dy > 0, k, 0)))
+                    For k As Integer = 0 To kernel.Length - 1
+                        Dim sx As Integer = Math.Max(0, Math.Min(w - 1, x + k Mod across - across \ 2))
+                        Dim sy As Integer = Math.Max(0, Math.Min(h - 1, y + k \ across - down \ 2))
                         Dim c() As Single = Channels(source(sy * w + sx))
                         For i As Integer = 0 To 2
-                            sum(i) += weights(k + radius) * c(i)
+                            sum(i) += kernel(k) * c(i)
                         Next
                     Next
                     pixels(y * w + x) = Pack((source(y * w + x) >> 24) And 255, sum)
