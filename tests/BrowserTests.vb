@@ -25,7 +25,7 @@ End Class
 
 Public Class BrowserTests
     <Fact>
-    Public Sub TheTrayMenuBrowserListsDetailsRefreshesOpensInTheEditorAndOpensAgainAfterExit()
+    Public Sub TheTrayMenuBrowserListsDetailsRefreshesRenamesOpensInTheEditorAndOpensAgainAfterExit()
         Dim main As MainForm = Ui.Main
         Dim folder As String = FolderWith("b.png", "a.png")
         Dim editor As String = Ui.Editor()
@@ -40,6 +40,11 @@ Public Class BrowserTests
         File.Copy(Path.Combine(folder, "a.png"), Path.Combine(folder, "c.png"))
         Run(Sub() browser.RefreshButton.PerformClick())
         Assert.Equal({"a.png", "b.png", "c.png"}, Names(browser))
+        Run(Sub() browser.FileListBox.SelectedIndex = 2)
+        Ui.Post(Sub() browser.MoveButton.PerformClick())
+        Assert.True(Ui.Answer("Save", "d.png"))
+        Assert.True(File.Exists(Path.Combine(folder, "d.png")) AndAlso Not File.Exists(Path.Combine(folder, "c.png")))
+        Assert.Equal({"a.png", "b.png"}, Names(browser))
         Run(Sub()
                 browser.FileListBox.SelectedIndex = 1
                 browser.OpenInEditorButton.PerformClick()

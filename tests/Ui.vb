@@ -93,11 +93,15 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Waits for the dialog of that title, presses Return in it, and tells whether it then closed.
+    ''' Waits for the dialog of that title, types the text into it and presses Return, and tells
+    ''' whether it then closed.
     ''' </summary>
-    Friend Function Answer(ByVal title As String) As Boolean
+    Friend Function Answer(ByVal title As String, Optional ByVal text As String = "") As Boolean
         If Not WaitFor(Function() Child.Windows(title) <> "") Then Return False
-        Tool("xdotool", "windowfocus --sync " & Child.Windows(title) & " key Return")
+        ' A file dialog shows its window before it has filled in its own fields.
+        Thread.Sleep(1000)
+        Tool("xdotool", "windowfocus --sync " & Child.Windows(title) & " type " & text)
+        Tool("xdotool", "key Return")
         Return WaitFor(Function() Child.Windows(title) = "")
     End Function
 
