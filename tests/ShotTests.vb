@@ -30,6 +30,7 @@ Public Class ShotTests
                 main.ModeCombo.SelectedIndex = 0
                 main.AutoCheck.Checked = False
             End Sub)
+        Assert.Single(files)
         ' The same picture is back on the clipboard.
         Dim copy As New IO.MemoryStream
         Dim xclip As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard -t image/png -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -37,7 +38,6 @@ Public Class ShotTests
         Using image As New Bitmap(copy)
             Assert.Equal(Color.Red.ToArgb(), image.GetPixel(6, 42).ToArgb())
         End Using
-        Assert.Single(files)
         Assert.Matches("shot \d+\.png$", files(0))
         Using image As New Bitmap(files(0))
             Assert.Equal(New Size(100, 50), image.Size)

@@ -177,7 +177,8 @@ Friend Module Ui
         Press(keys)
         ' A count of 0 expects no shot, and waits less for it.
         WaitFor(Function() Directory.GetFiles(folder).Length >= Math.Max(count, 1), If(count = 0, 3, 10))
-        Thread.Sleep(300)
+        ' Past the next poll, at most a second after a shot, so a press reported twice shows a file more.
+        Thread.Sleep(1500)
         Return Directory.GetFiles(folder)
     End Function
 

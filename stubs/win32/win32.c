@@ -20,9 +20,11 @@ typedef struct { int left, top, right, bottom; } RECT;
 static Display *dpy;
 static pthread_mutex_t lock = PTHREAD_MUTEX_INITIALIZER;
 /* How often each key went down, and how many of those each virtual key has answered for (the
- * result's low bit: pressed since the last call for that virtual key). */
-static volatile unsigned int presses[256];
+ * result's low bit: pressed since the last call for that virtual key). Both the watcher and the
+ * calls count, from the last keymap either of them saw, so one press is counted once. */
+static unsigned int presses[256];
 static unsigned int answered[256][2];
+static char was[32];
 static pthread_t watcher;
 static volatile int stopping;
 
@@ -37,16 +39,23 @@ static Display *display(void) {
     return dpy;
 }
 
+/* Reads the keymap and counts the keys that went down since the last reading; under the lock. */
+static void look(Display *d, char now[32]) {
+    XQueryKeymap(d, now);
+    for (int i = 0; i < 256; i++)
+        if ((now[i / 8] >> (i % 8)) & 1 && !((was[i / 8] >> (i % 8)) & 1)) presses[i]++;
+    memcpy(was, now, sizeof was);
+}
+
 /* Watches the keyboard on its own connection, so a tap between two polls is still seen. */
 static void *watch(void *unused) {
     Display *d = XOpenDisplay(NULL);
-    char was[32] = {0}, now[32];
+    char now[32];
     struct timespec pause = {0, 5000000};
     for (; d && !stopping; nanosleep(&pause, NULL)) {
-        XQueryKeymap(d, now);
-        for (int i = 0; i < 256; i++)
-            if ((now[i / 8] >> (i % 8)) & 1 && !((was[i / 8] >> (i % 8)) & 1)) presses[i]++;
-        memcpy(was, now, sizeof was);
+        pthread_mutex_lock(&lock);
+        look(d, now);
+        pthread_mutex_unlock(&lock);
     }
     if (d) XCloseDisplay(d);
     return unused;
@@ -81,7 +90,7 @@ int GetAsyncKeyState(int vk) {
     pthread_mutex_lock(&lock);
     if (!watcher && display()) pthread_create(&watcher, NULL, watch, NULL);
     if (keycodes(vk, code)) {
-        XQueryKeymap(dpy, keys);
+        look(dpy, keys);
         for (int i = 0; i < 2 && code[i]; i++) {
             if ((keys[code[i] / 8] >> (code[i] % 8)) & 1) result |= 0x8000;
             if (answered[vk & 255][i] != presses[code[i]]) { answered[vk & 255][i] = presses[code[i]]; result |= 1; }
