@@ -169,7 +169,7 @@ L0:
             _imageControl.Resize(CInt(_imageControl.width * GetVolumeTrack().Value / 100), CInt(_imageControl.height * GetVolumeTrack().Value / 100))
         End If
         If GetEnableCheck().Checked = True Then
-            On Error GoTo L0
+            On Error Resume Next
             If Len(GetSizeTextBox().Text) + Len(GetNameTextBox().Text) >= 2 Then
                 ' Width comes from the size box and height from the name box. When both resizes
                 ' are enabled, this one sets the final size.
@@ -315,6 +315,7 @@ L0:
             End If
         End If
 10:
+        osa.Close()
         osa = Nothing
         _isLoaded = True
         GetRunButton().Top = GetPathTextBox().Top

@@ -22,9 +22,12 @@ Partial Friend Class MainForm
         If _hideOnStart Then SaveSetting("AutoScreen", "Main", "Hide", GetCheckBox2().Checked)
     End Sub
     Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        ' The position is saved before hiding. RestoreWindow later reads these values back.
-        SaveSetting("AutoScreen", "Main", "Top", Top)
-        SaveSetting("AutoScreen", "Main", "Left", Left)
+        ' The position is saved before hiding. RestoreWindow later reads these values back. Only a
+        ' normal window is saved, since a minimized one reports off-screen coordinates.
+        If WindowState = FormWindowState.Normal Then
+            SaveSetting("AutoScreen", "Main", "Top", Top)
+            SaveSetting("AutoScreen", "Main", "Left", Left)
+        End If
         Visible = False
         System.GC.Collect()
     End Sub
@@ -37,11 +40,13 @@ Partial Friend Class MainForm
                 ' CreateSubKey opens the key if it exists, so the writable handle is used for the
                 ' new value. The value named AutoScreen holds the executable path and starts the
                 ' program at logon.
+                If Startup IsNot Nothing Then Startup.Close()
                 Startup = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
                 Startup.SetValue("AutoScreen", Application.ExecutablePath)
             Else
-                Startup.DeleteValue("AutoScreen")
+                Startup.DeleteValue("AutoScreen", False)
             End If
+            Startup.Close()
             Startup = Nothing
         End If
     End Sub
@@ -452,12 +457,12 @@ Partial Friend Class MainForm
             WindowState = FormWindowState.Minimized
             ShowInTaskbar = True
             ' The repeated Minimized assignments around Show and Focus end in Normal. Position is
-            ' clamped and then read from the registry last, so the saved spot wins.
+            ' read from the registry and then clamped, so a negative saved spot is reset.
             WindowState = FormWindowState.Normal
             Focus()
-            ClampWindowPosition()
             Top = GetSetting("AutoScreen", "Main", "Top", Top)
             Left = GetSetting("AutoScreen", "Main", "Left", Left)
+            ClampWindowPosition()
         End If
         ' The timer is switched off so this routine runs only once.
         GetStartupTimer().Enabled = False

@@ -438,7 +438,7 @@ Partial Friend Class MainForm
     ''' every String argument below are converted from UTF-16 on each call, and characters outside
     ''' the system code page may be replaced.
     ''' </summary>
-    Private Declare Function mciExecute Lib "winmm.dll" (ByVal lpstrCommand As String) As Long
+    Private Declare Function mciExecute Lib "winmm.dll" (ByVal lpstrCommand As String) As Integer
     Private Declare Function CreateDC Lib "gdi32" Alias "CreateDCA" (ByVal lpDriverName As String, ByVal lpDeviceName As String, ByVal lpOutput As String, ByVal lpInitData As String) As Integer
     Private Declare Function CreateCompatibleDC Lib "GDI32" (ByVal hDC As Integer) As Integer
     ''' <summary>

@@ -44,7 +44,7 @@ Public Class ScreenshotBrowserForm
         dirf = srch.GetFiles("*.jpg")
         dirb = srch.GetFiles("*.bmp")
         dirp = srch.GetFiles("*.png")
-        dirg = srch.GetFiles("*gif")
+        dirg = srch.GetFiles("*.gif")
         dirt = srch.GetFiles("*.tif*")
         dirta = srch.GetFiles("*.tga")
 
@@ -100,6 +100,10 @@ Public Class ScreenshotBrowserForm
 
         PreviewPictureBox.ImageLocation = AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text
 
+        ' A file that fails to load shows no size or dimensions rather than the previous file's.
+        Sz = 0
+        H = ""
+        W = ""
         HW = New GflAx.GflAxClass
         HW.LoadBitmap(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text)
         Pic = FileListBox.Text
@@ -139,6 +143,8 @@ Public Class ScreenshotBrowserForm
             ' Any result other than Cancel moves the file.
             If Not RenameFileDialog.ShowDialog() = DialogResult.Cancel Then
                 FileIO.FileSystem.MoveFile(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text, RenameFileDialog.FileName)
+                ' A file that was not moved stays in the list.
+                If Err.Number <> 0 Then Exit Sub
                 Dim idndx%
                 ' After removal the previous item is selected. For example, removing index 3
                 ' selects 2. Removing index 0 gives -1, which the check below turns into 0.
@@ -179,6 +185,8 @@ Public Class ScreenshotBrowserForm
     Private Sub DeleteFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
         On Error Resume Next
         FileIO.FileSystem.DeleteFile(AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text)
+        ' A file that was not deleted stays in the list.
+        If Err.Number <> 0 Then Exit Sub
         Dim idndx%
         ' Reselection follows the same rules as in RenameFiles.
         If FileListBox.Items.Count > 1 Then

@@ -60,6 +60,11 @@ Public Class SettingsTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(run).GetValue("AutoScreen"))
         Ui.Run(Sub() main.HideCheck.Checked = True)
         Assert.Equal(Application.ExecutablePath, Registry.CurrentUser.OpenSubKey(run).GetValue("AutoScreen"))
+        ' Unticked once the entry is already gone.
+        Registry.CurrentUser.OpenSubKey(run, True).DeleteValue("AutoScreen")
+        Ui.Run(Sub() main.HideCheck.Checked = False)
+        Ui.Run(Sub() main.HideCheck.Checked = True)
+        Assert.Equal(Application.ExecutablePath, Registry.CurrentUser.OpenSubKey(run).GetValue("AutoScreen"))
         Ui.Run(Sub() main.CheckBox2.Checked = False)
         Assert.Equal("False", GetSetting("AutoScreen", "Main", "Hide", ""))
         Ui.Run(Sub() main.CheckBox2.Checked = True)

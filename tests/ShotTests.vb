@@ -51,6 +51,31 @@ Public Class ShotTests
             Assert.Equal(Color.Black.ToArgb(), image.GetPixel(6, 36).ToArgb())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AFixedSizeThatIsNoNumberSkipsTheResizeAndTheEffectsRunOnce()
+        Dim main As MainForm = Ui.Main
+        Run(Sub()
+                main.CheckBox6.Checked = True
+                main.EnableCheck.Checked = True
+                main.SizeTextBox.Text = "abc"
+                main.ModeCombo.SelectedIndex = 1
+            End Sub)
+        Try
+            Dim file As String = Assert.Single(Ui.Shoot("no number", 1, "Print"))
+            Using image As New Bitmap(file)
+                Assert.Equal(New Size(200, 100), image.Size)
+                Assert.Equal(Color.FromArgb(255, 255, 0).ToArgb(), image.GetPixel(2, 2).ToArgb())
+            End Using
+        Finally
+            Run(Sub()
+                    main.CheckBox6.Checked = False
+                    main.EnableCheck.Checked = False
+                    main.SizeTextBox.Text = "1024"
+                    main.ModeCombo.SelectedIndex = 0
+                End Sub)
+        End Try
+    End Sub
 End Class
 
 Public Class HotKeyTests

@@ -209,4 +209,4 @@ int SelectObject(int dc, int object) { return 0; }
 int BitBlt(int dc, int x, int y, int w, int h, int source, int sx, int sy, int op) { return 0; }
 int DeleteDC(int dc) { return 0; }
 int DeleteObject(int object) { return 0; }
-long long mciExecute(const char *command) { return 0; }
+int mciExecute(const char *command) { return 0; }
