@@ -74,7 +74,7 @@ Partial Friend Class MainForm
     Protected Sub CaptureScreen()
         On Error Resume Next
         ' In this mode nothing is grabbed through GDI. TakeScreenshot reads the clipboard instead.
-        If GetMuteCheck().Checked = True Then
+        If MuteCheck.Checked = True Then
             Exit Sub
         End If
         _screenDC = CreateDC("DISPLAY", "", "", "")
@@ -113,8 +113,8 @@ Partial Friend Class MainForm
         ' While _ready is False, PollHotkeys starts no new shot. It is set back only at the end of
         ' this method.
         _ready = False
-        GetTray().Icon = GetImage2().Icon
-        If GetMuteCheck().Checked = True Then
+        Tray.Icon = Image2.Icon
+        If MuteCheck.Checked = True Then
             _imageControl.ImportFromClipboard()
         Else
             _imageControl.SetPicture(Compatibility.VB6.Support.ImageToIPicture(CType(_screenImage, Image)))
@@ -123,66 +123,66 @@ Partial Friend Class MainForm
 L0:
 
 100:
-        If GetEnableOption().Checked = True Then
+        If EnableOption.Checked = True Then
             ' The cursor image is drawn at the position recorded by CaptureActiveWindowInfo, which
             ' is read after the screen grab.
-            _imageControl.DrawImage(GetSaveDialog().FileName, _cursorPosition.X, _cursorPosition.Y)
+            _imageControl.DrawImage(SaveDialog.FileName, _cursorPosition.X, _cursorPosition.Y)
         End If
         ' The crop uses the window rectangle in screen coordinates. An image taken from the
         ' clipboard is never cropped.
-        If _activeWindowOnly = True And GetRefreshTimer().Enabled = False Then
-            If GetMuteCheck().Checked = True Then
+        If _activeWindowOnly = True And RefreshTimer.Enabled = False Then
+            If MuteCheck.Checked = True Then
             Else
                 _imageControl.Crop(_windowLeft, _windowTop, _windowWidth, _windowHeight)
             End If
         End If
-        If GetCheckBox4().Checked = True Then
-            _imageControl.Sharpen(GetTrackBar3().Value)
+        If CheckBox4.Checked = True Then
+            _imageControl.Sharpen(TrackBar3.Value)
         End If
-        If GetCheckBox5().Checked = True Then
-            _imageControl.GaussianBlur(GetTrackBar4().Value)
+        If CheckBox5.Checked = True Then
+            _imageControl.GaussianBlur(TrackBar4.Value)
         End If
-        If GetCheckBox6().Checked = True Then
+        If CheckBox6.Checked = True Then
             _imageControl.Negative()
         End If
-        If GetCheckBox7().Checked = True Then
+        If CheckBox7.Checked = True Then
             _imageControl.Emboss()
         End If
-        If GetCheckBox11().Checked = True Then
-            _imageControl.saturation(GetTrackBar7().Value)
+        If CheckBox11.Checked = True Then
+            _imageControl.saturation(TrackBar7.Value)
         End If
-        If GetCheckBox12().Checked = True Then
+        If CheckBox12.Checked = True Then
             _imageControl.FocusRestoration()
         End If
-        If GetCheckBox13().Checked = True Then
+        If CheckBox13.Checked = True Then
             ' RGB packs R + G*256 + B*65536, so pure green (0,255,0) gives 65280.
-            _imageControl.Sepia(GetTrackBar8().Value, Convert.ToUInt32(RGB(GetColorD().Color.R, GetColorD().Color.G, GetColorD().Color.B)))
+            _imageControl.Sepia(TrackBar8.Value, Convert.ToUInt32(RGB(ColorD.Color.R, ColorD.Color.G, ColorD.Color.B)))
         End If
-        If GetCheckBox9().Checked = True Then
-            _imageControl.brightness(GetTrackBar5().Value)
+        If CheckBox9.Checked = True Then
+            _imageControl.brightness(TrackBar5.Value)
         End If
-        If GetCheckBox10().Checked = True Then
-            _imageControl.contrast(GetTrackBar6().Value)
+        If CheckBox10.Checked = True Then
+            _imageControl.contrast(TrackBar6.Value)
         End If
-        If GetActiveCheck().Checked = True Then
+        If ActiveCheck.Checked = True Then
             ' The sizes are scaled by a percentage. For example, 1920x1080 at 50% gives 960x540.
-            _imageControl.Resize(CInt(_imageControl.width * GetVolumeTrack().Value / 100), CInt(_imageControl.height * GetVolumeTrack().Value / 100))
+            _imageControl.Resize(CInt(_imageControl.width * VolumeTrack.Value / 100), CInt(_imageControl.height * VolumeTrack.Value / 100))
         End If
-        If GetEnableCheck().Checked = True Then
+        If EnableCheck.Checked = True Then
             On Error Resume Next
-            If Len(GetSizeTextBox().Text) + Len(GetNameTextBox().Text) >= 2 Then
+            If Len(SizeTextBox.Text) + Len(NameTextBox.Text) >= 2 Then
                 ' Width comes from the size box and height from the name box. When both resizes
                 ' are enabled, this one sets the final size.
-                _imageControl.Resize(CInt(GetSizeTextBox().Text), CInt(GetNameTextBox().Text))
+                _imageControl.Resize(CInt(SizeTextBox.Text), CInt(NameTextBox.Text))
             End If
         End If
 
         ' Combo index to format: 0 jpg, 1 png, 2 tga, 3 tif, 4 bmp, 5 gif. Any other index keeps
         ' the previous format and suffix. Only JPEG takes the quality slider.
-        Select Case GetModeCombo().SelectedIndex
+        Select Case ModeCombo.SelectedIndex
             Case 0
                 _imageControl.SaveFormat = 1
-                _imageControl.SaveJPEGQuality = GetScrollTrack().Value
+                _imageControl.SaveJPEGQuality = ScrollTrack.Value
                 _fileSuffix = ".jpg"
             Case 4
                 _imageControl.SaveFormat = 4
@@ -203,18 +203,18 @@ L0:
         BuildFileName()
         ' Nothing is drawn unless the watermark file exists. Radios are tested in a fixed order
         ' and the first checked one wins. With none checked, no watermark is drawn.
-        If GetOptionCheck().Checked = True Then
-            If System.IO.File.Exists(GetWatermarkDialog().FileName) = True Then
-                If GetThirdRadio().Checked = True Then
+        If OptionCheck.Checked = True Then
+            If System.IO.File.Exists(OpenFileDialog1.FileName) = True Then
+                If ThirdRadio.Checked = True Then
                     DrawWatermarkTopLeft()
                 Else
-                    If GetFirstRadio().Checked = True Then
+                    If FirstRadio.Checked = True Then
                         DrawWatermarkBottomLeft()
                     Else
-                        If GetSecondRadio().Checked = True Then
+                        If SecondRadio.Checked = True Then
                             DrawWatermarkTopRight()
                         Else
-                            If GetFourthRadio().Checked = True Then
+                            If RightDownRadio.Checked = True Then
                                 DrawWatermarkBottomRight()
                             End If
                         End If
@@ -223,20 +223,20 @@ L0:
             End If
         End If
 390:
-        If GetReadOnlyCheck().Checked = True Then
+        If ReadOnlyCheck.Checked = True Then
             _imageControl.SaveBitmap(_lastFilePath.ToString)
         End If
         ' Saving and clipboard export are independent, and both can happen. FreeBitmap runs after
         ' both.
-        If GetAutoCheck().Checked = True Then
+        If AutoCheck.Checked = True Then
             _imageControl.ExportToClipboard()
         End If
         _imageControl.FreeBitmap()
-        GetTray().Icon = GetImage1().Icon
-        GetFileMenuItem().Enabled = True
+        Tray.Icon = Image1.Icon
+        FileMenuItem.Enabled = True
         ' The editor is launched only when a file was saved, since it opens _lastFilePath. That
         ' path is quoted so spaces survive.
-        If GetReadOnlyCheck().Checked = True Then
+        If ReadOnlyCheck.Checked = True Then
             If My.Forms.EditorForm.AutoEditCheck.Checked = True Then
                 On Error Resume Next
                 Shell(My.Forms.EditorForm.EditorPathTextBox.Text & " """ & _lastFilePath & """", AppWinStyle.NormalFocus)
@@ -265,40 +265,40 @@ L0:
         _initialized = False
         _isLoaded = False
         _lastFilePath = ""
-        GetScrollTrack().Value = CInt(GetSetting("AutoScreen", "Main", "Jpeg", "90"))
+        ScrollTrack.Value = CInt(GetSetting("AutoScreen", "Main", "Jpeg", "90"))
         ' A stored quality of 0 is raised to 1.
-        If GetScrollTrack().Value = 0 Then
-            GetScrollTrack().Value = 1
+        If ScrollTrack.Value = 0 Then
+            ScrollTrack.Value = 1
         End If
-        GetStatusLabel().Text = "Качество Jpeg-изображения: " & CStr(GetScrollTrack().Value) & "%"
-        GetEnableCheck().Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(GetEnableCheck().Checked)))
-        GetFilterTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text))
-        GetSizeTextBox().Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
-        GetNameTextBox().Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
-        _resizeWidth = GetSizeTextBox().Text
-        _resizeHeight = GetNameTextBox().Text
-        GetSizeTextBox().ReadOnly = False
-        GetNameTextBox().ReadOnly = False
-        GetCheckBox4().Checked = CBool(GetSetting("AutoScreen", "Filters", "Sharpen", CStr(GetCheckBox4().Checked)))
-        GetTrackBar3().Value = CInt(GetSetting("AutoScreen", "Filters", "SharpenV", CStr(GetTrackBar3().Value)))
-        GetCheckBox5().Checked = CBool(GetSetting("AutoScreen", "Filters", "Smooth", CStr(GetCheckBox5().Checked)))
-        GetTrackBar4().Value = CInt(GetSetting("AutoScreen", "Filters", "SmoothV", CStr(GetTrackBar4().Value)))
-        GetCheckBox6().Checked = CBool(GetSetting("AutoScreen", "Filters", "Negative", CStr(GetCheckBox6().Checked)))
-        GetCheckBox7().Checked = CBool(GetSetting("AutoScreen", "Filters", "Emboss", CStr(GetCheckBox7().Checked)))
-        GetCheckBox9().Checked = CBool(GetSetting("AutoScreen", "Filters", "Brightness", CStr(GetCheckBox9().Checked)))
-        GetTrackBar5().Value = CInt(GetSetting("AutoScreen", "Filters", "BrightnessVal", CStr(GetTrackBar5().Value)))
-        GetCheckBox10().Checked = CBool(GetSetting("AutoScreen", "Filters", "Contrast", CStr(GetCheckBox10().Checked)))
-        GetTrackBar6().Value = CInt(GetSetting("AutoScreen", "Filters", "ContrastVal", CStr(GetTrackBar6().Value)))
-        GetCheckBox11().Checked = CBool(GetSetting("AutoScreen", "Filters", "Saturation", CStr(GetCheckBox11().Checked)))
-        GetTrackBar7().Value = CInt(GetSetting("AutoScreen", "Filters", "SaturationVal", CStr(GetTrackBar7().Value)))
-        GetCheckBox12().Checked = CBool(GetSetting("AutoScreen", "Filters", "FocusRestoration", CStr(GetCheckBox12().Checked)))
-        GetCheckBox13().Checked = CBool(GetSetting("AutoScreen", "Filters", "Hue", CStr(GetCheckBox13().Checked)))
-        GetTrackBar8().Value = CInt(GetSetting("AutoScreen", "Filters", "HueVal", CStr(GetTrackBar8().Value)))
-        GetColorD().Color = Color.FromArgb(255, CInt(GetSetting("AutoScreen", "Filters", "HueR", "0")), CInt(GetSetting("AutoScreen", "Filters", "HueG", "255")), CInt(GetSetting("AutoScreen", "Filters", "HueB", "0")))
-        GetPictureBox2().BackColor = GetColorD().Color
-        GetLockCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "F12", CStr(GetLockCheck().Checked)))
-        GetEnableOption().Checked = CBool(GetSetting("AutoScreen", "Main", "CursorC", CStr(GetEnableOption().Checked)))
-        GetModeCombo().SelectedIndex = CInt(GetSetting("AutoScreen", "Main", "Format", "0"))
+        StatusLabel.Text = "Качество Jpeg-изображения: " & CStr(ScrollTrack.Value) & "%"
+        EnableCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(EnableCheck.Checked)))
+        FilterTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text))
+        SizeTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
+        NameTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
+        _resizeWidth = SizeTextBox.Text
+        _resizeHeight = NameTextBox.Text
+        SizeTextBox.ReadOnly = False
+        NameTextBox.ReadOnly = False
+        CheckBox4.Checked = CBool(GetSetting("AutoScreen", "Filters", "Sharpen", CStr(CheckBox4.Checked)))
+        TrackBar3.Value = CInt(GetSetting("AutoScreen", "Filters", "SharpenV", CStr(TrackBar3.Value)))
+        CheckBox5.Checked = CBool(GetSetting("AutoScreen", "Filters", "Smooth", CStr(CheckBox5.Checked)))
+        TrackBar4.Value = CInt(GetSetting("AutoScreen", "Filters", "SmoothV", CStr(TrackBar4.Value)))
+        CheckBox6.Checked = CBool(GetSetting("AutoScreen", "Filters", "Negative", CStr(CheckBox6.Checked)))
+        CheckBox7.Checked = CBool(GetSetting("AutoScreen", "Filters", "Emboss", CStr(CheckBox7.Checked)))
+        CheckBox9.Checked = CBool(GetSetting("AutoScreen", "Filters", "Brightness", CStr(CheckBox9.Checked)))
+        TrackBar5.Value = CInt(GetSetting("AutoScreen", "Filters", "BrightnessVal", CStr(TrackBar5.Value)))
+        CheckBox10.Checked = CBool(GetSetting("AutoScreen", "Filters", "Contrast", CStr(CheckBox10.Checked)))
+        TrackBar6.Value = CInt(GetSetting("AutoScreen", "Filters", "ContrastVal", CStr(TrackBar6.Value)))
+        CheckBox11.Checked = CBool(GetSetting("AutoScreen", "Filters", "Saturation", CStr(CheckBox11.Checked)))
+        TrackBar7.Value = CInt(GetSetting("AutoScreen", "Filters", "SaturationVal", CStr(TrackBar7.Value)))
+        CheckBox12.Checked = CBool(GetSetting("AutoScreen", "Filters", "FocusRestoration", CStr(CheckBox12.Checked)))
+        CheckBox13.Checked = CBool(GetSetting("AutoScreen", "Filters", "Hue", CStr(CheckBox13.Checked)))
+        TrackBar8.Value = CInt(GetSetting("AutoScreen", "Filters", "HueVal", CStr(TrackBar8.Value)))
+        ColorD.Color = Color.FromArgb(255, CInt(GetSetting("AutoScreen", "Filters", "HueR", "0")), CInt(GetSetting("AutoScreen", "Filters", "HueG", "255")), CInt(GetSetting("AutoScreen", "Filters", "HueB", "0")))
+        PictureBox2.BackColor = ColorD.Color
+        LockCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "F12", CStr(LockCheck.Checked)))
+        EnableOption.Checked = CBool(GetSetting("AutoScreen", "Main", "CursorC", CStr(EnableOption.Checked)))
+        ModeCombo.SelectedIndex = CInt(GetSetting("AutoScreen", "Main", "Format", "0"))
         ' FRun1 defaults to "1", so only the first run writes the Run entry and then flips the
         ' flag. Later runs only reflect whether that entry still exists.
         If GetSetting("AutoScreen", "Main", "FRun1", "1") = "1" Then
@@ -309,23 +309,23 @@ L0:
             osa = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' A missing value gives an empty string here and counts as off.
             If Len(CStr(osa.GetValue("AutoScreen"))) > 2 Then
-                GetHideCheck().Checked = True
+                HideCheck.Checked = True
             Else
-                GetHideCheck().Checked = False
+                HideCheck.Checked = False
             End If
         End If
 10:
         osa.Close()
         osa = Nothing
         _isLoaded = True
-        GetRunButton().Top = GetPathTextBox().Top
-        GetRunButton().Height = GetPathTextBox().Height
-        GetFilterTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text))
-        GetPathTextBox().Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
-        If GetChar(GetPathTextBox().Text, Len(GetPathTextBox().Text)) <> "\" Then
-            GetInstance().GetPathTextBox().Text = GetPathTextBox().Text & "\"
-            GetPathTextBox().Text = GetPathTextBox().Text & "\"
-            SaveSetting("AutoScreen", "Main", "Patch", GetPathTextBox().Text)
+        RunButton.Top = PathTextBox.Top
+        RunButton.Height = PathTextBox.Height
+        FilterTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text))
+        PathTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
+        If GetChar(PathTextBox.Text, Len(PathTextBox.Text)) <> "\" Then
+            GetInstance().PathTextBox.Text = PathTextBox.Text & "\"
+            PathTextBox.Text = PathTextBox.Text & "\"
+            SaveSetting("AutoScreen", "Main", "Patch", PathTextBox.Text)
         End If
 
         soat = 0
@@ -357,47 +357,47 @@ L0:
             _languageName = My.Forms.LanguageForm.Label2.Text
             ApplyLanguage()
         End If
-        GetShowCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(GetShowCheck().Checked)))
-        GetPollTimer().Enabled = True
+        ShowCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(ShowCheck.Checked)))
+        PollTimer.Enabled = True
         _hideOnStart = False
         ' _hideOnStart is False only while CheckBox2 is loaded from settings.
-        GetCheckBox2().Checked = CBool(GetSetting("AutoScreen", "Main", "Hide", "True"))
+        CheckBox2.Checked = CBool(GetSetting("AutoScreen", "Main", "Hide", "True"))
         _hideOnStart = True
-        If GetCheckBox2().Checked = False Then
-            GetTimer1().Enabled = True
-            GetTimer1().Start()
+        If CheckBox2.Checked = False Then
+            ClockTimer.Enabled = True
+            ClockTimer.Start()
         End If
-        GetThirdRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "LeftUp", CStr(GetThirdRadio().Checked)))
-        GetSecondRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "RightUp", CStr(GetSecondRadio().Checked)))
-        GetFirstRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "LeftDown", CStr(GetFirstRadio().Checked)))
-        GetFourthRadio().Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(GetFourthRadio().Checked)))
-        GetWatermarkOffset().Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(GetWatermarkOffset().Value)))
-        GetOptionCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(GetOptionCheck().Checked)))
-        GetWatermarkDialog().FileName = CStr(GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory.ToString & "\watermark.png"))
+        ThirdRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftUp", CStr(ThirdRadio.Checked)))
+        SecondRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightUp", CStr(SecondRadio.Checked)))
+        FirstRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftDown", CStr(FirstRadio.Checked)))
+        RightDownRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(RightDownRadio.Checked)))
+        MarginUpDown.Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(MarginUpDown.Value)))
+        OptionCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(OptionCheck.Checked)))
+        OpenFileDialog1.FileName = CStr(GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory.ToString & "\watermark.png"))
         LoadWatermarkImage()
 15:
         ' If the stored cursor image is missing but arrow1.png exists, the default is stored and
         ' this block is read again. The second pass finds the file, so it does not loop. If
         ' neither exists, the block falls through.
-        GetSaveDialog().FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
-        GetOutputTextBox().Text = GetSaveDialog().FileName
-        If FileIO.FileSystem.FileExists(GetSaveDialog().FileName) = True Then
-            GetThumbBox().ImageLocation = GetSaveDialog().FileName
-            SaveSetting("AutoScreen", "Main", "Cursor", GetSaveDialog().FileName)
+        SaveDialog.FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
+        OutputTextBox.Text = SaveDialog.FileName
+        If FileIO.FileSystem.FileExists(SaveDialog.FileName) = True Then
+            ThumbBox.ImageLocation = SaveDialog.FileName
+            SaveSetting("AutoScreen", "Main", "Cursor", SaveDialog.FileName)
         Else
             If FileIO.FileSystem.FileExists(Application.StartupPath & "\arrow1.png") = True Then
                 SaveSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png")
                 GoTo 15
             End If
         End If
-        GetWatermarkLabel().Text = GetWatermarkDialog().FileName
-        If System.IO.Directory.Exists(GetPathTextBox().Text.ToString) = False Then
-            System.IO.Directory.CreateDirectory(GetPathTextBox().Text.ToString)
+        WatermarkTextBox.Text = OpenFileDialog1.FileName
+        If System.IO.Directory.Exists(PathTextBox.Text.ToString) = False Then
+            System.IO.Directory.CreateDirectory(PathTextBox.Text.ToString)
         End If
         _settingsLoaded = True
         ' Numbering starts from the count of files already in the folder, with a minimum of 1. For
         ' example, 5 files give 5, while 0 or 1 files both give 1.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(GetPathTextBox().Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(PathTextBox.Text.ToString).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
@@ -405,12 +405,12 @@ L0:
         My.Forms.EditorForm.EditorPathTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Path", My.Forms.EditorForm.EditorPathTextBox.Text))
         My.Forms.EditorForm.EditorNameTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Name", My.Forms.EditorForm.EditorNameTextBox.Text))
         My.Forms.EditorForm.AutoEditCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "AutoED", CStr(My.Forms.EditorForm.AutoEditCheck.Checked)))
-        GetReadOnlyCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(GetReadOnlyCheck().Checked)))
-        GetAutoCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(GetAutoCheck().Checked)))
-        GetVolumeTrack().Value = CInt(GetSetting("AutoScreen", "Main", "PercRes", CStr(GetVolumeTrack().Value)))
-        GetActiveCheck().Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack().Value.ToString & "%"
-        GetActiveCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "PercResEn", CStr(GetActiveCheck().Checked)))
-        GetMuteCheck().Checked = CBool(GetSetting("AutoScreen", "Main", "OtherMonitors", CStr(GetMuteCheck().Checked)))
+        ReadOnlyCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(ReadOnlyCheck.Checked)))
+        AutoCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(AutoCheck.Checked)))
+        VolumeTrack.Value = CInt(GetSetting("AutoScreen", "Main", "PercRes", CStr(VolumeTrack.Value)))
+        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
+        ActiveCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "PercResEn", CStr(ActiveCheck.Checked)))
+        MuteCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "OtherMonitors", CStr(MuteCheck.Checked)))
         LoadSettings()
     End Sub
 
@@ -454,9 +454,9 @@ L0:
             SaveSetting("AutoScreen", "Main", "Left", Me.Left)
         End If
 
-        SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
-        SaveSetting("AutoScreen", "Filters", "ResizeY", GetNameTextBox().Text)
-        GetTray().Visible = False
+        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
+        Tray.Visible = False
         End
     End Sub
 
@@ -464,14 +464,14 @@ L0:
     ''' The quality label and slider are enabled only for JPEG, index 0.
     ''' </summary>
     Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles ModeCombo.SelectedIndexChanged
-        If GetModeCombo().SelectedIndex <> 0 Then
-            GetStatusLabel().Enabled = False
-            GetScrollTrack().Enabled = False
+        If ModeCombo.SelectedIndex <> 0 Then
+            StatusLabel.Enabled = False
+            ScrollTrack.Enabled = False
         Else
-            GetStatusLabel().Enabled = True
-            GetScrollTrack().Enabled = True
+            StatusLabel.Enabled = True
+            ScrollTrack.Enabled = True
         End If
-        SaveSetting("AutoScreen", "Main", "Format", CStr(GetModeCombo().SelectedIndex))
+        SaveSetting("AutoScreen", "Main", "Format", CStr(ModeCombo.SelectedIndex))
     End Sub
 
     ''' <summary>
@@ -527,7 +527,7 @@ L0:
                     _activeWindowOnly = _altDown
                     TakeScreenshot()
                 Else
-                    If GetLockCheck().Checked = True AndAlso _f12Down = True Then
+                    If LockCheck.Checked = True AndAlso _f12Down = True Then
                         _activeWindowOnly = _altDown
                         If _altDown = True Then
                             SendAltPrintScreen()
@@ -537,7 +537,7 @@ L0:
                         ' Re-polls at once so the injected key can be read as a PrintScreen press
                         ' and handled by the PrintScreen branch in the same tick.
                         GoTo 1
-                    ElseIf GetShowCheck().Checked = True AndAlso (_leftAltDown And _sDown) Then
+                    ElseIf ShowCheck.Checked = True AndAlso (_leftAltDown And _sDown) Then
                         ' Clearing _altArmed forces Alt off on the next poll, so the injected
                         ' PrintScreen takes a full-screen shot even though Left Alt is still held.
                         _altArmed = False
@@ -565,28 +565,28 @@ L0:
         NativeMethods.keybd_event(Keys.Menu, 0, 2, 0)
     End Sub
     Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs) Handles RunButton.Click
-        GetFolderDialog().SelectedPath = GetPathTextBox().Text
-        If GetFolderDialog().ShowDialog() = DialogResult.OK Then
-            GetPathTextBox().Text = GetFolderDialog().SelectedPath
-            If GetChar(GetPathTextBox().Text, Len(GetPathTextBox().Text)) <> "\" Then
-                GetPathTextBox().Text = GetPathTextBox().Text + "\"
+        FolderDialog.SelectedPath = PathTextBox.Text
+        If FolderDialog.ShowDialog() = DialogResult.OK Then
+            PathTextBox.Text = FolderDialog.SelectedPath
+            If GetChar(PathTextBox.Text, Len(PathTextBox.Text)) <> "\" Then
+                PathTextBox.Text = PathTextBox.Text + "\"
             End If
-            SaveSetting("AutoScreen", "Main", "Patch", GetPathTextBox().Text)
+            SaveSetting("AutoScreen", "Main", "Patch", PathTextBox.Text)
         End If
         ' The shot number is recounted even when the dialog is cancelled.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(GetPathTextBox().Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(PathTextBox.Text.ToString).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
     End Sub
     Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar3.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(GetTrackBar3().Value))
+        SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(TrackBar3.Value))
     End Sub
     Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles CheckBox5.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Smooth", CStr(GetCheckBox5().Checked))
+        SaveSetting("AutoScreen", "Filters", "Smooth", CStr(CheckBox5.Checked))
     End Sub
     Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar4.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(GetTrackBar4().Value))
+        SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(TrackBar4.Value))
     End Sub
 
 End Class

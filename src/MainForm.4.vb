@@ -19,7 +19,7 @@ Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private Sub SaveHideSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        If _hideOnStart Then SaveSetting("AutoScreen", "Main", "Hide", GetCheckBox2().Checked)
+        If _hideOnStart Then SaveSetting("AutoScreen", "Main", "Hide", CheckBox2.Checked)
     End Sub
     Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' The position is saved before hiding. RestoreWindow later reads these values back. Only a
@@ -36,7 +36,7 @@ Partial Friend Class MainForm
         If _isLoaded Then
             Dim Startup As RegistryKey
             Startup = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            If GetHideCheck().Checked Then
+            If HideCheck.Checked Then
                 ' CreateSubKey opens the key if it exists, so the writable handle is used for the
                 ' new value. The value named AutoScreen holds the executable path and starts the
                 ' program at logon.
@@ -61,76 +61,76 @@ Partial Friend Class MainForm
     Private Sub ShowListWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles LanguageButton.Click
         Hide()
         On Error Resume Next
-        AppHost.GetForms().GetLanguageForm().ListBox1.SelectedItem = GetStatusTextBox().Text
+        AppHost.GetForms().GetLanguageForm().ListBox1.SelectedItem = StatusTextBox.Text
         AppHost.GetForms().GetLanguageForm().Show()
         AppHost.GetForms().GetLanguageForm().Focus()
     End Sub
     Public Sub ApplyLanguage()
         _languageName = AppHost.GetForms().GetLanguageForm().Label2.Text
-        GetStatusTextBox().Text = GetResourceText("About", 7)
+        StatusTextBox.Text = GetResourceText("About", 7)
         ' The banner is shown only when the language entry is exactly "1".
         If GetResourceText("Other", 6) = "1" Then
-            GetBannerBox().Visible = True
+            BannerBox.Visible = True
         Else
-            GetBannerBox().Visible = False
+            BannerBox.Visible = False
         End If
-        GetTabControl1().TabPages(0).Text = GetResourceText("Picture", 1)
-        GetPathLabel().Text = GetResourceText("Picture", 2)
-        GetComboLabel().Text = GetResourceText("Picture", 3)
-        GetStatusLabel().Text = GetResourceText("Picture", 4) & " " & GetScrollTrack().Value.ToString & "%"
-        GetEnableCheck().Text = GetResourceText("Picture", 5)
-        GetFilterLabel().Text = GetResourceText("Picture", 6)
-        GetTabControl1().TabPages(1).Text = GetResourceText("Effects", 1)
-        GetCheckBox4().Text = GetResourceText("Effects", 2)
-        GetCheckBox5().Text = GetResourceText("Effects", 3)
-        GetCheckBox6().Text = GetResourceText("Effects", 4)
-        GetCheckBox7().Text = GetResourceText("Effects", 5)
-        GetCheckBox9().Text = GetResourceText("Effects", 6)
-        GetCheckBox10().Text = GetResourceText("Effects", 7)
-        GetCheckBox11().Text = GetResourceText("Effects", 8)
-        GetCheckBox12().Text = GetResourceText("Effects", 9)
-        GetCheckBox13().Text = GetResourceText("Effects", 10)
-        GetLabel8().Text = GetResourceText("Effects", 11)
-        GetButton7().Text = GetResourceText("Effects", 12)
-        GetTabControl1().TabPages(2).Text = GetResourceText("Settings", 1)
-        GetShowCheck().Text = GetResourceText("Settings", 2)
-        GetSettingsOption3().Text = GetResourceText("Settings", 3)
-        GetHideCheck().Text = GetResourceText("Settings", 4)
-        GetCheckBox2().Text = GetResourceText("Settings", 5)
-        GetOptionCheck().Text = GetResourceText("Settings", 6)
-        GetSettingsOption7().Text = GetResourceText("Settings", 7)
-        GetLockCheck().Text = GetResourceText("Settings", 8)
-        GetEnableOption().Text = GetResourceText("Settings", 10)
-        GetCloseButton().Text = GetResourceText("Settings", 15)
-        GetTabControl1().TabPages(3).Text = GetResourceText("Buttons", 1)
-        GetCancelButton().Text = GetResourceText("Buttons", 2)
-        GetHelpButton().Text = GetResourceText("Buttons", 3)
-        GetOkButton().Text = GetResourceText("Buttons", 4)
-        GetViewMenuItem().Text = GetResourceText("Menu", 1)
-        GetHelpMenuItem().Text = GetResourceText("Menu", 2)
-        GetLabel11().Text = GetResourceText("Other", 1)
-        GetAboutLabel4().Text = GetResourceText("About", 4)
-        GetLabel13().Text = GetResourceText("About", 1) & " " & _versionNumber & ControlChars.CrLf & _
+        TabControl1.TabPages(0).Text = GetResourceText("Picture", 1)
+        PathLabel.Text = GetResourceText("Picture", 2)
+        ComboLabel.Text = GetResourceText("Picture", 3)
+        StatusLabel.Text = GetResourceText("Picture", 4) & " " & ScrollTrack.Value.ToString & "%"
+        EnableCheck.Text = GetResourceText("Picture", 5)
+        FilterLabel.Text = GetResourceText("Picture", 6)
+        TabControl1.TabPages(1).Text = GetResourceText("Effects", 1)
+        CheckBox4.Text = GetResourceText("Effects", 2)
+        CheckBox5.Text = GetResourceText("Effects", 3)
+        CheckBox6.Text = GetResourceText("Effects", 4)
+        CheckBox7.Text = GetResourceText("Effects", 5)
+        CheckBox9.Text = GetResourceText("Effects", 6)
+        CheckBox10.Text = GetResourceText("Effects", 7)
+        CheckBox11.Text = GetResourceText("Effects", 8)
+        CheckBox12.Text = GetResourceText("Effects", 9)
+        CheckBox13.Text = GetResourceText("Effects", 10)
+        Label8.Text = GetResourceText("Effects", 11)
+        Button7.Text = GetResourceText("Effects", 12)
+        TabControl1.TabPages(2).Text = GetResourceText("Settings", 1)
+        ShowCheck.Text = GetResourceText("Settings", 2)
+        LanguageButton.Text = GetResourceText("Settings", 3)
+        HideCheck.Text = GetResourceText("Settings", 4)
+        CheckBox2.Text = GetResourceText("Settings", 5)
+        OptionCheck.Text = GetResourceText("Settings", 6)
+        MarginLabel.Text = GetResourceText("Settings", 7)
+        LockCheck.Text = GetResourceText("Settings", 8)
+        EnableOption.Text = GetResourceText("Settings", 10)
+        CloseButton.Text = GetResourceText("Settings", 15)
+        TabControl1.TabPages(3).Text = GetResourceText("Buttons", 1)
+        CancelActionButton.Text = GetResourceText("Buttons", 2)
+        HelpActionButton.Text = GetResourceText("Buttons", 3)
+        OkButton.Text = GetResourceText("Buttons", 4)
+        ViewMenuItem.Text = GetResourceText("Menu", 1)
+        HelpMenuItem.Text = GetResourceText("Menu", 2)
+        Label11.Text = GetResourceText("Other", 1)
+        LicenseLink.Text = GetResourceText("About", 4)
+        Label13.Text = GetResourceText("About", 1) & " " & _versionNumber & ControlChars.CrLf & _
         "AutoScreen .NET © " & GetResourceText("About", 9) & ", 2005-2008"
-        GetAboutTitle().Text = GetResourceText("About", 2)
-        GetAboutText().Text = GetResourceText("About", 3)
-        GetAboutLabel4().Text = GetResourceText("About", 4)
-        GetLabel15().Text = GetResourceText("About", 5)
-        GetLabel16().Text = GetResourceText("About", 6)
+        HistoryLink.Text = GetResourceText("About", 2)
+        AboutLabel.Text = GetResourceText("About", 3)
+        LicenseLink.Text = GetResourceText("About", 4)
+        Label15.Text = GetResourceText("About", 5)
+        Label16.Text = GetResourceText("About", 6)
         GetResourceText("About", 8)
         ' Literal "\n" sequences in the translated text become real line breaks.
         _translatedText = _translatedText.Replace("\n", ControlChars.CrLf)
-        GetAboutText().Text += ControlChars.CrLf & _translatedText
-        GetContactLabel().Text = "123456789"
-        GetFileMenuItem().Text = GetResourceText("Menu", 6) & " " & GetSetting("AutoScreen", "Editor", "Name", "MSPaint")
+        AboutLabel.Text += ControlChars.CrLf & _translatedText
+        IcqTextBox.Text = "123456789"
+        FileMenuItem.Text = GetResourceText("Menu", 6) & " " & GetSetting("AutoScreen", "Editor", "Name", "MSPaint")
         ' The menu caption follows the poll timer state. It must stay in step with ToggleTimer and
         ' ToggleMenuText.
-        If GetPollTimer().Enabled Then GetMenuDisable().Text = GetResourceText("Menu", 3) Else GetMenuDisable().Text = GetResourceText("Menu", 4)
-        GetEditMenuItem().Text = GetResourceText("Menu", 5)
-        GetBrowseButton().Text = GetResourceText("Picture", 7)
-        GetFrameGroup().Text = GetResourceText("Frames", 1)
-        GetOptionGroup().Text = GetResourceText("Frames", 2)
-        GetOptionPanel().Text = GetResourceText("Frames", 3)
+        If PollTimer.Enabled Then MenuDisable.Text = GetResourceText("Menu", 3) Else MenuDisable.Text = GetResourceText("Menu", 4)
+        EditMenuItem.Text = GetResourceText("Menu", 5)
+        BrowseButton.Text = GetResourceText("Picture", 7)
+        WatermarkGroup.Text = GetResourceText("Frames", 1)
+        OptionGroup.Text = GetResourceText("Frames", 2)
+        OptionPanel.Text = GetResourceText("Frames", 3)
         AppHost.GetForms().GetAutoshotForm().Text = GetResourceText("Frames", 4)
         AppHost.GetForms().GetAutoshotForm().EditorPathLabel.Text = GetResourceText("Settings", 11)
         AppHost.GetForms().GetAutoshotForm().EditorNameLabel.Text = GetResourceText("Settings", 12)
@@ -138,12 +138,12 @@ Partial Friend Class MainForm
         AppHost.GetForms().GetAutoshotForm().IntervalLabel.Text = GetResourceText("Autoshots", 6)
         AppHost.GetForms().GetAutoshotForm().StopCountLabel.Text = GetResourceText("Autoshots", 7)
 
-        GetActiveCheck().Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack().Value.ToString & "%"
-        GetMuteCheck().Text = GetResourceText("Settings", 13)
-        GetAutoCheck().Text = GetResourceText("Settings", 16)
-        GetReadOnlyCheck().Text = GetResourceText("Settings", 17)
-        GetApplyButton().Text = GetResourceText("Settings", 18)
-        GetTray().Visible = True
+        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
+        MuteCheck.Text = GetResourceText("Settings", 13)
+        AutoCheck.Text = GetResourceText("Settings", 16)
+        ReadOnlyCheck.Text = GetResourceText("Settings", 17)
+        ApplyButton.Text = GetResourceText("Settings", 18)
+        Tray.Visible = True
     End Sub
 
     ''' <summary>
@@ -156,61 +156,61 @@ Partial Friend Class MainForm
         _translatedText = _translator.GetString(section, index)
     End Sub
     Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Brightness", GetCheckBox9().Checked)
+        SaveSetting("AutoScreen", "Filters", "Brightness", CheckBox9.Checked)
     End Sub
 
     Private Sub SaveBrightnessValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar5.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "BrightnessVal", GetTrackBar5().Value)
+        SaveSetting("AutoScreen", "Filters", "BrightnessVal", TrackBar5.Value)
     End Sub
     Private Sub SaveContrastChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Contrast", GetCheckBox10().Checked)
+        SaveSetting("AutoScreen", "Filters", "Contrast", CheckBox10.Checked)
     End Sub
     Private Sub SaveContrastValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar6.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "ContrastVal", GetTrackBar6().Value)
+        SaveSetting("AutoScreen", "Filters", "ContrastVal", TrackBar6.Value)
     End Sub
     Private Sub SaveSaturationChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Saturation", GetCheckBox11().Checked)
+        SaveSetting("AutoScreen", "Filters", "Saturation", CheckBox11.Checked)
     End Sub
     Private Sub SaveSaturationValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar7.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SaturationVal", GetTrackBar7().Value)
+        SaveSetting("AutoScreen", "Filters", "SaturationVal", TrackBar7.Value)
     End Sub
     Private Sub SaveHueChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Hue", GetCheckBox13().Checked)
+        SaveSetting("AutoScreen", "Filters", "Hue", CheckBox13.Checked)
     End Sub
     Private Sub SaveHueValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar8.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "HueVal", GetTrackBar8().Value)
+        SaveSetting("AutoScreen", "Filters", "HueVal", TrackBar8.Value)
     End Sub
     Private Sub PickHueColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click, PictureBox2.Click
         ' The dialog result is not checked. On cancel the dialog keeps its previous colour, and
         ' that colour is saved again.
-        GetColorD().ShowDialog()
-        GetPictureBox2().BackColor = GetColorD().Color
+        ColorD.ShowDialog()
+        PictureBox2.BackColor = ColorD.Color
         ' Each channel is stored as its own string from 0 to 255.
-        SaveSetting("AutoScreen", "Filters", "HueR", GetPictureBox2().BackColor.R.ToString)
-        SaveSetting("AutoScreen", "Filters", "HueG", GetPictureBox2().BackColor.G.ToString)
-        SaveSetting("AutoScreen", "Filters", "HueB", GetPictureBox2().BackColor.B.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueR", PictureBox2.BackColor.R.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueG", PictureBox2.BackColor.G.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueB", PictureBox2.BackColor.B.ToString)
 
     End Sub
     ''' <summary>
     ''' The raw value is saved before a zero is raised to 1. The label therefore never shows 0%.
     ''' </summary>
     Private Sub SaveJpegQuality(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScrollTrack.ValueChanged
-        SaveSetting("AutoScreen", "Main", "Jpeg", GetScrollTrack().Value)
-        If GetScrollTrack().Value = 0 Then GetScrollTrack().Value = 1
+        SaveSetting("AutoScreen", "Main", "Jpeg", ScrollTrack.Value)
+        If ScrollTrack.Value = 0 Then ScrollTrack.Value = 1
         FetchTranslation("Picture", 4)
-        GetStatusLabel().Text = _translatedText & " " & GetScrollTrack().Value.ToString & "%"
+        StatusLabel.Text = _translatedText & " " & ScrollTrack.Value.ToString & "%"
     End Sub
     Private Sub SaveNegativeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Negative", GetCheckBox6().Checked)
+        SaveSetting("AutoScreen", "Filters", "Negative", CheckBox6.Checked)
     End Sub
     Private Sub SaveEmbossSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Emboss", GetCheckBox7().Checked)
+        SaveSetting("AutoScreen", "Filters", "Emboss", CheckBox7.Checked)
     End Sub
     Private Sub SaveFocusRestorationSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "FocusRestoration", GetCheckBox12().Checked)
+        SaveSetting("AutoScreen", "Filters", "FocusRestoration", CheckBox12.Checked)
     End Sub
     Private Sub SaveSharpenSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Sharpen", GetCheckBox4().Checked)
+        SaveSetting("AutoScreen", "Filters", "Sharpen", CheckBox4.Checked)
     End Sub
     Private Sub OpenAuthorSite(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         On Error Resume Next
@@ -261,22 +261,22 @@ Partial Friend Class MainForm
     Private Sub ToggleTimer(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuDisable.Click
         ' The timer, tray icon and menu caption are switched together so the menu always describes
         ' the opposite action.
-        If GetPollTimer().Enabled Then
-            GetPollTimer().Stop()
-            GetPollTimer().Enabled = False
-            GetTray().Icon = GetImage3().Icon
+        If PollTimer.Enabled Then
+            PollTimer.Stop()
+            PollTimer.Enabled = False
+            Tray.Icon = Image3.Icon
             FetchTranslation("Menu", 4)
-            GetMenuDisable().Text = _translatedText
+            MenuDisable.Text = _translatedText
         Else
-            GetPollTimer().Start()
-            GetPollTimer().Enabled = True
-            GetTray().Icon = GetImage1().Icon
+            PollTimer.Start()
+            PollTimer.Enabled = True
+            Tray.Icon = Image1.Icon
             FetchTranslation("Menu", 3)
-            GetMenuDisable().Text = _translatedText
+            MenuDisable.Text = _translatedText
         End If
         ' If the refresh timer is running, toggling also stops it through Stop2 and sets
         ' _autoStopEnabled.
-        If GetRefreshTimer().Enabled Then
+        If RefreshTimer.Enabled Then
             _autoStopEnabled = True
             Stop2()
         End If
@@ -284,11 +284,11 @@ Partial Friend Class MainForm
     Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click
         ' The resize fields are written here because End stops the program at once. Any later save
         ' step would never run.
-        SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
-        SaveSetting("AutoScreen", "Filters", "ResizeY", GetNameTextBox().Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
         ' The tray icon is hidden first so it does not stay in the notification area after the
         ' process ends.
-        GetTray().Visible = False
+        Tray.Visible = False
         End
     End Sub
 
@@ -328,11 +328,11 @@ Partial Friend Class MainForm
         _versionNumber = "5.1"
 
         Text = "AutoScreen .NET " & _versionNumber & " from Sample Author"
-        GetTray().Icon = GetImage1().Icon
-        GetTray().Text = "AutoScreen .NET " & _versionNumber & ControlChars.CrLf & "author-site.example"
+        Tray.Icon = Image1.Icon
+        Tray.Text = "AutoScreen .NET " & _versionNumber & ControlChars.CrLf & "author-site.example"
         _currentProcess = Process.GetCurrentProcess
         If Application.StartupPath.ToString = "" Then Application.Restart()
-        GetSaveDialog().InitialDirectory = Application.StartupPath
+        SaveDialog.InitialDirectory = Application.StartupPath
         ' The maximum is set before the minimum so the minimum never exceeds the maximum when it
         ' is assigned. The limits are 8,000,000 and 3,000,000 bytes.
         System.Diagnostics.Process.GetCurrentProcess.MaxWorkingSet = CType(8000000, IntPtr)
@@ -363,31 +363,31 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Sub LoadWatermarkImage()
         On Error Resume Next
-        If File.Exists(GetWatermarkDialog().FileName) Then
-            _imageControl.LoadBitmap(GetWatermarkDialog().FileName)
+        If File.Exists(OpenFileDialog1.FileName) Then
+            _imageControl.LoadBitmap(OpenFileDialog1.FileName)
             _imageWidth = _imageControl.width
             _imageHeight = _imageControl.height
-            GetWatermarkPreview().ImageLocation = GetWatermarkDialog().FileName
+            WatermarkBox.ImageLocation = OpenFileDialog1.FileName
             _imageControl.FreeBitmap()
             System.GC.Collect()
         End If
     End Sub
     Public Sub DrawWatermarkTopLeft()
-        _imageControl.DrawImage(GetWatermarkDialog().FileName.ToString, Convert.ToInt32(GetWatermarkOffset().Value), Convert.ToInt32(GetWatermarkOffset().Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomLeft()
         ' The Y position is image height minus watermark height minus offset. For a 768-high shot,
         ' a 50-high mark and offset 10 this is 708. _imageHeight must already hold the mark's size
         ' from LoadWatermarkImage.
-        _imageControl.DrawImage(GetWatermarkDialog().FileName.ToString, Convert.ToInt32(GetWatermarkOffset().Value), Convert.ToInt32(_imageControl.height - _imageHeight - GetWatermarkOffset().Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkTopRight()
         ' Right alignment works the same way. A 1024-wide shot, a 100-wide mark and offset 10 give
         ' x = 914.
-        _imageControl.DrawImage(GetWatermarkDialog().FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - GetWatermarkOffset().Value), Convert.ToInt32(GetWatermarkOffset().Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomRight()
-        _imageControl.DrawImage(GetWatermarkDialog().FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - GetWatermarkOffset().Value), Convert.ToInt32(_imageControl.height - _imageHeight - GetWatermarkOffset().Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
     End Sub
     ''' <summary>
     ''' Builds the save path from the name template. Every placeholder is substituted before the
@@ -396,7 +396,7 @@ Partial Friend Class MainForm
     ''' after the path is set.
     ''' </summary>
     Public Sub BuildFileName()
-        _fileNameTemplate = GetFilterTextBox().Text
+        _fileNameTemplate = FilterTextBox.Text
         _fileNameTemplate = Replace(_fileNameTemplate, "[T]", TimeOfDay)
         _fileNameTemplate = Replace(_fileNameTemplate, "[C]", _captionText)
         _fileNameTemplate = Replace(_fileNameTemplate, "[N]", _shotNumber)
@@ -421,7 +421,7 @@ Partial Friend Class MainForm
         _fileNameTemplate = Replace(_fileNameTemplate, "<", ".")
         _fileNameTemplate = Replace(_fileNameTemplate, ">", ".")
         _fileNameTemplate = Replace(_fileNameTemplate, "*", ".")
-        _fileNameTemplate = GetPathTextBox().Text & _fileNameTemplate
+        _fileNameTemplate = PathTextBox.Text & _fileNameTemplate
         ' The cut to 254 characters happens before _fileSuffix is appended, so the final path can
         ' be longer than 254 by the suffix length.
         If Len(_fileNameTemplate) >= 254 Then _fileNameTemplate = Strings.Left(_fileNameTemplate, 254)
@@ -429,7 +429,7 @@ Partial Friend Class MainForm
         _shotNumber = _shotNumber + 1
     End Sub
     Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LockCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "F12", GetLockCheck().Checked)
+        SaveSetting("AutoScreen", "Main", "F12", LockCheck.Checked)
         _f12Pressed = True
     End Sub
     Private Sub OpenHelpPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HistoryLink.LinkClicked
@@ -465,8 +465,8 @@ Partial Friend Class MainForm
             ClampWindowPosition()
         End If
         ' The timer is switched off so this routine runs only once.
-        GetStartupTimer().Enabled = False
-        GetStartupTimer().Stop()
+        ClockTimer.Enabled = False
+        ClockTimer.Stop()
     End Sub
     Private Sub OpenBlogSite(ByVal sender As Object, ByVal e As System.EventArgs) Handles BannerBox.Click
         On Error Resume Next
@@ -474,40 +474,40 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub HideBorder(ByVal sender As Object, ByVal e As System.EventArgs) Handles BannerBox.MouseLeave
-        GetBannerBox().BorderStyle = BorderStyle.None
+        BannerBox.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub ShowBorder(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles BannerBox.MouseMove
-        If GetBannerBox().BorderStyle <> BorderStyle.FixedSingle Then GetBannerBox().BorderStyle = BorderStyle.FixedSingle
+        If BannerBox.BorderStyle <> BorderStyle.FixedSingle Then BannerBox.BorderStyle = BorderStyle.FixedSingle
     End Sub
     Private Sub HideBorderOnLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-        If GetBannerBox().BorderStyle = BorderStyle.FixedSingle Then GetBannerBox().BorderStyle = BorderStyle.None
+        If BannerBox.BorderStyle = BorderStyle.FixedSingle Then BannerBox.BorderStyle = BorderStyle.None
     End Sub
 
     Private Sub ToggleMenuText(ByVal sender As Object, ByVal e As System.EventArgs) Handles RowContextMenu.Popup
-        If GetPollTimer().Enabled Then
+        If PollTimer.Enabled Then
             FetchTranslation("Menu", 3)
-            GetMenuDisable().Text = _translatedText
+            MenuDisable.Text = _translatedText
         Else
             FetchTranslation("Menu", 4)
-            GetMenuDisable().Text = _translatedText
+            MenuDisable.Text = _translatedText
         End If
     End Sub
 
     Private Sub SaveA4TechSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowCheck.CheckedChanged
         ' The write is skipped until _settingsLoaded is set. Setting the box from stored values
         ' during loading then does not write them back.
-        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "A4Tech", GetShowCheck().Checked)
+        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "A4Tech", ShowCheck.Checked)
     End Sub
 
     Private Sub SaveCursorCSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableOption.CheckedChanged
-        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "CursorC", GetEnableOption().Checked)
+        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "CursorC", EnableOption.Checked)
     End Sub
 
     Private Sub SavePrefixSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterTextBox.TextChanged
         ' This uses _isLoaded, a different flag from the one guarding the other Main checkboxes.
         If _isLoaded Then
-            SaveSetting("AutoScreen", "Main", "Prefix", GetFilterTextBox().Text)
+            SaveSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text)
         End If
     End Sub
 
@@ -523,64 +523,64 @@ Partial Friend Class MainForm
 
     Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         FetchTranslation("Other", 7)
-        MsgBox(_translatedText, MsgBoxStyle.Information, GetBrowseButton().Text)
+        MsgBox(_translatedText, MsgBoxStyle.Information, BrowseButton.Text)
     End Sub
 
     Private Sub SelectWatermark(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkButton.Click
-        GetWatermarkDialog().Filter = "*.png; *.bmp; *.jpg; *.gif; *.tif | *.png; *.bmp; *.jpg; *.tif; *.jpeg; *.tiff; *.gif"
-        GetWatermarkDialog().ShowDialog()
+        OpenFileDialog1.Filter = "*.png; *.bmp; *.jpg; *.gif; *.tif | *.png; *.bmp; *.jpg; *.tif; *.jpeg; *.tiff; *.gif"
+        OpenFileDialog1.ShowDialog()
         ' The path is stored only for an existing file. A cancelled dialog leaves the previous
         ' choice in place.
-        If File.Exists(GetWatermarkDialog().FileName) Then
-            GetWatermarkPathBox().Text = GetWatermarkDialog().FileName
-            SaveSetting("AutoScreen", "Main", "Watermark", GetWatermarkDialog().FileName)
+        If File.Exists(OpenFileDialog1.FileName) Then
+            WatermarkTextBox.Text = OpenFileDialog1.FileName
+            SaveSetting("AutoScreen", "Main", "Watermark", OpenFileDialog1.FileName)
         End If
         LoadWatermarkImage()
     End Sub
 
     Private Sub SaveResizeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Resize", GetEnableCheck().Checked)
+        SaveSetting("AutoScreen", "Filters", "Resize", EnableCheck.Checked)
     End Sub
 
     Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.GetOptionCheck().Checked)
+        SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.OptionCheck.Checked)
     End Sub
 
     Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "LeftDown", GetFirstRadio().Checked)
+        SaveSetting("AutoScreen", "Main", "LeftDown", FirstRadio.Checked)
     End Sub
 
     Private Sub SaveLeftUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "LeftUp", GetThirdRadio().Checked)
+        SaveSetting("AutoScreen", "Main", "LeftUp", ThirdRadio.Checked)
     End Sub
 
     Private Sub SaveRightDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles RightDownRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "RightDown", GetFourthRadio().Checked)
+        SaveSetting("AutoScreen", "Main", "RightDown", RightDownRadio.Checked)
     End Sub
 
     Private Sub SaveRightUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "RightUp", GetSecondRadio().Checked)
+        SaveSetting("AutoScreen", "Main", "RightUp", SecondRadio.Checked)
     End Sub
 
     Private Sub SaveWatermarkLeft(ByVal sender As Object, ByVal e As System.EventArgs) Handles MarginUpDown.ValueChanged
-        SaveSetting("AutoScreen", "Main", "WaterMarkLeft", GetWatermarkOffset().Value)
+        SaveSetting("AutoScreen", "Main", "WaterMarkLeft", MarginUpDown.Value)
     End Sub
 
     Private Sub SaveResizeX(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeTextBox.TextChanged
         On Error Resume Next
-        SaveSetting("AutoScreen", "Filters", "ResizeX", GetSizeTextBox().Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
     End Sub
 
     Private Sub SaveResizeY(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.TextChanged
         On Error Resume Next
-        SaveSetting("AutoScreen", "Filters", "ResizeY", GetNameTextBox().Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
     End Sub
 
     Private Sub SelectCursorFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportButton.Click
-        If GetSaveDialog().ShowDialog <> DialogResult.Cancel Then
-            GetOutputTextBox().Text = GetSaveDialog().FileName
-            GetThumbBox().ImageLocation = GetSaveDialog().FileName
-            SaveSetting("AutoScreen", "Main", "Cursor", GetSaveDialog().FileName)
+        If SaveDialog.ShowDialog <> DialogResult.Cancel Then
+            OutputTextBox.Text = SaveDialog.FileName
+            ThumbBox.ImageLocation = SaveDialog.FileName
+            SaveSetting("AutoScreen", "Main", "Cursor", SaveDialog.FileName)
         End If
     End Sub
 

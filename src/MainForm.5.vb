@@ -25,7 +25,7 @@ Partial Friend Class MainForm
         End If
         setting = Nothing
         ' Interval is in milliseconds, so 5 seconds gives 5000.
-        GetRefreshTimer.Interval = _autoSeconds * 1000
+        RefreshTimer.Interval = _autoSeconds * 1000
     End Sub
 
 #Region "Timers"
@@ -58,9 +58,9 @@ Partial Friend Class MainForm
             mciExecute("play " & GetShortPath(Application.StartupPath & "\start.mp3"))
         End If
 
-        GetRefreshTimer.Enabled = True
+        RefreshTimer.Enabled = True
 
-        GetPollTimer.Interval = 5
+        PollTimer.Interval = 5
     End Sub
     Public Sub Stop2()
         On Error Resume Next
@@ -68,9 +68,9 @@ Partial Friend Class MainForm
 
         If _playSounds = True Then mciExecute("play " & GetShortPath(Application.StartupPath & "\stop.mp3"))
 
-        GetRefreshTimer.Enabled = False
-        GetRefreshTimer.Stop()
-        GetPollTimer.Interval = 10
+        RefreshTimer.Enabled = False
+        RefreshTimer.Stop()
+        PollTimer.Interval = 10
 
         ' Reset so the next run counts its shots from zero.
         _shotCount = 0
@@ -96,16 +96,16 @@ Partial Friend Class MainForm
 
     Public Sub WaitTwoSeconds()
         ' Stopping first restarts the wait, so the full delay counts from this call.
-        GetPollTimer.Stop()
-        GetPollTimer.Interval = 2000
-        GetPollTimer.Start()
+        PollTimer.Stop()
+        PollTimer.Interval = 2000
+        PollTimer.Start()
         _delayPending = True
     End Sub
 
     Public Sub WaitOneSecond()
-        GetPollTimer.Stop()
-        GetPollTimer.Interval = 1000
-        GetPollTimer.Start()
+        PollTimer.Stop()
+        PollTimer.Interval = 1000
+        PollTimer.Start()
         _delayPending = True
     End Sub
 
@@ -152,37 +152,37 @@ Partial Friend Class MainForm
         ' Saving is skipped until settings are loaded, so change events raised while the
         ' controls are filled do not write values back.
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "SFile", GetReadOnlyCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "SFile", ReadOnlyCheck.Checked)
         End If
     End Sub
 
     Private Sub SaveClipboardOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoCheck.CheckedChanged
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "SClipboard", GetAutoCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "SClipboard", AutoCheck.Checked)
         End If
     End Sub
 
     Private Sub OnPercentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VolumeTrack.ValueChanged
-        GetActiveCheck.Text = GetResourceText("Effects", 13) & " " & GetVolumeTrack.Value.ToString & "%"
+        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
 
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "PercRes", GetVolumeTrack.Value)
+            SaveSetting("AutoScreen", "Main", "PercRes", VolumeTrack.Value)
         End If
     End Sub
 
     Private Sub SavePercentOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActiveCheck.CheckedChanged
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "PercResEn", GetActiveCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "PercResEn", ActiveCheck.Checked)
         End If
     End Sub
 
     Private Sub OnOtherMonitorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MuteCheck.CheckedChanged
-        GetEnableOption.Enabled = Not GetMuteCheck.Checked
-        GetOutputTextBox.Enabled = Not GetMuteCheck.Checked
-        GetExportButton.Enabled = Not GetMuteCheck.Checked
+        EnableOption.Enabled = Not MuteCheck.Checked
+        OutputTextBox.Enabled = Not MuteCheck.Checked
+        ExportButton.Enabled = Not MuteCheck.Checked
 
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "OtherMonitors", GetMuteCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "OtherMonitors", MuteCheck.Checked)
         End If
     End Sub
 
