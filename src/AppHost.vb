@@ -22,10 +22,6 @@ Namespace Global.App.Settings
             Application.Run()
         End Sub
 
-        Public Shared Function GetForms() As AppHost
-            Return _forms
-        End Function
-
         Public Shared ReadOnly Property Forms() As AppHost
             Get
                 Return _forms
@@ -44,47 +40,22 @@ Namespace Global.App.Settings
             End Get
         End Property
 
-        Public ReadOnly Property SettingsForm() As EditorForm
+        Public ReadOnly Property EditorForm() As EditorForm
             Get
                 Return Global.AutoScreen.My.Forms.EditorForm
             End Get
         End Property
 
-        Public Function GetLanguageForm() As LanguageForm
-            Return Global.AutoScreen.My.Forms.LanguageForm
-        End Function
+        Public ReadOnly Property ScreenshotBrowserForm() As ScreenshotBrowserForm
+            Get
+                Return Global.AutoScreen.My.Forms.ScreenshotBrowserForm
+            End Get
+        End Property
 
-        Public Function GetAutoshotForm() As EditorForm
-            Return Global.AutoScreen.My.Forms.EditorForm
-        End Function
-
-        Public Function GetDialogForm() As EditorForm
-            Return Global.AutoScreen.My.Forms.EditorForm
-        End Function
-
-        Public Function GetOptionsForm() As ScreenshotBrowserForm
-            Return Global.AutoScreen.My.Forms.ScreenshotBrowserForm
-        End Function
-
-        Public Function GetSplashForm() As Form
-            Return _splash
-        End Function
-
-        ''' <summary>
-        ''' Short names for the main form (j) and the editor and timed-shot dialog (t, v).
-        ''' </summary>
-        Friend Class e
-            Public Shared Function j() As Global.AutoScreen.MainForm
-                Return Global.AutoScreen.MainForm.GetInstance()
-            End Function
-
-            Public Shared Function t() As EditorForm
-                Return Global.AutoScreen.My.Forms.EditorForm
-            End Function
-
-            Public Shared Function v() As EditorForm
-                Return Global.AutoScreen.My.Forms.EditorForm
-            End Function
-        End Class
+        Public ReadOnly Property SplashForm() As Form
+            Get
+                Return _splash
+            End Get
+        End Property
     End Class
 End Namespace

@@ -17,8 +17,8 @@ Public Class EditorForm
     End Sub
 
     Private Sub BrowseEditorButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseEditorButton.Click
-        If MainForm.GetInstance().OpenDialog.ShowDialog() = DialogResult.OK Then
-            EditorPathTextBox.Text = MainForm.GetInstance().OpenDialog.FileName
+        If MainForm.GetInstance().EditorDialog.ShowDialog() = DialogResult.OK Then
+            EditorPathTextBox.Text = MainForm.GetInstance().EditorDialog.FileName
         End If
     End Sub
 
@@ -30,7 +30,7 @@ Public Class EditorForm
         SaveSetting("AutoScreen", "Main", "AutoStop", StopCountUpDown.Value)
         SaveSetting("AutoScreen", "Main", "AutoSnd", SoundsCheck.Checked)
         SaveSetting("AutoScreen", "Main", "AutoStopEn", AutoStopCheck.Checked)
-        MainForm.GetInstance().LoadSettings()
+        MainForm.GetInstance().ReadTimedShotSettings()
         CloseDialog(sender, e)
     End Sub
 

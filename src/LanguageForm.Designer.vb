@@ -22,10 +22,10 @@ Partial Class LanguageForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(LanguageForm))
         Me.Label1 = New System.Windows.Forms.Label
         Me.FileSystemWatcher1 = New System.IO.FileSystemWatcher
-        Me.ListBox1 = New System.Windows.Forms.ListBox
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.ListBox2 = New System.Windows.Forms.ListBox
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.LanguageList = New System.Windows.Forms.ListBox
+        Me.OkButton = New System.Windows.Forms.Button
+        Me.LanguageFilesList = New System.Windows.Forms.ListBox
+        Me.LanguageFileLabel = New System.Windows.Forms.Label
         CType(Me.FileSystemWatcher1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -44,62 +44,62 @@ Partial Class LanguageForm
         Me.FileSystemWatcher1.Filter = "*.lng"
         Me.FileSystemWatcher1.SynchronizingObject = Me
         '
-        'ListBox1
+        'LanguageList
         '
-        Me.ListBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.LanguageList.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ListBox1.FormattingEnabled = True
-        Me.ListBox1.Location = New System.Drawing.Point(12, 28)
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(233, 160)
-        Me.ListBox1.TabIndex = 0
+        Me.LanguageList.FormattingEnabled = True
+        Me.LanguageList.Location = New System.Drawing.Point(12, 28)
+        Me.LanguageList.Name = "ListBox1"
+        Me.LanguageList.Size = New System.Drawing.Size(233, 160)
+        Me.LanguageList.TabIndex = 0
         '
-        'Button1
+        'OkButton
         '
-        Me.Button1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.OkButton.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button1.Location = New System.Drawing.Point(12, 194)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(233, 27)
-        Me.Button1.TabIndex = 1
-        Me.Button1.Text = "OK"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.OkButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.OkButton.Location = New System.Drawing.Point(12, 194)
+        Me.OkButton.Name = "Button1"
+        Me.OkButton.Size = New System.Drawing.Size(233, 27)
+        Me.OkButton.TabIndex = 1
+        Me.OkButton.Text = "OK"
+        Me.OkButton.UseVisualStyleBackColor = True
         '
-        'ListBox2
+        'LanguageFilesList
         '
-        Me.ListBox2.Font = New System.Drawing.Font("Courier New Cyr", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
-        Me.ListBox2.FormattingEnabled = True
-        Me.ListBox2.ItemHeight = 12
-        Me.ListBox2.Location = New System.Drawing.Point(276, 28)
-        Me.ListBox2.Name = "ListBox2"
-        Me.ListBox2.Size = New System.Drawing.Size(159, 160)
-        Me.ListBox2.TabIndex = 3
-        Me.ListBox2.Visible = False
+        Me.LanguageFilesList.Font = New System.Drawing.Font("Courier New Cyr", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.LanguageFilesList.FormattingEnabled = True
+        Me.LanguageFilesList.ItemHeight = 12
+        Me.LanguageFilesList.Location = New System.Drawing.Point(276, 28)
+        Me.LanguageFilesList.Name = "ListBox2"
+        Me.LanguageFilesList.Size = New System.Drawing.Size(159, 160)
+        Me.LanguageFilesList.TabIndex = 3
+        Me.LanguageFilesList.Visible = False
         '
-        'Label2
+        'LanguageFileLabel
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(273, 201)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(39, 13)
-        Me.Label2.TabIndex = 4
-        Me.Label2.Text = "Label2"
-        Me.Label2.Visible = False
+        Me.LanguageFileLabel.AutoSize = True
+        Me.LanguageFileLabel.Location = New System.Drawing.Point(273, 201)
+        Me.LanguageFileLabel.Name = "Label2"
+        Me.LanguageFileLabel.Size = New System.Drawing.Size(39, 13)
+        Me.LanguageFileLabel.TabIndex = 4
+        Me.LanguageFileLabel.Text = "Label2"
+        Me.LanguageFileLabel.Visible = False
         '
-        'Form3
+        'LanguageForm
         '
-        Me.AcceptButton = Me.Button1
+        Me.AcceptButton = Me.OkButton
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.CancelButton = Me.Button1
+        Me.CancelButton = Me.OkButton
         Me.ClientSize = New System.Drawing.Size(258, 230)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.ListBox2)
-        Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.LanguageFileLabel)
+        Me.Controls.Add(Me.LanguageFilesList)
+        Me.Controls.Add(Me.OkButton)
+        Me.Controls.Add(Me.LanguageList)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -113,8 +113,8 @@ Partial Class LanguageForm
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents FileSystemWatcher1 As System.IO.FileSystemWatcher
-    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LanguageList As System.Windows.Forms.ListBox
+    Friend WithEvents OkButton As System.Windows.Forms.Button
+    Friend WithEvents LanguageFilesList As System.Windows.Forms.ListBox
+    Friend WithEvents LanguageFileLabel As System.Windows.Forms.Label
 End Class

@@ -11,40 +11,40 @@ Partial Class MainForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.CancelActionButton = New System.Windows.Forms.Button
-        Me.OkButton = New System.Windows.Forms.Button
-        Me.HelpActionButton = New System.Windows.Forms.Button
+        Me.HelpFileButton = New System.Windows.Forms.Button
+        Me.HideButton = New System.Windows.Forms.Button
+        Me.ExitButton = New System.Windows.Forms.Button
         Me.PollTimer = New System.Windows.Forms.Timer(Me.components)
         Me.FolderDialog = New System.Windows.Forms.FolderBrowserDialog()
         Me.Tray = New System.Windows.Forms.NotifyIcon(Me.components)
-        Me.RowContextMenu = New System.Windows.Forms.ContextMenu()
-        Me.ViewMenuItem = New System.Windows.Forms.MenuItem()
-        Me.HelpMenuItem = New System.Windows.Forms.MenuItem
-        Me.FileMenuItem = New System.Windows.Forms.MenuItem()
+        Me.TrayMenu = New System.Windows.Forms.ContextMenu()
+        Me.OpenMenuItem = New System.Windows.Forms.MenuItem()
+        Me.BrowserMenuItem = New System.Windows.Forms.MenuItem
+        Me.EditorMenuItem = New System.Windows.Forms.MenuItem()
         Me.MenuDisable = New System.Windows.Forms.MenuItem
         Me.MenuItem4 = New System.Windows.Forms.MenuItem()
-        Me.EditMenuItem = New System.Windows.Forms.MenuItem()
+        Me.ExitMenuItem = New System.Windows.Forms.MenuItem()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.Image1 = New System.Windows.Forms.NotifyIcon(Me.components)
-        Me.Image2 = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.TrayIdleIcon = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.TrayBusyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.LabelK = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
-        Me.Image3 = New System.Windows.Forms.NotifyIcon(Me.components)
-        Me.ColorD = New System.Windows.Forms.ColorDialog()
+        Me.TrayOffIcon = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.HueColorDialog = New System.Windows.Forms.ColorDialog()
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
-        Me.OptionGroup = New System.Windows.Forms.GroupBox()
-        Me.BrowseButton = New System.Windows.Forms.Button
-        Me.FilterTextBox = New System.Windows.Forms.TextBox
-        Me.FilterLabel = New System.Windows.Forms.Label
-        Me.ScrollTrack = New System.Windows.Forms.TrackBar()
-        Me.StatusLabel = New System.Windows.Forms.Label
-        Me.ModeCombo = New System.Windows.Forms.ComboBox()
-        Me.ComboLabel = New System.Windows.Forms.Label
-        Me.RunButton = New System.Windows.Forms.Button
-        Me.PathTextBox = New System.Windows.Forms.TextBox
-        Me.PathLabel = New System.Windows.Forms.Label
+        Me.SaveGroup = New System.Windows.Forms.GroupBox()
+        Me.TemplateHelpButton = New System.Windows.Forms.Button
+        Me.PrefixTextBox = New System.Windows.Forms.TextBox
+        Me.PrefixLabel = New System.Windows.Forms.Label
+        Me.JpegQualityTrack = New System.Windows.Forms.TrackBar()
+        Me.JpegQualityLabel = New System.Windows.Forms.Label
+        Me.FormatCombo = New System.Windows.Forms.ComboBox()
+        Me.FormatLabel = New System.Windows.Forms.Label
+        Me.BrowseFolderButton = New System.Windows.Forms.Button
+        Me.SaveFolderTextBox = New System.Windows.Forms.TextBox
+        Me.SaveFolderLabel = New System.Windows.Forms.Label
         Me.WatermarkGroup = New System.Windows.Forms.GroupBox()
         Me.WatermarkBox = New System.Windows.Forms.PictureBox
         Me.WatermarkButton = New System.Windows.Forms.Button
@@ -53,142 +53,142 @@ Partial Class MainForm
         Me.MarginUpDown = New System.Windows.Forms.NumericUpDown
         Me.CornerGroup = New System.Windows.Forms.GroupBox()
         Me.RightDownRadio = New System.Windows.Forms.RadioButton
-        Me.FirstRadio = New System.Windows.Forms.RadioButton
-        Me.SecondRadio = New System.Windows.Forms.RadioButton
-        Me.ThirdRadio = New System.Windows.Forms.RadioButton
-        Me.OptionCheck = New System.Windows.Forms.CheckBox
+        Me.LeftDownRadio = New System.Windows.Forms.RadioButton
+        Me.RightUpRadio = New System.Windows.Forms.RadioButton
+        Me.LeftUpRadio = New System.Windows.Forms.RadioButton
+        Me.WatermarkCheck = New System.Windows.Forms.CheckBox
         Me.TabPage2 = New System.Windows.Forms.TabPage()
-        Me.VolumeTrack = New System.Windows.Forms.TrackBar()
-        Me.ActiveCheck = New System.Windows.Forms.CheckBox
-        Me.NameTextBox = New System.Windows.Forms.TextBox
-        Me.NameLabel = New System.Windows.Forms.Label
-        Me.SizeTextBox = New System.Windows.Forms.TextBox
-        Me.EnableCheck = New System.Windows.Forms.CheckBox
-        Me.PictureBox2 = New System.Windows.Forms.PictureBox
-        Me.Button7 = New System.Windows.Forms.Button
-        Me.Label8 = New System.Windows.Forms.Label
-        Me.TrackBar8 = New System.Windows.Forms.TrackBar()
-        Me.CheckBox13 = New System.Windows.Forms.CheckBox
-        Me.CheckBox12 = New System.Windows.Forms.CheckBox
-        Me.TrackBar7 = New System.Windows.Forms.TrackBar()
-        Me.CheckBox11 = New System.Windows.Forms.CheckBox
-        Me.TrackBar6 = New System.Windows.Forms.TrackBar()
-        Me.CheckBox10 = New System.Windows.Forms.CheckBox
-        Me.TrackBar5 = New System.Windows.Forms.TrackBar()
-        Me.CheckBox9 = New System.Windows.Forms.CheckBox
-        Me.TrackBar3 = New System.Windows.Forms.TrackBar()
-        Me.CheckBox7 = New System.Windows.Forms.CheckBox
-        Me.CheckBox5 = New System.Windows.Forms.CheckBox
-        Me.CheckBox6 = New System.Windows.Forms.CheckBox
-        Me.CheckBox4 = New System.Windows.Forms.CheckBox
-        Me.TrackBar4 = New System.Windows.Forms.TrackBar()
-        Me.CaptionLabel = New System.Windows.Forms.Label
-        Me.HintLabel = New System.Windows.Forms.Label
+        Me.PercentTrack = New System.Windows.Forms.TrackBar()
+        Me.PercentCheck = New System.Windows.Forms.CheckBox
+        Me.ResizeHeightTextBox = New System.Windows.Forms.TextBox
+        Me.ResizeTimesLabel = New System.Windows.Forms.Label
+        Me.ResizeWidthTextBox = New System.Windows.Forms.TextBox
+        Me.ResizeCheck = New System.Windows.Forms.CheckBox
+        Me.HueColorBox = New System.Windows.Forms.PictureBox
+        Me.HueColorButton = New System.Windows.Forms.Button
+        Me.HuePercentLabel = New System.Windows.Forms.Label
+        Me.HueTrack = New System.Windows.Forms.TrackBar()
+        Me.HueCheck = New System.Windows.Forms.CheckBox
+        Me.FocusRestorationCheck = New System.Windows.Forms.CheckBox
+        Me.SaturationTrack = New System.Windows.Forms.TrackBar()
+        Me.SaturationCheck = New System.Windows.Forms.CheckBox
+        Me.ContrastTrack = New System.Windows.Forms.TrackBar()
+        Me.ContrastCheck = New System.Windows.Forms.CheckBox
+        Me.BrightnessTrack = New System.Windows.Forms.TrackBar()
+        Me.BrightnessCheck = New System.Windows.Forms.CheckBox
+        Me.SharpenTrack = New System.Windows.Forms.TrackBar()
+        Me.EmbossCheck = New System.Windows.Forms.CheckBox
+        Me.SmoothCheck = New System.Windows.Forms.CheckBox
+        Me.NegativeCheck = New System.Windows.Forms.CheckBox
+        Me.SharpenCheck = New System.Windows.Forms.CheckBox
+        Me.SmoothTrack = New System.Windows.Forms.TrackBar()
+        Me.RightSeparatorLabel = New System.Windows.Forms.Label
+        Me.LeftSeparatorLabel = New System.Windows.Forms.Label
         Me.TabPage3 = New System.Windows.Forms.TabPage()
-        Me.ApplyButton = New System.Windows.Forms.Button
-        Me.CloseButton = New System.Windows.Forms.Button
-        Me.OptionPanel = New System.Windows.Forms.GroupBox()
-        Me.MuteCheck = New System.Windows.Forms.CheckBox
-        Me.AutoCheck = New System.Windows.Forms.CheckBox
-        Me.ReadOnlyCheck = New System.Windows.Forms.CheckBox
-        Me.ThumbBox = New System.Windows.Forms.PictureBox
-        Me.ExportButton = New System.Windows.Forms.Button
-        Me.OutputTextBox = New System.Windows.Forms.TextBox
-        Me.EnableOption = New System.Windows.Forms.CheckBox
+        Me.EditorButton = New System.Windows.Forms.Button
+        Me.TimedShotsButton = New System.Windows.Forms.Button
+        Me.ProgramGroup = New System.Windows.Forms.GroupBox()
+        Me.AllMonitorsCheck = New System.Windows.Forms.CheckBox
+        Me.ClipboardCheck = New System.Windows.Forms.CheckBox
+        Me.FileCheck = New System.Windows.Forms.CheckBox
+        Me.CursorBox = New System.Windows.Forms.PictureBox
+        Me.CursorButton = New System.Windows.Forms.Button
+        Me.CursorTextBox = New System.Windows.Forms.TextBox
+        Me.CursorCheck = New System.Windows.Forms.CheckBox
         Me.LanguageButton = New System.Windows.Forms.Button
-        Me.ShowCheck = New System.Windows.Forms.CheckBox
-        Me.HideCheck = New System.Windows.Forms.CheckBox
-        Me.LockCheck = New System.Windows.Forms.CheckBox
-        Me.CheckBox2 = New System.Windows.Forms.CheckBox
-        Me.StatusTextBox = New System.Windows.Forms.TextBox
+        Me.AltSCheck = New System.Windows.Forms.CheckBox
+        Me.AutoStartCheck = New System.Windows.Forms.CheckBox
+        Me.F12Check = New System.Windows.Forms.CheckBox
+        Me.HideAtStartCheck = New System.Windows.Forms.CheckBox
+        Me.LanguageTextBox = New System.Windows.Forms.TextBox
         Me.TabPage4 = New System.Windows.Forms.TabPage()
-        Me.TitleLabel = New System.Windows.Forms.Label
+        Me.MsnLabel = New System.Windows.Forms.Label
         Me.BannerBox = New System.Windows.Forms.PictureBox
-        Me.DetailTextBox = New System.Windows.Forms.TextBox
-        Me.IconBox = New System.Windows.Forms.PictureBox
-        Me.InputTextBox = New System.Windows.Forms.TextBox
-        Me.InfoLabel = New System.Windows.Forms.Label
-        Me.ThumbnailBox = New System.Windows.Forms.PictureBox
+        Me.MsnTextBox = New System.Windows.Forms.TextBox
+        Me.JabberIconBox = New System.Windows.Forms.PictureBox
+        Me.JabberTextBox = New System.Windows.Forms.TextBox
+        Me.JabberLabel = New System.Windows.Forms.Label
+        Me.IcqIconBox = New System.Windows.Forms.PictureBox
         Me.IcqLabel = New System.Windows.Forms.Label
         Me.IcqTextBox = New System.Windows.Forms.TextBox
         Me.LicenseLink = New System.Windows.Forms.LinkLabel
         Me.HistoryLink = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel2 = New System.Windows.Forms.LinkLabel
-        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
-        Me.Label16 = New System.Windows.Forms.Label
-        Me.Label15 = New System.Windows.Forms.Label
-        Me.Label13 = New System.Windows.Forms.Label
-        Me.PreviewBox = New System.Windows.Forms.PictureBox
+        Me.MailLink = New System.Windows.Forms.LinkLabel
+        Me.SiteLink = New System.Windows.Forms.LinkLabel
+        Me.MailLabel = New System.Windows.Forms.Label
+        Me.SiteLabel = New System.Windows.Forms.Label
+        Me.VersionLabel = New System.Windows.Forms.Label
+        Me.LogoBox = New System.Windows.Forms.PictureBox
         Me.AboutLabel = New System.Windows.Forms.Label
-        Me.Label11 = New System.Windows.Forms.Label
+        Me.IntroLabel = New System.Windows.Forms.Label
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
-        Me.ClockTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.StartupTimer = New System.Windows.Forms.Timer(Me.components)
         Me.PictureBox3 = New System.Windows.Forms.PictureBox
-        Me.OpenDialog = New System.Windows.Forms.OpenFileDialog
-        Me.SaveDialog = New System.Windows.Forms.OpenFileDialog
-        Me.RefreshTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.EditorDialog = New System.Windows.Forms.OpenFileDialog
+        Me.CursorDialog = New System.Windows.Forms.OpenFileDialog
+        Me.AutoShotTimer = New System.Windows.Forms.Timer(Me.components)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
-        Me.OptionGroup.SuspendLayout()
-        CType(Me.ScrollTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SaveGroup.SuspendLayout()
+        CType(Me.JpegQualityTrack, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.WatermarkGroup.SuspendLayout()
         CType(Me.WatermarkBox, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MarginUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.CornerGroup.SuspendLayout()
         Me.TabPage2.SuspendLayout()
-        CType(Me.VolumeTrack, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar8, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar7, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.TrackBar4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PercentTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HueColorBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HueTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SaturationTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ContrastTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BrightnessTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SharpenTrack, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SmoothTrack, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage3.SuspendLayout()
-        Me.OptionPanel.SuspendLayout()
-        CType(Me.ThumbBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ProgramGroup.SuspendLayout()
+        CType(Me.CursorBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage4.SuspendLayout()
         CType(Me.BannerBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.IconBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ThumbnailBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PreviewBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.JabberIconBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.IcqIconBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LogoBox, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'CancelActionButton
+        'HelpFileButton
         '
-        Me.CancelActionButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CancelActionButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CancelActionButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CancelActionButton.Location = New System.Drawing.Point(4, 332)
-        Me.CancelActionButton.Name = "Button4"
-        Me.CancelActionButton.Size = New System.Drawing.Size(76, 24)
-        Me.CancelActionButton.TabIndex = 2
-        Me.CancelActionButton.Text = "Справка"
+        Me.HelpFileButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HelpFileButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HelpFileButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.HelpFileButton.Location = New System.Drawing.Point(4, 332)
+        Me.HelpFileButton.Name = "Button4"
+        Me.HelpFileButton.Size = New System.Drawing.Size(76, 24)
+        Me.HelpFileButton.TabIndex = 2
+        Me.HelpFileButton.Text = "Справка"
         '
-        'OkButton
+        'HideButton
         '
-        Me.OkButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.OkButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.OkButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.OkButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.OkButton.Location = New System.Drawing.Point(383, 332)
-        Me.OkButton.Name = "Button5"
-        Me.OkButton.Size = New System.Drawing.Size(76, 24)
-        Me.OkButton.TabIndex = 0
-        Me.OkButton.Text = "Скрыть"
+        Me.HideButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.HideButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.HideButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HideButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.HideButton.Location = New System.Drawing.Point(383, 332)
+        Me.HideButton.Name = "Button5"
+        Me.HideButton.Size = New System.Drawing.Size(76, 24)
+        Me.HideButton.TabIndex = 0
+        Me.HideButton.Text = "Скрыть"
         '
-        'HelpActionButton
+        'ExitButton
         '
-        Me.HelpActionButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.HelpActionButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.HelpActionButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.HelpActionButton.Location = New System.Drawing.Point(301, 332)
-        Me.HelpActionButton.Name = "Button6"
-        Me.HelpActionButton.Size = New System.Drawing.Size(76, 24)
-        Me.HelpActionButton.TabIndex = 1
-        Me.HelpActionButton.Text = "Выход"
+        Me.ExitButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ExitButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.ExitButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.ExitButton.Location = New System.Drawing.Point(301, 332)
+        Me.ExitButton.Name = "Button6"
+        Me.ExitButton.Size = New System.Drawing.Size(76, 24)
+        Me.ExitButton.TabIndex = 1
+        Me.ExitButton.Text = "Выход"
         '
         'PollTimer
         '
@@ -200,28 +200,28 @@ Partial Class MainForm
         '
         'Tray
         '
-        Me.Tray.ContextMenu = Me.RowContextMenu
+        Me.Tray.ContextMenu = Me.TrayMenu
         Me.Tray.Text = "AutoScreen .NET"
         '
-        'RowContextMenu
+        'TrayMenu
         '
-        Me.RowContextMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.ViewMenuItem, Me.HelpMenuItem, Me.FileMenuItem, Me.MenuDisable, Me.MenuItem4, Me.EditMenuItem})
+        Me.TrayMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.OpenMenuItem, Me.BrowserMenuItem, Me.EditorMenuItem, Me.MenuDisable, Me.MenuItem4, Me.ExitMenuItem})
         '
-        'ViewMenuItem
+        'OpenMenuItem
         '
-        Me.ViewMenuItem.Index = 0
-        Me.ViewMenuItem.Text = "Открыть AutoScreen"
+        Me.OpenMenuItem.Index = 0
+        Me.OpenMenuItem.Text = "Открыть AutoScreen"
         '
-        'HelpMenuItem
+        'BrowserMenuItem
         '
-        Me.HelpMenuItem.Index = 1
-        Me.HelpMenuItem.Text = "Обзор скриншотов"
+        Me.BrowserMenuItem.Index = 1
+        Me.BrowserMenuItem.Text = "Обзор скриншотов"
         '
-        'FileMenuItem
+        'EditorMenuItem
         '
-        Me.FileMenuItem.Enabled = False
-        Me.FileMenuItem.Index = 2
-        Me.FileMenuItem.Text = "Открыть в редакторе"
+        Me.EditorMenuItem.Enabled = False
+        Me.EditorMenuItem.Index = 2
+        Me.EditorMenuItem.Text = "Открыть в редакторе"
         '
         'MenuDisable
         '
@@ -233,20 +233,20 @@ Partial Class MainForm
         Me.MenuItem4.Index = 4
         Me.MenuItem4.Text = "-"
         '
-        'EditMenuItem
+        'ExitMenuItem
         '
-        Me.EditMenuItem.Index = 5
-        Me.EditMenuItem.Text = "Выход"
+        Me.ExitMenuItem.Index = 5
+        Me.ExitMenuItem.Text = "Выход"
         '
-        'Image1
+        'TrayIdleIcon
         '
-        Me.Image1.Icon = CType(resources.GetObject("Image1.Icon"), System.Drawing.Icon)
-        Me.Image1.Text = "NotifyIcon1"
+        Me.TrayIdleIcon.Icon = CType(resources.GetObject("Image1.Icon"), System.Drawing.Icon)
+        Me.TrayIdleIcon.Text = "NotifyIcon1"
         '
-        'Image2
+        'TrayBusyIcon
         '
-        Me.Image2.Icon = CType(resources.GetObject("Image2.Icon"), System.Drawing.Icon)
-        Me.Image2.Text = "NotifyIcon2"
+        Me.TrayBusyIcon.Icon = CType(resources.GetObject("Image2.Icon"), System.Drawing.Icon)
+        Me.TrayBusyIcon.Text = "NotifyIcon2"
         '
         'LabelK
         '
@@ -274,15 +274,15 @@ Partial Class MainForm
         Me.PictureBox1.TabStop = False
         Me.PictureBox1.Visible = False
         '
-        'Image3
+        'TrayOffIcon
         '
-        Me.Image3.Icon = CType(resources.GetObject("Image3.Icon"), System.Drawing.Icon)
-        Me.Image3.Text = "NotifyIcon3"
+        Me.TrayOffIcon.Icon = CType(resources.GetObject("Image3.Icon"), System.Drawing.Icon)
+        Me.TrayOffIcon.Text = "NotifyIcon3"
         '
-        'ColorD
+        'HueColorDialog
         '
-        Me.ColorD.Color = System.Drawing.Color.Lime
-        Me.ColorD.FullOpen = True
+        Me.HueColorDialog.Color = System.Drawing.Color.Lime
+        Me.HueColorDialog.FullOpen = True
         '
         'TabControl1
         '
@@ -300,7 +300,7 @@ Partial Class MainForm
         '
         Me.TabPage1.BackColor = System.Drawing.Color.Transparent
         Me.TabPage1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.TabPage1.Controls.Add(Me.OptionGroup)
+        Me.TabPage1.Controls.Add(Me.SaveGroup)
         Me.TabPage1.Controls.Add(Me.WatermarkGroup)
         Me.TabPage1.Location = New System.Drawing.Point(4, 23)
         Me.TabPage1.Name = "TabPage1"
@@ -308,145 +308,145 @@ Partial Class MainForm
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = "Настройки изображения"
         '
-        'OptionGroup
+        'SaveGroup
         '
-        Me.OptionGroup.Controls.Add(Me.BrowseButton)
-        Me.OptionGroup.Controls.Add(Me.FilterTextBox)
-        Me.OptionGroup.Controls.Add(Me.FilterLabel)
-        Me.OptionGroup.Controls.Add(Me.ScrollTrack)
-        Me.OptionGroup.Controls.Add(Me.StatusLabel)
-        Me.OptionGroup.Controls.Add(Me.ModeCombo)
-        Me.OptionGroup.Controls.Add(Me.ComboLabel)
-        Me.OptionGroup.Controls.Add(Me.RunButton)
-        Me.OptionGroup.Controls.Add(Me.PathTextBox)
-        Me.OptionGroup.Controls.Add(Me.PathLabel)
-        Me.OptionGroup.Location = New System.Drawing.Point(3, 3)
-        Me.OptionGroup.Name = "GroupBox3"
-        Me.OptionGroup.Size = New System.Drawing.Size(441, 140)
-        Me.OptionGroup.TabIndex = 43
-        Me.OptionGroup.TabStop = False
-        Me.OptionGroup.Text = "Сохранение"
+        Me.SaveGroup.Controls.Add(Me.TemplateHelpButton)
+        Me.SaveGroup.Controls.Add(Me.PrefixTextBox)
+        Me.SaveGroup.Controls.Add(Me.PrefixLabel)
+        Me.SaveGroup.Controls.Add(Me.JpegQualityTrack)
+        Me.SaveGroup.Controls.Add(Me.JpegQualityLabel)
+        Me.SaveGroup.Controls.Add(Me.FormatCombo)
+        Me.SaveGroup.Controls.Add(Me.FormatLabel)
+        Me.SaveGroup.Controls.Add(Me.BrowseFolderButton)
+        Me.SaveGroup.Controls.Add(Me.SaveFolderTextBox)
+        Me.SaveGroup.Controls.Add(Me.SaveFolderLabel)
+        Me.SaveGroup.Location = New System.Drawing.Point(3, 3)
+        Me.SaveGroup.Name = "GroupBox3"
+        Me.SaveGroup.Size = New System.Drawing.Size(441, 140)
+        Me.SaveGroup.TabIndex = 43
+        Me.SaveGroup.TabStop = False
+        Me.SaveGroup.Text = "Сохранение"
         '
-        'BrowseButton
+        'TemplateHelpButton
         '
-        Me.BrowseButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.BrowseButton.Location = New System.Drawing.Point(372, 111)
-        Me.BrowseButton.Name = "Button9"
-        Me.BrowseButton.Size = New System.Drawing.Size(61, 20)
-        Me.BrowseButton.TabIndex = 53
-        Me.BrowseButton.Text = "Справка"
-        Me.BrowseButton.UseVisualStyleBackColor = True
+        Me.TemplateHelpButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.TemplateHelpButton.Location = New System.Drawing.Point(372, 111)
+        Me.TemplateHelpButton.Name = "Button9"
+        Me.TemplateHelpButton.Size = New System.Drawing.Size(61, 20)
+        Me.TemplateHelpButton.TabIndex = 53
+        Me.TemplateHelpButton.Text = "Справка"
+        Me.TemplateHelpButton.UseVisualStyleBackColor = True
         '
-        'FilterTextBox
+        'PrefixTextBox
         '
-        Me.FilterTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.FilterTextBox.Location = New System.Drawing.Point(219, 111)
-        Me.FilterTextBox.Name = "TextBox2"
-        Me.FilterTextBox.Size = New System.Drawing.Size(147, 20)
-        Me.FilterTextBox.TabIndex = 51
-        Me.FilterTextBox.Text = "Shot [y].[m].[d] - [t] - [c] ([e])"
+        Me.PrefixTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.PrefixTextBox.Location = New System.Drawing.Point(219, 111)
+        Me.PrefixTextBox.Name = "TextBox2"
+        Me.PrefixTextBox.Size = New System.Drawing.Size(147, 20)
+        Me.PrefixTextBox.TabIndex = 51
+        Me.PrefixTextBox.Text = "Shot [y].[m].[d] - [t] - [c] ([e])"
         '
-        'FilterLabel
+        'PrefixLabel
         '
-        Me.FilterLabel.BackColor = System.Drawing.SystemColors.Control
-        Me.FilterLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.FilterLabel.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.FilterLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.FilterLabel.Location = New System.Drawing.Point(3, 114)
-        Me.FilterLabel.Name = "Label3"
-        Me.FilterLabel.Size = New System.Drawing.Size(210, 16)
-        Me.FilterLabel.TabIndex = 52
-        Me.FilterLabel.Text = "Префикс имени сохраняемых файлов:"
-        Me.FilterLabel.TextAlign = System.Drawing.ContentAlignment.TopRight
+        Me.PrefixLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.PrefixLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PrefixLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.PrefixLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.PrefixLabel.Location = New System.Drawing.Point(3, 114)
+        Me.PrefixLabel.Name = "Label3"
+        Me.PrefixLabel.Size = New System.Drawing.Size(210, 16)
+        Me.PrefixLabel.TabIndex = 52
+        Me.PrefixLabel.Text = "Префикс имени сохраняемых файлов:"
+        Me.PrefixLabel.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'ScrollTrack
+        'JpegQualityTrack
         '
-        Me.ScrollTrack.AutoSize = False
-        Me.ScrollTrack.BackColor = System.Drawing.SystemColors.Control
-        Me.ScrollTrack.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.ScrollTrack.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ScrollTrack.LargeChange = 10
-        Me.ScrollTrack.Location = New System.Drawing.Point(210, 88)
-        Me.ScrollTrack.Maximum = 100
-        Me.ScrollTrack.Name = "TrackBar1"
-        Me.ScrollTrack.Size = New System.Drawing.Size(223, 16)
-        Me.ScrollTrack.TabIndex = 49
-        Me.ScrollTrack.TickFrequency = 5
-        Me.ScrollTrack.Value = 90
+        Me.JpegQualityTrack.AutoSize = False
+        Me.JpegQualityTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.JpegQualityTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.JpegQualityTrack.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.JpegQualityTrack.LargeChange = 10
+        Me.JpegQualityTrack.Location = New System.Drawing.Point(210, 88)
+        Me.JpegQualityTrack.Maximum = 100
+        Me.JpegQualityTrack.Name = "TrackBar1"
+        Me.JpegQualityTrack.Size = New System.Drawing.Size(223, 16)
+        Me.JpegQualityTrack.TabIndex = 49
+        Me.JpegQualityTrack.TickFrequency = 5
+        Me.JpegQualityTrack.Value = 90
         '
-        'StatusLabel
+        'JpegQualityLabel
         '
-        Me.StatusLabel.BackColor = System.Drawing.SystemColors.Control
-        Me.StatusLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.StatusLabel.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.StatusLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.StatusLabel.Location = New System.Drawing.Point(11, 88)
-        Me.StatusLabel.Name = "Label2"
-        Me.StatusLabel.Size = New System.Drawing.Size(193, 16)
-        Me.StatusLabel.TabIndex = 50
-        Me.StatusLabel.Text = "Качество Jpeg-изображения:"
-        Me.StatusLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.JpegQualityLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.JpegQualityLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.JpegQualityLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.JpegQualityLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.JpegQualityLabel.Location = New System.Drawing.Point(11, 88)
+        Me.JpegQualityLabel.Name = "Label2"
+        Me.JpegQualityLabel.Size = New System.Drawing.Size(193, 16)
+        Me.JpegQualityLabel.TabIndex = 50
+        Me.JpegQualityLabel.Text = "Качество Jpeg-изображения:"
+        Me.JpegQualityLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ModeCombo
+        'FormatCombo
         '
-        Me.ModeCombo.BackColor = System.Drawing.SystemColors.Control
-        Me.ModeCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ModeCombo.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ModeCombo.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.ModeCombo.ItemHeight = 14
-        Me.ModeCombo.Items.AddRange(New Object() {"JPEG", "PNG-24", "TGA", "TIFF", "BMP", "GIF"})
-        Me.ModeCombo.Location = New System.Drawing.Point(344, 59)
-        Me.ModeCombo.Name = "ComboBox1"
-        Me.ModeCombo.Size = New System.Drawing.Size(89, 22)
-        Me.ModeCombo.TabIndex = 45
+        Me.FormatCombo.BackColor = System.Drawing.SystemColors.Control
+        Me.FormatCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.FormatCombo.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.FormatCombo.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.FormatCombo.ItemHeight = 14
+        Me.FormatCombo.Items.AddRange(New Object() {"JPEG", "PNG-24", "TGA", "TIFF", "BMP", "GIF"})
+        Me.FormatCombo.Location = New System.Drawing.Point(344, 59)
+        Me.FormatCombo.Name = "ComboBox1"
+        Me.FormatCombo.Size = New System.Drawing.Size(89, 22)
+        Me.FormatCombo.TabIndex = 45
         '
-        'ComboLabel
+        'FormatLabel
         '
-        Me.ComboLabel.BackColor = System.Drawing.SystemColors.Control
-        Me.ComboLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ComboLabel.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.ComboLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ComboLabel.Location = New System.Drawing.Point(74, 61)
-        Me.ComboLabel.Name = "Label5"
-        Me.ComboLabel.Size = New System.Drawing.Size(264, 16)
-        Me.ComboLabel.TabIndex = 48
-        Me.ComboLabel.Text = "Сохранять в формате:"
-        Me.ComboLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.FormatLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.FormatLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.FormatLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.FormatLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.FormatLabel.Location = New System.Drawing.Point(74, 61)
+        Me.FormatLabel.Name = "Label5"
+        Me.FormatLabel.Size = New System.Drawing.Size(264, 16)
+        Me.FormatLabel.TabIndex = 48
+        Me.FormatLabel.Text = "Сохранять в формате:"
+        Me.FormatLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'RunButton
+        'BrowseFolderButton
         '
-        Me.RunButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.RunButton.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.RunButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.RunButton.Location = New System.Drawing.Point(393, 33)
-        Me.RunButton.Name = "Button1"
-        Me.RunButton.Size = New System.Drawing.Size(42, 20)
-        Me.RunButton.TabIndex = 44
-        Me.RunButton.Text = "..."
+        Me.BrowseFolderButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.BrowseFolderButton.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.BrowseFolderButton.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BrowseFolderButton.Location = New System.Drawing.Point(393, 33)
+        Me.BrowseFolderButton.Name = "Button1"
+        Me.BrowseFolderButton.Size = New System.Drawing.Size(42, 20)
+        Me.BrowseFolderButton.TabIndex = 44
+        Me.BrowseFolderButton.Text = "..."
         '
-        'PathTextBox
+        'SaveFolderTextBox
         '
-        Me.PathTextBox.BackColor = System.Drawing.SystemColors.Control
-        Me.PathTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.PathTextBox.Location = New System.Drawing.Point(8, 33)
-        Me.PathTextBox.Name = "TextBox1"
-        Me.PathTextBox.ReadOnly = True
-        Me.PathTextBox.Size = New System.Drawing.Size(379, 20)
-        Me.PathTextBox.TabIndex = 47
-        Me.PathTextBox.TabStop = False
-        Me.PathTextBox.Text = "TextBox1"
+        Me.SaveFolderTextBox.BackColor = System.Drawing.SystemColors.Control
+        Me.SaveFolderTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SaveFolderTextBox.Location = New System.Drawing.Point(8, 33)
+        Me.SaveFolderTextBox.Name = "TextBox1"
+        Me.SaveFolderTextBox.ReadOnly = True
+        Me.SaveFolderTextBox.Size = New System.Drawing.Size(379, 20)
+        Me.SaveFolderTextBox.TabIndex = 47
+        Me.SaveFolderTextBox.TabStop = False
+        Me.SaveFolderTextBox.Text = "TextBox1"
         '
-        'PathLabel
+        'SaveFolderLabel
         '
-        Me.PathLabel.BackColor = System.Drawing.SystemColors.Control
-        Me.PathLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.PathLabel.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.PathLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.PathLabel.Location = New System.Drawing.Point(8, 16)
-        Me.PathLabel.Name = "Label1"
-        Me.PathLabel.Size = New System.Drawing.Size(368, 16)
-        Me.PathLabel.TabIndex = 46
-        Me.PathLabel.Text = "Папка для сохранения:"
+        Me.SaveFolderLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.SaveFolderLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.SaveFolderLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SaveFolderLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.SaveFolderLabel.Location = New System.Drawing.Point(8, 16)
+        Me.SaveFolderLabel.Name = "Label1"
+        Me.SaveFolderLabel.Size = New System.Drawing.Size(368, 16)
+        Me.SaveFolderLabel.TabIndex = 46
+        Me.SaveFolderLabel.Text = "Папка для сохранения:"
         '
         'WatermarkGroup
         '
@@ -456,7 +456,7 @@ Partial Class MainForm
         Me.WatermarkGroup.Controls.Add(Me.MarginLabel)
         Me.WatermarkGroup.Controls.Add(Me.MarginUpDown)
         Me.WatermarkGroup.Controls.Add(Me.CornerGroup)
-        Me.WatermarkGroup.Controls.Add(Me.OptionCheck)
+        Me.WatermarkGroup.Controls.Add(Me.WatermarkCheck)
         Me.WatermarkGroup.Location = New System.Drawing.Point(3, 149)
         Me.WatermarkGroup.Name = "GroupBox2"
         Me.WatermarkGroup.Size = New System.Drawing.Size(441, 101)
@@ -518,9 +518,9 @@ Partial Class MainForm
         'CornerGroup
         '
         Me.CornerGroup.Controls.Add(Me.RightDownRadio)
-        Me.CornerGroup.Controls.Add(Me.FirstRadio)
-        Me.CornerGroup.Controls.Add(Me.SecondRadio)
-        Me.CornerGroup.Controls.Add(Me.ThirdRadio)
+        Me.CornerGroup.Controls.Add(Me.LeftDownRadio)
+        Me.CornerGroup.Controls.Add(Me.RightUpRadio)
+        Me.CornerGroup.Controls.Add(Me.LeftUpRadio)
         Me.CornerGroup.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.CornerGroup.Location = New System.Drawing.Point(276, 12)
         Me.CornerGroup.Name = "GroupBox1"
@@ -541,532 +541,532 @@ Partial Class MainForm
         Me.RightDownRadio.TabStop = True
         Me.RightDownRadio.UseVisualStyleBackColor = False
         '
-        'FirstRadio
+        'LeftDownRadio
         '
-        Me.FirstRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FirstRadio.AutoSize = True
-        Me.FirstRadio.BackColor = System.Drawing.Color.Transparent
-        Me.FirstRadio.Location = New System.Drawing.Point(3, 35)
-        Me.FirstRadio.Name = "LeftDown"
-        Me.FirstRadio.Size = New System.Drawing.Size(14, 13)
-        Me.FirstRadio.TabIndex = 9
-        Me.FirstRadio.TabStop = True
-        Me.FirstRadio.UseVisualStyleBackColor = False
+        Me.LeftDownRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.LeftDownRadio.AutoSize = True
+        Me.LeftDownRadio.BackColor = System.Drawing.Color.Transparent
+        Me.LeftDownRadio.Location = New System.Drawing.Point(3, 35)
+        Me.LeftDownRadio.Name = "LeftDown"
+        Me.LeftDownRadio.Size = New System.Drawing.Size(14, 13)
+        Me.LeftDownRadio.TabIndex = 9
+        Me.LeftDownRadio.TabStop = True
+        Me.LeftDownRadio.UseVisualStyleBackColor = False
         '
-        'SecondRadio
+        'RightUpRadio
         '
-        Me.SecondRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SecondRadio.AutoSize = True
-        Me.SecondRadio.BackColor = System.Drawing.Color.Transparent
-        Me.SecondRadio.Location = New System.Drawing.Point(46, 10)
-        Me.SecondRadio.Name = "RightUp"
-        Me.SecondRadio.Size = New System.Drawing.Size(14, 13)
-        Me.SecondRadio.TabIndex = 8
-        Me.SecondRadio.TabStop = True
-        Me.SecondRadio.UseVisualStyleBackColor = False
+        Me.RightUpRadio.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.RightUpRadio.AutoSize = True
+        Me.RightUpRadio.BackColor = System.Drawing.Color.Transparent
+        Me.RightUpRadio.Location = New System.Drawing.Point(46, 10)
+        Me.RightUpRadio.Name = "RightUp"
+        Me.RightUpRadio.Size = New System.Drawing.Size(14, 13)
+        Me.RightUpRadio.TabIndex = 8
+        Me.RightUpRadio.TabStop = True
+        Me.RightUpRadio.UseVisualStyleBackColor = False
         '
-        'ThirdRadio
+        'LeftUpRadio
         '
-        Me.ThirdRadio.AutoSize = True
-        Me.ThirdRadio.BackColor = System.Drawing.Color.Transparent
-        Me.ThirdRadio.Location = New System.Drawing.Point(3, 10)
-        Me.ThirdRadio.Name = "LeftUp"
-        Me.ThirdRadio.Size = New System.Drawing.Size(14, 13)
-        Me.ThirdRadio.TabIndex = 7
-        Me.ThirdRadio.TabStop = True
-        Me.ThirdRadio.UseVisualStyleBackColor = False
+        Me.LeftUpRadio.AutoSize = True
+        Me.LeftUpRadio.BackColor = System.Drawing.Color.Transparent
+        Me.LeftUpRadio.Location = New System.Drawing.Point(3, 10)
+        Me.LeftUpRadio.Name = "LeftUp"
+        Me.LeftUpRadio.Size = New System.Drawing.Size(14, 13)
+        Me.LeftUpRadio.TabIndex = 7
+        Me.LeftUpRadio.TabStop = True
+        Me.LeftUpRadio.UseVisualStyleBackColor = False
         '
-        'OptionCheck
+        'WatermarkCheck
         '
-        Me.OptionCheck.AutoSize = True
-        Me.OptionCheck.BackColor = System.Drawing.SystemColors.Control
-        Me.OptionCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.OptionCheck.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.OptionCheck.Location = New System.Drawing.Point(8, 16)
-        Me.OptionCheck.Name = "CheckBox8"
-        Me.OptionCheck.Size = New System.Drawing.Size(163, 19)
-        Me.OptionCheck.TabIndex = 42
-        Me.OptionCheck.Text = "Рисовать ""водяной знак"":"
-        Me.OptionCheck.UseVisualStyleBackColor = False
+        Me.WatermarkCheck.AutoSize = True
+        Me.WatermarkCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.WatermarkCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.WatermarkCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.WatermarkCheck.Location = New System.Drawing.Point(8, 16)
+        Me.WatermarkCheck.Name = "CheckBox8"
+        Me.WatermarkCheck.Size = New System.Drawing.Size(163, 19)
+        Me.WatermarkCheck.TabIndex = 42
+        Me.WatermarkCheck.Text = "Рисовать ""водяной знак"":"
+        Me.WatermarkCheck.UseVisualStyleBackColor = False
         '
         'TabPage2
         '
-        Me.TabPage2.Controls.Add(Me.VolumeTrack)
-        Me.TabPage2.Controls.Add(Me.ActiveCheck)
-        Me.TabPage2.Controls.Add(Me.NameTextBox)
-        Me.TabPage2.Controls.Add(Me.NameLabel)
-        Me.TabPage2.Controls.Add(Me.SizeTextBox)
-        Me.TabPage2.Controls.Add(Me.EnableCheck)
-        Me.TabPage2.Controls.Add(Me.PictureBox2)
-        Me.TabPage2.Controls.Add(Me.Button7)
-        Me.TabPage2.Controls.Add(Me.Label8)
-        Me.TabPage2.Controls.Add(Me.TrackBar8)
-        Me.TabPage2.Controls.Add(Me.CheckBox13)
-        Me.TabPage2.Controls.Add(Me.CheckBox12)
-        Me.TabPage2.Controls.Add(Me.TrackBar7)
-        Me.TabPage2.Controls.Add(Me.CheckBox11)
-        Me.TabPage2.Controls.Add(Me.TrackBar6)
-        Me.TabPage2.Controls.Add(Me.CheckBox10)
-        Me.TabPage2.Controls.Add(Me.TrackBar5)
-        Me.TabPage2.Controls.Add(Me.CheckBox9)
-        Me.TabPage2.Controls.Add(Me.TrackBar3)
-        Me.TabPage2.Controls.Add(Me.CheckBox7)
-        Me.TabPage2.Controls.Add(Me.CheckBox5)
-        Me.TabPage2.Controls.Add(Me.CheckBox6)
-        Me.TabPage2.Controls.Add(Me.CheckBox4)
-        Me.TabPage2.Controls.Add(Me.TrackBar4)
-        Me.TabPage2.Controls.Add(Me.CaptionLabel)
-        Me.TabPage2.Controls.Add(Me.HintLabel)
+        Me.TabPage2.Controls.Add(Me.PercentTrack)
+        Me.TabPage2.Controls.Add(Me.PercentCheck)
+        Me.TabPage2.Controls.Add(Me.ResizeHeightTextBox)
+        Me.TabPage2.Controls.Add(Me.ResizeTimesLabel)
+        Me.TabPage2.Controls.Add(Me.ResizeWidthTextBox)
+        Me.TabPage2.Controls.Add(Me.ResizeCheck)
+        Me.TabPage2.Controls.Add(Me.HueColorBox)
+        Me.TabPage2.Controls.Add(Me.HueColorButton)
+        Me.TabPage2.Controls.Add(Me.HuePercentLabel)
+        Me.TabPage2.Controls.Add(Me.HueTrack)
+        Me.TabPage2.Controls.Add(Me.HueCheck)
+        Me.TabPage2.Controls.Add(Me.FocusRestorationCheck)
+        Me.TabPage2.Controls.Add(Me.SaturationTrack)
+        Me.TabPage2.Controls.Add(Me.SaturationCheck)
+        Me.TabPage2.Controls.Add(Me.ContrastTrack)
+        Me.TabPage2.Controls.Add(Me.ContrastCheck)
+        Me.TabPage2.Controls.Add(Me.BrightnessTrack)
+        Me.TabPage2.Controls.Add(Me.BrightnessCheck)
+        Me.TabPage2.Controls.Add(Me.SharpenTrack)
+        Me.TabPage2.Controls.Add(Me.EmbossCheck)
+        Me.TabPage2.Controls.Add(Me.SmoothCheck)
+        Me.TabPage2.Controls.Add(Me.NegativeCheck)
+        Me.TabPage2.Controls.Add(Me.SharpenCheck)
+        Me.TabPage2.Controls.Add(Me.SmoothTrack)
+        Me.TabPage2.Controls.Add(Me.RightSeparatorLabel)
+        Me.TabPage2.Controls.Add(Me.LeftSeparatorLabel)
         Me.TabPage2.Location = New System.Drawing.Point(4, 23)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Size = New System.Drawing.Size(449, 255)
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "Эффекты"
         '
-        'VolumeTrack
+        'PercentTrack
         '
-        Me.VolumeTrack.AutoSize = False
-        Me.VolumeTrack.BackColor = System.Drawing.SystemColors.Control
-        Me.VolumeTrack.Location = New System.Drawing.Point(4, 180)
-        Me.VolumeTrack.Maximum = 100
-        Me.VolumeTrack.Minimum = 1
-        Me.VolumeTrack.Name = "TrackBar2"
-        Me.VolumeTrack.Size = New System.Drawing.Size(192, 16)
-        Me.VolumeTrack.TabIndex = 65
-        Me.VolumeTrack.TickFrequency = 5
-        Me.VolumeTrack.Value = 50
+        Me.PercentTrack.AutoSize = False
+        Me.PercentTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.PercentTrack.Location = New System.Drawing.Point(4, 180)
+        Me.PercentTrack.Maximum = 100
+        Me.PercentTrack.Minimum = 1
+        Me.PercentTrack.Name = "TrackBar2"
+        Me.PercentTrack.Size = New System.Drawing.Size(192, 16)
+        Me.PercentTrack.TabIndex = 65
+        Me.PercentTrack.TickFrequency = 5
+        Me.PercentTrack.Value = 50
         '
-        'ActiveCheck
+        'PercentCheck
         '
-        Me.ActiveCheck.AutoSize = True
-        Me.ActiveCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ActiveCheck.Location = New System.Drawing.Point(8, 159)
-        Me.ActiveCheck.Name = "CheckBox17"
-        Me.ActiveCheck.Size = New System.Drawing.Size(142, 19)
-        Me.ActiveCheck.TabIndex = 64
-        Me.ActiveCheck.Text = "Размер изображения:"
-        Me.ActiveCheck.UseVisualStyleBackColor = True
+        Me.PercentCheck.AutoSize = True
+        Me.PercentCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PercentCheck.Location = New System.Drawing.Point(8, 159)
+        Me.PercentCheck.Name = "CheckBox17"
+        Me.PercentCheck.Size = New System.Drawing.Size(142, 19)
+        Me.PercentCheck.TabIndex = 64
+        Me.PercentCheck.Text = "Размер изображения:"
+        Me.PercentCheck.UseVisualStyleBackColor = True
         '
-        'NameTextBox
+        'ResizeHeightTextBox
         '
-        Me.NameTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.NameTextBox.Location = New System.Drawing.Point(100, 228)
-        Me.NameTextBox.MaxLength = 8
-        Me.NameTextBox.Name = "TextBox4"
-        Me.NameTextBox.Size = New System.Drawing.Size(72, 20)
-        Me.NameTextBox.TabIndex = 61
-        Me.NameTextBox.Text = "768"
+        Me.ResizeHeightTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ResizeHeightTextBox.Location = New System.Drawing.Point(100, 228)
+        Me.ResizeHeightTextBox.MaxLength = 8
+        Me.ResizeHeightTextBox.Name = "TextBox4"
+        Me.ResizeHeightTextBox.Size = New System.Drawing.Size(72, 20)
+        Me.ResizeHeightTextBox.TabIndex = 61
+        Me.ResizeHeightTextBox.Text = "768"
         '
-        'NameLabel
+        'ResizeTimesLabel
         '
-        Me.NameLabel.BackColor = System.Drawing.SystemColors.Control
-        Me.NameLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.NameLabel.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.NameLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.NameLabel.Location = New System.Drawing.Point(86, 232)
-        Me.NameLabel.Name = "Label6"
-        Me.NameLabel.Size = New System.Drawing.Size(8, 16)
-        Me.NameLabel.TabIndex = 62
-        Me.NameLabel.Text = "x"
+        Me.ResizeTimesLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.ResizeTimesLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.ResizeTimesLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ResizeTimesLabel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.ResizeTimesLabel.Location = New System.Drawing.Point(86, 232)
+        Me.ResizeTimesLabel.Name = "Label6"
+        Me.ResizeTimesLabel.Size = New System.Drawing.Size(8, 16)
+        Me.ResizeTimesLabel.TabIndex = 62
+        Me.ResizeTimesLabel.Text = "x"
         '
-        'SizeTextBox
+        'ResizeWidthTextBox
         '
-        Me.SizeTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.SizeTextBox.Location = New System.Drawing.Point(8, 228)
-        Me.SizeTextBox.MaxLength = 8
-        Me.SizeTextBox.Name = "TextBox3"
-        Me.SizeTextBox.Size = New System.Drawing.Size(72, 20)
-        Me.SizeTextBox.TabIndex = 60
-        Me.SizeTextBox.Text = "1024"
+        Me.ResizeWidthTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ResizeWidthTextBox.Location = New System.Drawing.Point(8, 228)
+        Me.ResizeWidthTextBox.MaxLength = 8
+        Me.ResizeWidthTextBox.Name = "TextBox3"
+        Me.ResizeWidthTextBox.Size = New System.Drawing.Size(72, 20)
+        Me.ResizeWidthTextBox.TabIndex = 60
+        Me.ResizeWidthTextBox.Text = "1024"
         '
-        'EnableCheck
+        'ResizeCheck
         '
-        Me.EnableCheck.BackColor = System.Drawing.SystemColors.Control
-        Me.EnableCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.EnableCheck.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.EnableCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.EnableCheck.Location = New System.Drawing.Point(7, 206)
-        Me.EnableCheck.Name = "CheckBox3"
-        Me.EnableCheck.Size = New System.Drawing.Size(185, 16)
-        Me.EnableCheck.TabIndex = 59
-        Me.EnableCheck.Text = "Растягивать/сжимать в:"
-        Me.EnableCheck.UseVisualStyleBackColor = False
+        Me.ResizeCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.ResizeCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.ResizeCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ResizeCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.ResizeCheck.Location = New System.Drawing.Point(7, 206)
+        Me.ResizeCheck.Name = "CheckBox3"
+        Me.ResizeCheck.Size = New System.Drawing.Size(185, 16)
+        Me.ResizeCheck.TabIndex = 59
+        Me.ResizeCheck.Text = "Растягивать/сжимать в:"
+        Me.ResizeCheck.UseVisualStyleBackColor = False
         '
-        'PictureBox2
+        'HueColorBox
         '
-        Me.PictureBox2.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.PictureBox2.ErrorImage = Nothing
-        Me.PictureBox2.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.PictureBox2.InitialImage = Nothing
-        Me.PictureBox2.Location = New System.Drawing.Point(399, 224)
-        Me.PictureBox2.Name = "PictureBox2"
-        Me.PictureBox2.Size = New System.Drawing.Size(24, 24)
-        Me.PictureBox2.TabIndex = 58
-        Me.PictureBox2.TabStop = False
+        Me.HueColorBox.BackColor = System.Drawing.Color.Transparent
+        Me.HueColorBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.HueColorBox.ErrorImage = Nothing
+        Me.HueColorBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HueColorBox.InitialImage = Nothing
+        Me.HueColorBox.Location = New System.Drawing.Point(399, 224)
+        Me.HueColorBox.Name = "PictureBox2"
+        Me.HueColorBox.Size = New System.Drawing.Size(24, 24)
+        Me.HueColorBox.TabIndex = 58
+        Me.HueColorBox.TabStop = False
         '
-        'Button7
+        'HueColorButton
         '
-        Me.Button7.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.Button7.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.Button7.Location = New System.Drawing.Point(233, 224)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(160, 24)
-        Me.Button7.TabIndex = 16
-        Me.Button7.Text = "Select color"
+        Me.HueColorButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HueColorButton.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HueColorButton.Location = New System.Drawing.Point(233, 224)
+        Me.HueColorButton.Name = "Button7"
+        Me.HueColorButton.Size = New System.Drawing.Size(160, 24)
+        Me.HueColorButton.TabIndex = 16
+        Me.HueColorButton.Text = "Select color"
         '
-        'Label8
+        'HuePercentLabel
         '
-        Me.Label8.BackColor = System.Drawing.SystemColors.Control
-        Me.Label8.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.Label8.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.Label8.Location = New System.Drawing.Point(230, 180)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(185, 16)
-        Me.Label8.TabIndex = 56
-        Me.Label8.Text = "Percentage:"
+        Me.HuePercentLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.HuePercentLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HuePercentLabel.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HuePercentLabel.Location = New System.Drawing.Point(230, 180)
+        Me.HuePercentLabel.Name = "Label8"
+        Me.HuePercentLabel.Size = New System.Drawing.Size(185, 16)
+        Me.HuePercentLabel.TabIndex = 56
+        Me.HuePercentLabel.Text = "Percentage:"
         '
-        'TrackBar8
+        'HueTrack
         '
-        Me.TrackBar8.AutoSize = False
-        Me.TrackBar8.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar8.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar8.Location = New System.Drawing.Point(223, 199)
-        Me.TrackBar8.Maximum = 100
-        Me.TrackBar8.Name = "TrackBar8"
-        Me.TrackBar8.Size = New System.Drawing.Size(200, 16)
-        Me.TrackBar8.TabIndex = 15
-        Me.TrackBar8.TickFrequency = 5
-        Me.TrackBar8.Value = 50
+        Me.HueTrack.AutoSize = False
+        Me.HueTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.HueTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HueTrack.Location = New System.Drawing.Point(223, 199)
+        Me.HueTrack.Maximum = 100
+        Me.HueTrack.Name = "TrackBar8"
+        Me.HueTrack.Size = New System.Drawing.Size(200, 16)
+        Me.HueTrack.TabIndex = 15
+        Me.HueTrack.TickFrequency = 5
+        Me.HueTrack.Value = 50
         '
-        'CheckBox13
+        'HueCheck
         '
-        Me.CheckBox13.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox13.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox13.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox13.Location = New System.Drawing.Point(230, 161)
-        Me.CheckBox13.Name = "CheckBox13"
-        Me.CheckBox13.Size = New System.Drawing.Size(185, 16)
-        Me.CheckBox13.TabIndex = 14
-        Me.CheckBox13.Text = "Hue"
-        Me.CheckBox13.UseVisualStyleBackColor = False
+        Me.HueCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.HueCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HueCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HueCheck.Location = New System.Drawing.Point(230, 161)
+        Me.HueCheck.Name = "CheckBox13"
+        Me.HueCheck.Size = New System.Drawing.Size(185, 16)
+        Me.HueCheck.TabIndex = 14
+        Me.HueCheck.Text = "Hue"
+        Me.HueCheck.UseVisualStyleBackColor = False
         '
-        'CheckBox12
+        'FocusRestorationCheck
         '
-        Me.CheckBox12.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox12.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox12.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox12.Location = New System.Drawing.Point(8, 44)
-        Me.CheckBox12.Name = "CheckBox12"
-        Me.CheckBox12.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox12.TabIndex = 3
-        Me.CheckBox12.Text = "Focus restoration"
-        Me.CheckBox12.UseVisualStyleBackColor = False
+        Me.FocusRestorationCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.FocusRestorationCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.FocusRestorationCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.FocusRestorationCheck.Location = New System.Drawing.Point(8, 44)
+        Me.FocusRestorationCheck.Name = "CheckBox12"
+        Me.FocusRestorationCheck.Size = New System.Drawing.Size(176, 16)
+        Me.FocusRestorationCheck.TabIndex = 3
+        Me.FocusRestorationCheck.Text = "Focus restoration"
+        Me.FocusRestorationCheck.UseVisualStyleBackColor = False
         '
-        'TrackBar7
+        'SaturationTrack
         '
-        Me.TrackBar7.AutoSize = False
-        Me.TrackBar7.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar7.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar7.Location = New System.Drawing.Point(223, 123)
-        Me.TrackBar7.Maximum = 100
-        Me.TrackBar7.Minimum = -100
-        Me.TrackBar7.Name = "TrackBar7"
-        Me.TrackBar7.Size = New System.Drawing.Size(200, 16)
-        Me.TrackBar7.TabIndex = 13
-        Me.TrackBar7.TickFrequency = 10
+        Me.SaturationTrack.AutoSize = False
+        Me.SaturationTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.SaturationTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SaturationTrack.Location = New System.Drawing.Point(223, 123)
+        Me.SaturationTrack.Maximum = 100
+        Me.SaturationTrack.Minimum = -100
+        Me.SaturationTrack.Name = "TrackBar7"
+        Me.SaturationTrack.Size = New System.Drawing.Size(200, 16)
+        Me.SaturationTrack.TabIndex = 13
+        Me.SaturationTrack.TickFrequency = 10
         '
-        'CheckBox11
+        'SaturationCheck
         '
-        Me.CheckBox11.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox11.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox11.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox11.Location = New System.Drawing.Point(230, 107)
-        Me.CheckBox11.Name = "CheckBox11"
-        Me.CheckBox11.Size = New System.Drawing.Size(169, 16)
-        Me.CheckBox11.TabIndex = 12
-        Me.CheckBox11.Text = "Saturation"
-        Me.CheckBox11.UseVisualStyleBackColor = False
+        Me.SaturationCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.SaturationCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.SaturationCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SaturationCheck.Location = New System.Drawing.Point(230, 107)
+        Me.SaturationCheck.Name = "CheckBox11"
+        Me.SaturationCheck.Size = New System.Drawing.Size(169, 16)
+        Me.SaturationCheck.TabIndex = 12
+        Me.SaturationCheck.Text = "Saturation"
+        Me.SaturationCheck.UseVisualStyleBackColor = False
         '
-        'TrackBar6
+        'ContrastTrack
         '
-        Me.TrackBar6.AutoSize = False
-        Me.TrackBar6.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar6.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar6.Location = New System.Drawing.Point(223, 77)
-        Me.TrackBar6.Maximum = 100
-        Me.TrackBar6.Minimum = -100
-        Me.TrackBar6.Name = "TrackBar6"
-        Me.TrackBar6.Size = New System.Drawing.Size(200, 16)
-        Me.TrackBar6.TabIndex = 11
-        Me.TrackBar6.TickFrequency = 10
+        Me.ContrastTrack.AutoSize = False
+        Me.ContrastTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.ContrastTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ContrastTrack.Location = New System.Drawing.Point(223, 77)
+        Me.ContrastTrack.Maximum = 100
+        Me.ContrastTrack.Minimum = -100
+        Me.ContrastTrack.Name = "TrackBar6"
+        Me.ContrastTrack.Size = New System.Drawing.Size(200, 16)
+        Me.ContrastTrack.TabIndex = 11
+        Me.ContrastTrack.TickFrequency = 10
         '
-        'CheckBox10
+        'ContrastCheck
         '
-        Me.CheckBox10.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox10.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox10.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox10.Location = New System.Drawing.Point(230, 61)
-        Me.CheckBox10.Name = "CheckBox10"
-        Me.CheckBox10.Size = New System.Drawing.Size(169, 16)
-        Me.CheckBox10.TabIndex = 10
-        Me.CheckBox10.Text = "Contrast"
-        Me.CheckBox10.UseVisualStyleBackColor = False
+        Me.ContrastCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.ContrastCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.ContrastCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.ContrastCheck.Location = New System.Drawing.Point(230, 61)
+        Me.ContrastCheck.Name = "CheckBox10"
+        Me.ContrastCheck.Size = New System.Drawing.Size(169, 16)
+        Me.ContrastCheck.TabIndex = 10
+        Me.ContrastCheck.Text = "Contrast"
+        Me.ContrastCheck.UseVisualStyleBackColor = False
         '
-        'TrackBar5
+        'BrightnessTrack
         '
-        Me.TrackBar5.AutoSize = False
-        Me.TrackBar5.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar5.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar5.Location = New System.Drawing.Point(223, 31)
-        Me.TrackBar5.Maximum = 100
-        Me.TrackBar5.Minimum = -100
-        Me.TrackBar5.Name = "TrackBar5"
-        Me.TrackBar5.Size = New System.Drawing.Size(200, 16)
-        Me.TrackBar5.TabIndex = 9
-        Me.TrackBar5.TickFrequency = 10
+        Me.BrightnessTrack.AutoSize = False
+        Me.BrightnessTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.BrightnessTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.BrightnessTrack.Location = New System.Drawing.Point(223, 31)
+        Me.BrightnessTrack.Maximum = 100
+        Me.BrightnessTrack.Minimum = -100
+        Me.BrightnessTrack.Name = "TrackBar5"
+        Me.BrightnessTrack.Size = New System.Drawing.Size(200, 16)
+        Me.BrightnessTrack.TabIndex = 9
+        Me.BrightnessTrack.TickFrequency = 10
         '
-        'CheckBox9
+        'BrightnessCheck
         '
-        Me.CheckBox9.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox9.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox9.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox9.Location = New System.Drawing.Point(230, 15)
-        Me.CheckBox9.Name = "CheckBox9"
-        Me.CheckBox9.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox9.TabIndex = 8
-        Me.CheckBox9.Text = "Brightness"
-        Me.CheckBox9.UseVisualStyleBackColor = False
+        Me.BrightnessCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.BrightnessCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.BrightnessCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.BrightnessCheck.Location = New System.Drawing.Point(230, 15)
+        Me.BrightnessCheck.Name = "CheckBox9"
+        Me.BrightnessCheck.Size = New System.Drawing.Size(176, 16)
+        Me.BrightnessCheck.TabIndex = 8
+        Me.BrightnessCheck.Text = "Brightness"
+        Me.BrightnessCheck.UseVisualStyleBackColor = False
         '
-        'TrackBar3
+        'SharpenTrack
         '
-        Me.TrackBar3.AutoSize = False
-        Me.TrackBar3.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar3.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar3.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.TrackBar3.Location = New System.Drawing.Point(4, 92)
-        Me.TrackBar3.Maximum = 90
-        Me.TrackBar3.Minimum = 1
-        Me.TrackBar3.Name = "TrackBar3"
-        Me.TrackBar3.Size = New System.Drawing.Size(192, 16)
-        Me.TrackBar3.TabIndex = 5
-        Me.TrackBar3.TickFrequency = 10
-        Me.TrackBar3.Value = 30
+        Me.SharpenTrack.AutoSize = False
+        Me.SharpenTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.SharpenTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SharpenTrack.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.SharpenTrack.Location = New System.Drawing.Point(4, 92)
+        Me.SharpenTrack.Maximum = 90
+        Me.SharpenTrack.Minimum = 1
+        Me.SharpenTrack.Name = "TrackBar3"
+        Me.SharpenTrack.Size = New System.Drawing.Size(192, 16)
+        Me.SharpenTrack.TabIndex = 5
+        Me.SharpenTrack.TickFrequency = 10
+        Me.SharpenTrack.Value = 30
         '
-        'CheckBox7
+        'EmbossCheck
         '
-        Me.CheckBox7.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox7.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox7.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox7.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CheckBox7.Location = New System.Drawing.Point(8, 25)
-        Me.CheckBox7.Name = "CheckBox7"
-        Me.CheckBox7.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox7.TabIndex = 2
-        Me.CheckBox7.Text = "Тиснение"
-        Me.CheckBox7.UseVisualStyleBackColor = False
+        Me.EmbossCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.EmbossCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.EmbossCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.EmbossCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.EmbossCheck.Location = New System.Drawing.Point(8, 25)
+        Me.EmbossCheck.Name = "CheckBox7"
+        Me.EmbossCheck.Size = New System.Drawing.Size(176, 16)
+        Me.EmbossCheck.TabIndex = 2
+        Me.EmbossCheck.Text = "Тиснение"
+        Me.EmbossCheck.UseVisualStyleBackColor = False
         '
-        'CheckBox5
+        'SmoothCheck
         '
-        Me.CheckBox5.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox5.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox5.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox5.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CheckBox5.Location = New System.Drawing.Point(8, 114)
-        Me.CheckBox5.Name = "CheckBox5"
-        Me.CheckBox5.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox5.TabIndex = 6
-        Me.CheckBox5.Text = "Размытие"
-        Me.CheckBox5.UseVisualStyleBackColor = False
+        Me.SmoothCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.SmoothCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.SmoothCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SmoothCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.SmoothCheck.Location = New System.Drawing.Point(8, 114)
+        Me.SmoothCheck.Name = "CheckBox5"
+        Me.SmoothCheck.Size = New System.Drawing.Size(176, 16)
+        Me.SmoothCheck.TabIndex = 6
+        Me.SmoothCheck.Text = "Размытие"
+        Me.SmoothCheck.UseVisualStyleBackColor = False
         '
-        'CheckBox6
+        'NegativeCheck
         '
-        Me.CheckBox6.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox6.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox6.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox6.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CheckBox6.Location = New System.Drawing.Point(8, 6)
-        Me.CheckBox6.Name = "CheckBox6"
-        Me.CheckBox6.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox6.TabIndex = 1
-        Me.CheckBox6.Text = "Негатив"
-        Me.CheckBox6.UseVisualStyleBackColor = False
+        Me.NegativeCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.NegativeCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.NegativeCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.NegativeCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.NegativeCheck.Location = New System.Drawing.Point(8, 6)
+        Me.NegativeCheck.Name = "CheckBox6"
+        Me.NegativeCheck.Size = New System.Drawing.Size(176, 16)
+        Me.NegativeCheck.TabIndex = 1
+        Me.NegativeCheck.Text = "Негатив"
+        Me.NegativeCheck.UseVisualStyleBackColor = False
         '
-        'CheckBox4
+        'SharpenCheck
         '
-        Me.CheckBox4.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox4.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox4.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox4.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CheckBox4.Location = New System.Drawing.Point(8, 70)
-        Me.CheckBox4.Name = "CheckBox4"
-        Me.CheckBox4.Size = New System.Drawing.Size(176, 16)
-        Me.CheckBox4.TabIndex = 4
-        Me.CheckBox4.Text = "Резкость"
-        Me.CheckBox4.UseVisualStyleBackColor = False
+        Me.SharpenCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.SharpenCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.SharpenCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SharpenCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.SharpenCheck.Location = New System.Drawing.Point(8, 70)
+        Me.SharpenCheck.Name = "CheckBox4"
+        Me.SharpenCheck.Size = New System.Drawing.Size(176, 16)
+        Me.SharpenCheck.TabIndex = 4
+        Me.SharpenCheck.Text = "Резкость"
+        Me.SharpenCheck.UseVisualStyleBackColor = False
         '
-        'TrackBar4
+        'SmoothTrack
         '
-        Me.TrackBar4.AutoSize = False
-        Me.TrackBar4.BackColor = System.Drawing.SystemColors.Control
-        Me.TrackBar4.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.TrackBar4.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.TrackBar4.Location = New System.Drawing.Point(3, 136)
-        Me.TrackBar4.Maximum = 25
-        Me.TrackBar4.Minimum = 1
-        Me.TrackBar4.Name = "TrackBar4"
-        Me.TrackBar4.Size = New System.Drawing.Size(192, 16)
-        Me.TrackBar4.TabIndex = 7
-        Me.TrackBar4.TickFrequency = 2
-        Me.TrackBar4.Value = 10
+        Me.SmoothTrack.AutoSize = False
+        Me.SmoothTrack.BackColor = System.Drawing.SystemColors.Control
+        Me.SmoothTrack.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.SmoothTrack.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.SmoothTrack.Location = New System.Drawing.Point(3, 136)
+        Me.SmoothTrack.Maximum = 25
+        Me.SmoothTrack.Minimum = 1
+        Me.SmoothTrack.Name = "TrackBar4"
+        Me.SmoothTrack.Size = New System.Drawing.Size(192, 16)
+        Me.SmoothTrack.TabIndex = 7
+        Me.SmoothTrack.TickFrequency = 2
+        Me.SmoothTrack.Value = 10
         '
-        'CaptionLabel
+        'RightSeparatorLabel
         '
-        Me.CaptionLabel.AutoSize = True
-        Me.CaptionLabel.Enabled = False
-        Me.CaptionLabel.Location = New System.Drawing.Point(220, 141)
-        Me.CaptionLabel.Name = "Label17"
-        Me.CaptionLabel.Size = New System.Drawing.Size(211, 14)
-        Me.CaptionLabel.TabIndex = 63
-        Me.CaptionLabel.Text = "__________________________________"
+        Me.RightSeparatorLabel.AutoSize = True
+        Me.RightSeparatorLabel.Enabled = False
+        Me.RightSeparatorLabel.Location = New System.Drawing.Point(220, 141)
+        Me.RightSeparatorLabel.Name = "Label17"
+        Me.RightSeparatorLabel.Size = New System.Drawing.Size(211, 14)
+        Me.RightSeparatorLabel.TabIndex = 63
+        Me.RightSeparatorLabel.Text = "__________________________________"
         '
-        'HintLabel
+        'LeftSeparatorLabel
         '
-        Me.HintLabel.AutoSize = True
-        Me.HintLabel.Enabled = False
-        Me.HintLabel.Location = New System.Drawing.Point(4, 53)
-        Me.HintLabel.Name = "Label12"
-        Me.HintLabel.Size = New System.Drawing.Size(211, 14)
-        Me.HintLabel.TabIndex = 63
-        Me.HintLabel.Text = "__________________________________"
+        Me.LeftSeparatorLabel.AutoSize = True
+        Me.LeftSeparatorLabel.Enabled = False
+        Me.LeftSeparatorLabel.Location = New System.Drawing.Point(4, 53)
+        Me.LeftSeparatorLabel.Name = "Label12"
+        Me.LeftSeparatorLabel.Size = New System.Drawing.Size(211, 14)
+        Me.LeftSeparatorLabel.TabIndex = 63
+        Me.LeftSeparatorLabel.Text = "__________________________________"
         '
         'TabPage3
         '
-        Me.TabPage3.Controls.Add(Me.ApplyButton)
-        Me.TabPage3.Controls.Add(Me.CloseButton)
-        Me.TabPage3.Controls.Add(Me.OptionPanel)
+        Me.TabPage3.Controls.Add(Me.EditorButton)
+        Me.TabPage3.Controls.Add(Me.TimedShotsButton)
+        Me.TabPage3.Controls.Add(Me.ProgramGroup)
         Me.TabPage3.Location = New System.Drawing.Point(4, 23)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Size = New System.Drawing.Size(449, 255)
         Me.TabPage3.TabIndex = 2
         Me.TabPage3.Text = "Настройки программы"
         '
-        'ApplyButton
+        'EditorButton
         '
-        Me.ApplyButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ApplyButton.Location = New System.Drawing.Point(231, 224)
-        Me.ApplyButton.Name = "Button12"
-        Me.ApplyButton.Size = New System.Drawing.Size(204, 24)
-        Me.ApplyButton.TabIndex = 34
-        Me.ApplyButton.Text = "Выбор редактора скриншотов"
-        Me.ApplyButton.UseVisualStyleBackColor = True
+        Me.EditorButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.EditorButton.Location = New System.Drawing.Point(231, 224)
+        Me.EditorButton.Name = "Button12"
+        Me.EditorButton.Size = New System.Drawing.Size(204, 24)
+        Me.EditorButton.TabIndex = 34
+        Me.EditorButton.Text = "Выбор редактора скриншотов"
+        Me.EditorButton.UseVisualStyleBackColor = True
         '
-        'CloseButton
+        'TimedShotsButton
         '
-        Me.CloseButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CloseButton.Location = New System.Drawing.Point(13, 224)
-        Me.CloseButton.Name = "Button11"
-        Me.CloseButton.Size = New System.Drawing.Size(204, 24)
-        Me.CloseButton.TabIndex = 33
-        Me.CloseButton.Text = "Настроить автоснятие скриншотов"
-        Me.CloseButton.UseVisualStyleBackColor = True
+        Me.TimedShotsButton.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.TimedShotsButton.Location = New System.Drawing.Point(13, 224)
+        Me.TimedShotsButton.Name = "Button11"
+        Me.TimedShotsButton.Size = New System.Drawing.Size(204, 24)
+        Me.TimedShotsButton.TabIndex = 33
+        Me.TimedShotsButton.Text = "Настроить автоснятие скриншотов"
+        Me.TimedShotsButton.UseVisualStyleBackColor = True
         '
-        'OptionPanel
+        'ProgramGroup
         '
-        Me.OptionPanel.Controls.Add(Me.MuteCheck)
-        Me.OptionPanel.Controls.Add(Me.AutoCheck)
-        Me.OptionPanel.Controls.Add(Me.ReadOnlyCheck)
-        Me.OptionPanel.Controls.Add(Me.ThumbBox)
-        Me.OptionPanel.Controls.Add(Me.ExportButton)
-        Me.OptionPanel.Controls.Add(Me.OutputTextBox)
-        Me.OptionPanel.Controls.Add(Me.EnableOption)
-        Me.OptionPanel.Controls.Add(Me.LanguageButton)
-        Me.OptionPanel.Controls.Add(Me.ShowCheck)
-        Me.OptionPanel.Controls.Add(Me.HideCheck)
-        Me.OptionPanel.Controls.Add(Me.LockCheck)
-        Me.OptionPanel.Controls.Add(Me.CheckBox2)
-        Me.OptionPanel.Controls.Add(Me.StatusTextBox)
-        Me.OptionPanel.Location = New System.Drawing.Point(4, 3)
-        Me.OptionPanel.Name = "GroupBox4"
-        Me.OptionPanel.Size = New System.Drawing.Size(441, 215)
-        Me.OptionPanel.TabIndex = 28
-        Me.OptionPanel.TabStop = False
-        Me.OptionPanel.Text = "Настройки программы"
+        Me.ProgramGroup.Controls.Add(Me.AllMonitorsCheck)
+        Me.ProgramGroup.Controls.Add(Me.ClipboardCheck)
+        Me.ProgramGroup.Controls.Add(Me.FileCheck)
+        Me.ProgramGroup.Controls.Add(Me.CursorBox)
+        Me.ProgramGroup.Controls.Add(Me.CursorButton)
+        Me.ProgramGroup.Controls.Add(Me.CursorTextBox)
+        Me.ProgramGroup.Controls.Add(Me.CursorCheck)
+        Me.ProgramGroup.Controls.Add(Me.LanguageButton)
+        Me.ProgramGroup.Controls.Add(Me.AltSCheck)
+        Me.ProgramGroup.Controls.Add(Me.AutoStartCheck)
+        Me.ProgramGroup.Controls.Add(Me.F12Check)
+        Me.ProgramGroup.Controls.Add(Me.HideAtStartCheck)
+        Me.ProgramGroup.Controls.Add(Me.LanguageTextBox)
+        Me.ProgramGroup.Location = New System.Drawing.Point(4, 3)
+        Me.ProgramGroup.Name = "GroupBox4"
+        Me.ProgramGroup.Size = New System.Drawing.Size(441, 215)
+        Me.ProgramGroup.TabIndex = 28
+        Me.ProgramGroup.TabStop = False
+        Me.ProgramGroup.Text = "Настройки программы"
         '
-        'MuteCheck
+        'AllMonitorsCheck
         '
-        Me.MuteCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.MuteCheck.AutoSize = True
-        Me.MuteCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.MuteCheck.Location = New System.Drawing.Point(222, 41)
-        Me.MuteCheck.Name = "CheckBox20"
-        Me.MuteCheck.Size = New System.Drawing.Size(210, 19)
-        Me.MuteCheck.TabIndex = 58
-        Me.MuteCheck.Text = "Делать скриншот всех мониторов"
-        Me.MuteCheck.UseVisualStyleBackColor = True
+        Me.AllMonitorsCheck.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.AllMonitorsCheck.AutoSize = True
+        Me.AllMonitorsCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.AllMonitorsCheck.Location = New System.Drawing.Point(222, 41)
+        Me.AllMonitorsCheck.Name = "CheckBox20"
+        Me.AllMonitorsCheck.Size = New System.Drawing.Size(210, 19)
+        Me.AllMonitorsCheck.TabIndex = 58
+        Me.AllMonitorsCheck.Text = "Делать скриншот всех мониторов"
+        Me.AllMonitorsCheck.UseVisualStyleBackColor = True
         '
-        'AutoCheck
+        'ClipboardCheck
         '
-        Me.AutoCheck.AutoSize = True
-        Me.AutoCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.AutoCheck.Location = New System.Drawing.Point(7, 121)
-        Me.AutoCheck.Name = "CheckBox19"
-        Me.AutoCheck.Size = New System.Drawing.Size(225, 19)
-        Me.AutoCheck.TabIndex = 57
-        Me.AutoCheck.Text = "Сохранять скриншот в буфер обмена"
-        Me.AutoCheck.UseVisualStyleBackColor = True
+        Me.ClipboardCheck.AutoSize = True
+        Me.ClipboardCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.ClipboardCheck.Location = New System.Drawing.Point(7, 121)
+        Me.ClipboardCheck.Name = "CheckBox19"
+        Me.ClipboardCheck.Size = New System.Drawing.Size(225, 19)
+        Me.ClipboardCheck.TabIndex = 57
+        Me.ClipboardCheck.Text = "Сохранять скриншот в буфер обмена"
+        Me.ClipboardCheck.UseVisualStyleBackColor = True
         '
-        'ReadOnlyCheck
+        'FileCheck
         '
-        Me.ReadOnlyCheck.AutoSize = True
-        Me.ReadOnlyCheck.Checked = True
-        Me.ReadOnlyCheck.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ReadOnlyCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ReadOnlyCheck.Location = New System.Drawing.Point(7, 141)
-        Me.ReadOnlyCheck.Name = "CheckBox18"
-        Me.ReadOnlyCheck.Size = New System.Drawing.Size(178, 19)
-        Me.ReadOnlyCheck.TabIndex = 56
-        Me.ReadOnlyCheck.Text = "Сохранять скриншот в файл"
-        Me.ReadOnlyCheck.UseVisualStyleBackColor = True
+        Me.FileCheck.AutoSize = True
+        Me.FileCheck.Checked = True
+        Me.FileCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.FileCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.FileCheck.Location = New System.Drawing.Point(7, 141)
+        Me.FileCheck.Name = "CheckBox18"
+        Me.FileCheck.Size = New System.Drawing.Size(178, 19)
+        Me.FileCheck.TabIndex = 56
+        Me.FileCheck.Text = "Сохранять скриншот в файл"
+        Me.FileCheck.UseVisualStyleBackColor = True
         '
-        'ThumbBox
+        'CursorBox
         '
-        Me.ThumbBox.ErrorImage = CType(resources.GetObject("PictureBox4.ErrorImage"), System.Drawing.Image)
-        Me.ThumbBox.InitialImage = Nothing
-        Me.ThumbBox.Location = New System.Drawing.Point(371, 157)
-        Me.ThumbBox.Name = "PictureBox4"
-        Me.ThumbBox.Size = New System.Drawing.Size(61, 52)
-        Me.ThumbBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
-        Me.ThumbBox.TabIndex = 30
-        Me.ThumbBox.TabStop = False
+        Me.CursorBox.ErrorImage = CType(resources.GetObject("PictureBox4.ErrorImage"), System.Drawing.Image)
+        Me.CursorBox.InitialImage = Nothing
+        Me.CursorBox.Location = New System.Drawing.Point(371, 157)
+        Me.CursorBox.Name = "PictureBox4"
+        Me.CursorBox.Size = New System.Drawing.Size(61, 52)
+        Me.CursorBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.CursorBox.TabIndex = 30
+        Me.CursorBox.TabStop = False
         '
-        'ExportButton
+        'CursorButton
         '
-        Me.ExportButton.Location = New System.Drawing.Point(302, 189)
-        Me.ExportButton.Name = "Button10"
-        Me.ExportButton.Size = New System.Drawing.Size(63, 20)
-        Me.ExportButton.TabIndex = 29
-        Me.ExportButton.Text = "..."
-        Me.ExportButton.UseVisualStyleBackColor = True
+        Me.CursorButton.Location = New System.Drawing.Point(302, 189)
+        Me.CursorButton.Name = "Button10"
+        Me.CursorButton.Size = New System.Drawing.Size(63, 20)
+        Me.CursorButton.TabIndex = 29
+        Me.CursorButton.Text = "..."
+        Me.CursorButton.UseVisualStyleBackColor = True
         '
-        'OutputTextBox
+        'CursorTextBox
         '
-        Me.OutputTextBox.Location = New System.Drawing.Point(6, 189)
-        Me.OutputTextBox.Name = "TextBox8"
-        Me.OutputTextBox.ReadOnly = True
-        Me.OutputTextBox.Size = New System.Drawing.Size(290, 20)
-        Me.OutputTextBox.TabIndex = 28
+        Me.CursorTextBox.Location = New System.Drawing.Point(6, 189)
+        Me.CursorTextBox.Name = "TextBox8"
+        Me.CursorTextBox.ReadOnly = True
+        Me.CursorTextBox.Size = New System.Drawing.Size(290, 20)
+        Me.CursorTextBox.TabIndex = 28
         '
-        'EnableOption
+        'CursorCheck
         '
-        Me.EnableOption.AutoSize = True
-        Me.EnableOption.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.EnableOption.Location = New System.Drawing.Point(7, 164)
-        Me.EnableOption.Name = "CheckBox16"
-        Me.EnableOption.Size = New System.Drawing.Size(156, 19)
-        Me.EnableOption.TabIndex = 27
-        Me.EnableOption.Text = "Фоткать также и курсор"
-        Me.EnableOption.UseVisualStyleBackColor = True
+        Me.CursorCheck.AutoSize = True
+        Me.CursorCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.CursorCheck.Location = New System.Drawing.Point(7, 164)
+        Me.CursorCheck.Name = "CheckBox16"
+        Me.CursorCheck.Size = New System.Drawing.Size(156, 19)
+        Me.CursorCheck.TabIndex = 27
+        Me.CursorCheck.Text = "Фоткать также и курсор"
+        Me.CursorCheck.UseVisualStyleBackColor = True
         '
         'LanguageButton
         '
@@ -1078,91 +1078,91 @@ Partial Class MainForm
         Me.LanguageButton.TabIndex = 1
         Me.LanguageButton.Text = "Язык программы/Language:"
         '
-        'ShowCheck
+        'AltSCheck
         '
-        Me.ShowCheck.AutoSize = True
-        Me.ShowCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.ShowCheck.Location = New System.Drawing.Point(7, 81)
-        Me.ShowCheck.Name = "CheckBox15"
-        Me.ShowCheck.Size = New System.Drawing.Size(362, 19)
-        Me.ShowCheck.TabIndex = 25
-        Me.ShowCheck.Text = "Делать скриншот по левому Alt+S (F12 на A4Tech клавиатурах)"
-        Me.ShowCheck.UseVisualStyleBackColor = True
+        Me.AltSCheck.AutoSize = True
+        Me.AltSCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.AltSCheck.Location = New System.Drawing.Point(7, 81)
+        Me.AltSCheck.Name = "CheckBox15"
+        Me.AltSCheck.Size = New System.Drawing.Size(362, 19)
+        Me.AltSCheck.TabIndex = 25
+        Me.AltSCheck.Text = "Делать скриншот по левому Alt+S (F12 на A4Tech клавиатурах)"
+        Me.AltSCheck.UseVisualStyleBackColor = True
         '
-        'HideCheck
+        'AutoStartCheck
         '
-        Me.HideCheck.AutoSize = True
-        Me.HideCheck.BackColor = System.Drawing.SystemColors.Control
-        Me.HideCheck.Checked = True
-        Me.HideCheck.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.HideCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.HideCheck.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.HideCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.HideCheck.Location = New System.Drawing.Point(7, 41)
-        Me.HideCheck.Name = "CheckBox1"
-        Me.HideCheck.Size = New System.Drawing.Size(215, 19)
-        Me.HideCheck.TabIndex = 2
-        Me.HideCheck.Text = "Автозагрузка при запуске Windows"
-        Me.HideCheck.UseVisualStyleBackColor = False
+        Me.AutoStartCheck.AutoSize = True
+        Me.AutoStartCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.AutoStartCheck.Checked = True
+        Me.AutoStartCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.AutoStartCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.AutoStartCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.AutoStartCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.AutoStartCheck.Location = New System.Drawing.Point(7, 41)
+        Me.AutoStartCheck.Name = "CheckBox1"
+        Me.AutoStartCheck.Size = New System.Drawing.Size(215, 19)
+        Me.AutoStartCheck.TabIndex = 2
+        Me.AutoStartCheck.Text = "Автозагрузка при запуске Windows"
+        Me.AutoStartCheck.UseVisualStyleBackColor = False
         '
-        'LockCheck
+        'F12Check
         '
-        Me.LockCheck.AutoSize = True
-        Me.LockCheck.BackColor = System.Drawing.SystemColors.Control
-        Me.LockCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.LockCheck.Location = New System.Drawing.Point(7, 101)
-        Me.LockCheck.Name = "CheckBox14"
-        Me.LockCheck.Size = New System.Drawing.Size(311, 19)
-        Me.LockCheck.TabIndex = 23
-        Me.LockCheck.Text = "Делать скриншот также по F12 (Alt+F12 - только окно)"
-        Me.LockCheck.UseVisualStyleBackColor = False
+        Me.F12Check.AutoSize = True
+        Me.F12Check.BackColor = System.Drawing.SystemColors.Control
+        Me.F12Check.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.F12Check.Location = New System.Drawing.Point(7, 101)
+        Me.F12Check.Name = "CheckBox14"
+        Me.F12Check.Size = New System.Drawing.Size(311, 19)
+        Me.F12Check.TabIndex = 23
+        Me.F12Check.Text = "Делать скриншот также по F12 (Alt+F12 - только окно)"
+        Me.F12Check.UseVisualStyleBackColor = False
         '
-        'CheckBox2
+        'HideAtStartCheck
         '
-        Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.BackColor = System.Drawing.SystemColors.Control
-        Me.CheckBox2.Checked = True
-        Me.CheckBox2.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.CheckBox2.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.CheckBox2.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.CheckBox2.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.CheckBox2.Location = New System.Drawing.Point(7, 61)
-        Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(182, 19)
-        Me.CheckBox2.TabIndex = 3
-        Me.CheckBox2.Text = "При запуске спрятать в трей"
-        Me.CheckBox2.UseVisualStyleBackColor = False
+        Me.HideAtStartCheck.AutoSize = True
+        Me.HideAtStartCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.HideAtStartCheck.Checked = True
+        Me.HideAtStartCheck.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.HideAtStartCheck.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.HideAtStartCheck.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.HideAtStartCheck.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.HideAtStartCheck.Location = New System.Drawing.Point(7, 61)
+        Me.HideAtStartCheck.Name = "CheckBox2"
+        Me.HideAtStartCheck.Size = New System.Drawing.Size(182, 19)
+        Me.HideAtStartCheck.TabIndex = 3
+        Me.HideAtStartCheck.Text = "При запуске спрятать в трей"
+        Me.HideAtStartCheck.UseVisualStyleBackColor = False
         '
-        'StatusTextBox
+        'LanguageTextBox
         '
-        Me.StatusTextBox.BackColor = System.Drawing.SystemColors.Control
-        Me.StatusTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
-        Me.StatusTextBox.Location = New System.Drawing.Point(181, 15)
-        Me.StatusTextBox.Name = "Label7"
-        Me.StatusTextBox.ReadOnly = True
-        Me.StatusTextBox.Size = New System.Drawing.Size(250, 20)
-        Me.StatusTextBox.TabIndex = 0
-        Me.StatusTextBox.TabStop = False
+        Me.LanguageTextBox.BackColor = System.Drawing.SystemColors.Control
+        Me.LanguageTextBox.Font = New System.Drawing.Font("Arial", 8.0!)
+        Me.LanguageTextBox.Location = New System.Drawing.Point(181, 15)
+        Me.LanguageTextBox.Name = "Label7"
+        Me.LanguageTextBox.ReadOnly = True
+        Me.LanguageTextBox.Size = New System.Drawing.Size(250, 20)
+        Me.LanguageTextBox.TabIndex = 0
+        Me.LanguageTextBox.TabStop = False
         '
         'TabPage4
         '
-        Me.TabPage4.Controls.Add(Me.TitleLabel)
+        Me.TabPage4.Controls.Add(Me.MsnLabel)
         Me.TabPage4.Controls.Add(Me.BannerBox)
-        Me.TabPage4.Controls.Add(Me.DetailTextBox)
-        Me.TabPage4.Controls.Add(Me.IconBox)
-        Me.TabPage4.Controls.Add(Me.InputTextBox)
-        Me.TabPage4.Controls.Add(Me.InfoLabel)
-        Me.TabPage4.Controls.Add(Me.ThumbnailBox)
+        Me.TabPage4.Controls.Add(Me.MsnTextBox)
+        Me.TabPage4.Controls.Add(Me.JabberIconBox)
+        Me.TabPage4.Controls.Add(Me.JabberTextBox)
+        Me.TabPage4.Controls.Add(Me.JabberLabel)
+        Me.TabPage4.Controls.Add(Me.IcqIconBox)
         Me.TabPage4.Controls.Add(Me.IcqLabel)
         Me.TabPage4.Controls.Add(Me.IcqTextBox)
         Me.TabPage4.Controls.Add(Me.LicenseLink)
         Me.TabPage4.Controls.Add(Me.HistoryLink)
-        Me.TabPage4.Controls.Add(Me.LinkLabel2)
-        Me.TabPage4.Controls.Add(Me.LinkLabel1)
-        Me.TabPage4.Controls.Add(Me.Label16)
-        Me.TabPage4.Controls.Add(Me.Label15)
-        Me.TabPage4.Controls.Add(Me.Label13)
-        Me.TabPage4.Controls.Add(Me.PreviewBox)
+        Me.TabPage4.Controls.Add(Me.MailLink)
+        Me.TabPage4.Controls.Add(Me.SiteLink)
+        Me.TabPage4.Controls.Add(Me.MailLabel)
+        Me.TabPage4.Controls.Add(Me.SiteLabel)
+        Me.TabPage4.Controls.Add(Me.VersionLabel)
+        Me.TabPage4.Controls.Add(Me.LogoBox)
         Me.TabPage4.Controls.Add(Me.AboutLabel)
         Me.TabPage4.Location = New System.Drawing.Point(4, 23)
         Me.TabPage4.Name = "TabPage4"
@@ -1170,16 +1170,16 @@ Partial Class MainForm
         Me.TabPage4.TabIndex = 3
         Me.TabPage4.Text = "Об авторе"
         '
-        'TitleLabel
+        'MsnLabel
         '
-        Me.TitleLabel.AutoSize = True
-        Me.TitleLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.TitleLabel.Location = New System.Drawing.Point(258, 216)
-        Me.TitleLabel.Name = "Label20"
-        Me.TitleLabel.Size = New System.Drawing.Size(29, 14)
-        Me.TitleLabel.TabIndex = 34
-        Me.TitleLabel.Text = "MSN"
-        Me.TitleLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.MsnLabel.AutoSize = True
+        Me.MsnLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.MsnLabel.Location = New System.Drawing.Point(258, 216)
+        Me.MsnLabel.Name = "Label20"
+        Me.MsnLabel.Size = New System.Drawing.Size(29, 14)
+        Me.MsnLabel.TabIndex = 34
+        Me.MsnLabel.Text = "MSN"
+        Me.MsnLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'BannerBox
         '
@@ -1193,64 +1193,64 @@ Partial Class MainForm
         Me.BannerBox.TabIndex = 33
         Me.BannerBox.TabStop = False
         '
-        'DetailTextBox
+        'MsnTextBox
         '
-        Me.DetailTextBox.BackColor = System.Drawing.SystemColors.Control
-        Me.DetailTextBox.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.DetailTextBox.Location = New System.Drawing.Point(315, 216)
-        Me.DetailTextBox.Name = "TextBox11"
-        Me.DetailTextBox.ReadOnly = True
-        Me.DetailTextBox.Size = New System.Drawing.Size(123, 13)
-        Me.DetailTextBox.TabIndex = 32
-        Me.DetailTextBox.Text = "author.msn@mail.example"
+        Me.MsnTextBox.BackColor = System.Drawing.SystemColors.Control
+        Me.MsnTextBox.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.MsnTextBox.Location = New System.Drawing.Point(315, 216)
+        Me.MsnTextBox.Name = "TextBox11"
+        Me.MsnTextBox.ReadOnly = True
+        Me.MsnTextBox.Size = New System.Drawing.Size(123, 13)
+        Me.MsnTextBox.TabIndex = 32
+        Me.MsnTextBox.Text = "author.msn@mail.example"
         '
-        'IconBox
+        'JabberIconBox
         '
-        Me.IconBox.BackColor = System.Drawing.Color.Transparent
-        Me.IconBox.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.IconBox.ErrorImage = Nothing
-        Me.IconBox.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
-        Me.IconBox.InitialImage = Nothing
-        Me.IconBox.Location = New System.Drawing.Point(293, 193)
-        Me.IconBox.Name = "PictureBox5"
-        Me.IconBox.Size = New System.Drawing.Size(16, 16)
-        Me.IconBox.TabIndex = 31
-        Me.IconBox.TabStop = False
+        Me.JabberIconBox.BackColor = System.Drawing.Color.Transparent
+        Me.JabberIconBox.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.JabberIconBox.ErrorImage = Nothing
+        Me.JabberIconBox.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.JabberIconBox.InitialImage = Nothing
+        Me.JabberIconBox.Location = New System.Drawing.Point(293, 193)
+        Me.JabberIconBox.Name = "PictureBox5"
+        Me.JabberIconBox.Size = New System.Drawing.Size(16, 16)
+        Me.JabberIconBox.TabIndex = 31
+        Me.JabberIconBox.TabStop = False
         '
-        'InputTextBox
+        'JabberTextBox
         '
-        Me.InputTextBox.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.InputTextBox.Location = New System.Drawing.Point(315, 194)
-        Me.InputTextBox.Name = "TextBox9"
-        Me.InputTextBox.ReadOnly = True
-        Me.InputTextBox.Size = New System.Drawing.Size(123, 13)
-        Me.InputTextBox.TabIndex = 30
-        Me.InputTextBox.Text = "author@mail.example"
+        Me.JabberTextBox.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.JabberTextBox.Location = New System.Drawing.Point(315, 194)
+        Me.JabberTextBox.Name = "TextBox9"
+        Me.JabberTextBox.ReadOnly = True
+        Me.JabberTextBox.Size = New System.Drawing.Size(123, 13)
+        Me.JabberTextBox.TabIndex = 30
+        Me.JabberTextBox.Text = "author@mail.example"
         '
-        'InfoLabel
+        'JabberLabel
         '
-        Me.InfoLabel.AutoSize = True
-        Me.InfoLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.InfoLabel.Location = New System.Drawing.Point(217, 194)
-        Me.InfoLabel.Name = "Label18"
-        Me.InfoLabel.Size = New System.Drawing.Size(70, 14)
-        Me.InfoLabel.TabIndex = 29
-        Me.InfoLabel.Text = "Jabber/GTalk"
-        Me.InfoLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.JabberLabel.AutoSize = True
+        Me.JabberLabel.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.JabberLabel.Location = New System.Drawing.Point(217, 194)
+        Me.JabberLabel.Name = "Label18"
+        Me.JabberLabel.Size = New System.Drawing.Size(70, 14)
+        Me.JabberLabel.TabIndex = 29
+        Me.JabberLabel.Text = "Jabber/GTalk"
+        Me.JabberLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ThumbnailBox
+        'IcqIconBox
         '
-        Me.ThumbnailBox.BackColor = System.Drawing.Color.Transparent
-        Me.ThumbnailBox.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
-        Me.ThumbnailBox.ErrorImage = Nothing
-        Me.ThumbnailBox.Image = CType(resources.GetObject("PictureBox8.Image"), System.Drawing.Image)
-        Me.ThumbnailBox.InitialImage = Nothing
-        Me.ThumbnailBox.Location = New System.Drawing.Point(35, 192)
-        Me.ThumbnailBox.Name = "PictureBox8"
-        Me.ThumbnailBox.Size = New System.Drawing.Size(16, 16)
-        Me.ThumbnailBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
-        Me.ThumbnailBox.TabIndex = 17
-        Me.ThumbnailBox.TabStop = False
+        Me.IcqIconBox.BackColor = System.Drawing.Color.Transparent
+        Me.IcqIconBox.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.IcqIconBox.ErrorImage = Nothing
+        Me.IcqIconBox.Image = CType(resources.GetObject("PictureBox8.Image"), System.Drawing.Image)
+        Me.IcqIconBox.InitialImage = Nothing
+        Me.IcqIconBox.Location = New System.Drawing.Point(35, 192)
+        Me.IcqIconBox.Name = "PictureBox8"
+        Me.IcqIconBox.Size = New System.Drawing.Size(16, 16)
+        Me.IcqIconBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.IcqIconBox.TabIndex = 17
+        Me.IcqIconBox.TabStop = False
         '
         'IcqLabel
         '
@@ -1297,72 +1297,72 @@ Partial Class MainForm
         Me.HistoryLink.Text = "Посмотреть историю версий"
         Me.HistoryLink.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'LinkLabel2
+        'MailLink
         '
-        Me.LinkLabel2.AutoSize = True
-        Me.LinkLabel2.BackColor = System.Drawing.Color.Transparent
-        Me.LinkLabel2.Location = New System.Drawing.Point(54, 224)
-        Me.LinkLabel2.Name = "LinkLabel2"
-        Me.LinkLabel2.Size = New System.Drawing.Size(110, 14)
-        Me.LinkLabel2.TabIndex = 2
-        Me.LinkLabel2.TabStop = True
-        Me.LinkLabel2.Text = "author@mail.example"
-        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.MailLink.AutoSize = True
+        Me.MailLink.BackColor = System.Drawing.Color.Transparent
+        Me.MailLink.Location = New System.Drawing.Point(54, 224)
+        Me.MailLink.Name = "LinkLabel2"
+        Me.MailLink.Size = New System.Drawing.Size(110, 14)
+        Me.MailLink.TabIndex = 2
+        Me.MailLink.TabStop = True
+        Me.MailLink.Text = "author@mail.example"
+        Me.MailLink.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LinkLabel1
+        'SiteLink
         '
-        Me.LinkLabel1.AutoSize = True
-        Me.LinkLabel1.BackColor = System.Drawing.Color.Transparent
-        Me.LinkLabel1.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.LinkLabel1.Location = New System.Drawing.Point(54, 208)
-        Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(66, 14)
-        Me.LinkLabel1.TabIndex = 1
-        Me.LinkLabel1.TabStop = True
-        Me.LinkLabel1.Text = "author-site.example"
-        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.SiteLink.AutoSize = True
+        Me.SiteLink.BackColor = System.Drawing.Color.Transparent
+        Me.SiteLink.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.SiteLink.Location = New System.Drawing.Point(54, 208)
+        Me.SiteLink.Name = "LinkLabel1"
+        Me.SiteLink.Size = New System.Drawing.Size(66, 14)
+        Me.SiteLink.TabIndex = 1
+        Me.SiteLink.TabStop = True
+        Me.SiteLink.Text = "author-site.example"
+        Me.SiteLink.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'Label16
+        'MailLabel
         '
-        Me.Label16.BackColor = System.Drawing.Color.Transparent
-        Me.Label16.Location = New System.Drawing.Point(3, 224)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(50, 16)
-        Me.Label16.TabIndex = 5
-        Me.Label16.Text = "Mail:"
-        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.MailLabel.BackColor = System.Drawing.Color.Transparent
+        Me.MailLabel.Location = New System.Drawing.Point(3, 224)
+        Me.MailLabel.Name = "Label16"
+        Me.MailLabel.Size = New System.Drawing.Size(50, 16)
+        Me.MailLabel.TabIndex = 5
+        Me.MailLabel.Text = "Mail:"
+        Me.MailLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Label15
+        'SiteLabel
         '
-        Me.Label15.BackColor = System.Drawing.Color.Transparent
-        Me.Label15.Location = New System.Drawing.Point(3, 208)
-        Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(50, 16)
-        Me.Label15.TabIndex = 4
-        Me.Label15.Text = "Site:"
-        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.SiteLabel.BackColor = System.Drawing.Color.Transparent
+        Me.SiteLabel.Location = New System.Drawing.Point(3, 208)
+        Me.SiteLabel.Name = "Label15"
+        Me.SiteLabel.Size = New System.Drawing.Size(50, 16)
+        Me.SiteLabel.TabIndex = 4
+        Me.SiteLabel.Text = "Site:"
+        Me.SiteLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Label13
+        'VersionLabel
         '
-        Me.Label13.BackColor = System.Drawing.Color.Transparent
-        Me.Label13.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
-        Me.Label13.Location = New System.Drawing.Point(54, 54)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(345, 29)
-        Me.Label13.TabIndex = 2
-        Me.Label13.Text = "Version"
-        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.VersionLabel.BackColor = System.Drawing.Color.Transparent
+        Me.VersionLabel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.VersionLabel.Location = New System.Drawing.Point(54, 54)
+        Me.VersionLabel.Name = "Label13"
+        Me.VersionLabel.Size = New System.Drawing.Size(345, 29)
+        Me.VersionLabel.TabIndex = 2
+        Me.VersionLabel.Text = "Version"
+        Me.VersionLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'PreviewBox
+        'LogoBox
         '
-        Me.PreviewBox.ErrorImage = Nothing
-        Me.PreviewBox.Image = CType(resources.GetObject("PictureBox9.Image"), System.Drawing.Image)
-        Me.PreviewBox.InitialImage = Nothing
-        Me.PreviewBox.Location = New System.Drawing.Point(6, 3)
-        Me.PreviewBox.Name = "PictureBox9"
-        Me.PreviewBox.Size = New System.Drawing.Size(433, 59)
-        Me.PreviewBox.TabIndex = 28
-        Me.PreviewBox.TabStop = False
+        Me.LogoBox.ErrorImage = Nothing
+        Me.LogoBox.Image = CType(resources.GetObject("PictureBox9.Image"), System.Drawing.Image)
+        Me.LogoBox.InitialImage = Nothing
+        Me.LogoBox.Location = New System.Drawing.Point(6, 3)
+        Me.LogoBox.Name = "PictureBox9"
+        Me.LogoBox.Size = New System.Drawing.Size(433, 59)
+        Me.LogoBox.TabIndex = 28
+        Me.LogoBox.TabStop = False
         '
         'AboutLabel
         '
@@ -1378,24 +1378,24 @@ Partial Class MainForm
         Me.AboutLabel.Text = "Label9"
         Me.AboutLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'Label11
+        'IntroLabel
         '
-        Me.Label11.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Label11.BackColor = System.Drawing.Color.Transparent
-        Me.Label11.Location = New System.Drawing.Point(8, 289)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(447, 31)
-        Me.Label11.TabIndex = 26
-        Me.Label11.Text = "Просто нажимайте на кнопку Print Screen клавиатуры, а AutoScreen .NET все сделае" & _
+        Me.IntroLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.IntroLabel.BackColor = System.Drawing.Color.Transparent
+        Me.IntroLabel.Location = New System.Drawing.Point(8, 289)
+        Me.IntroLabel.Name = "Label11"
+        Me.IntroLabel.Size = New System.Drawing.Size(447, 31)
+        Me.IntroLabel.TabIndex = 26
+        Me.IntroLabel.Text = "Просто нажимайте на кнопку Print Screen клавиатуры, а AutoScreen .NET все сделае" & _
             "т за Вас!"
         '
         'OpenFileDialog1
         '
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         '
-        'ClockTimer
+        'StartupTimer
         '
-        Me.ClockTimer.Interval = 1000
+        Me.StartupTimer.Interval = 1000
         '
         'PictureBox3
         '
@@ -1413,17 +1413,17 @@ Partial Class MainForm
         Me.PictureBox3.TabStop = False
         Me.PictureBox3.Visible = False
         '
-        'OpenDialog
+        'EditorDialog
         '
-        Me.OpenDialog.FileName = "mspaint.exe"
-        Me.OpenDialog.Filter = "Executable files|*.exe"
-        Me.OpenDialog.InitialDirectory = "%Programfiles%"
+        Me.EditorDialog.FileName = "mspaint.exe"
+        Me.EditorDialog.Filter = "Executable files|*.exe"
+        Me.EditorDialog.InitialDirectory = "%Programfiles%"
         '
-        'SaveDialog
+        'CursorDialog
         '
-        Me.SaveDialog.FileName = "arrow1.png"
-        Me.SaveDialog.Filter = "*.png; *.cur; *.gif*; *.bmp; *.jpg|*.png; *.cur; *.gif*; *.bmp; *.jpg"
-        Me.SaveDialog.Title = "Select cursor"
+        Me.CursorDialog.FileName = "arrow1.png"
+        Me.CursorDialog.Filter = "*.png; *.cur; *.gif*; *.bmp; *.jpg|*.png; *.cur; *.gif*; *.bmp; *.jpg"
+        Me.CursorDialog.Title = "Select cursor"
         '
         'MainForm
         '
@@ -1431,11 +1431,11 @@ Partial Class MainForm
         Me.ClientSize = New System.Drawing.Size(464, 363)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.PictureBox3)
-        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.IntroLabel)
         Me.Controls.Add(Me.LabelK)
-        Me.Controls.Add(Me.OkButton)
-        Me.Controls.Add(Me.CancelActionButton)
-        Me.Controls.Add(Me.HelpActionButton)
+        Me.Controls.Add(Me.HideButton)
+        Me.Controls.Add(Me.HelpFileButton)
+        Me.Controls.Add(Me.ExitButton)
         Me.Controls.Add(Me.PictureBox1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 8.0!)
@@ -1452,9 +1452,9 @@ Partial Class MainForm
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabControl1.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
-        Me.OptionGroup.ResumeLayout(False)
-        Me.OptionGroup.PerformLayout()
-        CType(Me.ScrollTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SaveGroup.ResumeLayout(False)
+        Me.SaveGroup.PerformLayout()
+        CType(Me.JpegQualityTrack, System.ComponentModel.ISupportInitialize).EndInit()
         Me.WatermarkGroup.ResumeLayout(False)
         Me.WatermarkGroup.PerformLayout()
         CType(Me.WatermarkBox, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1463,24 +1463,24 @@ Partial Class MainForm
         Me.CornerGroup.PerformLayout()
         Me.TabPage2.ResumeLayout(False)
         Me.TabPage2.PerformLayout()
-        CType(Me.VolumeTrack, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar8, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar7, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.TrackBar4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PercentTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HueColorBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HueTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SaturationTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ContrastTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BrightnessTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SharpenTrack, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SmoothTrack, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabPage3.ResumeLayout(False)
-        Me.OptionPanel.ResumeLayout(False)
-        Me.OptionPanel.PerformLayout()
-        CType(Me.ThumbBox, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ProgramGroup.ResumeLayout(False)
+        Me.ProgramGroup.PerformLayout()
+        CType(Me.CursorBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabPage4.ResumeLayout(False)
         Me.TabPage4.PerformLayout()
         CType(Me.BannerBox, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.IconBox, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ThumbnailBox, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PreviewBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.JabberIconBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.IcqIconBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LogoBox, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 

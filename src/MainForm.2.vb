@@ -10,56 +10,56 @@ Partial Friend Class MainForm
     ''' every handler that names it. InitializeComponent assigns them, and they stay Nothing until
     ''' the constructor has called it.
     ''' </summary>
-    Friend WithEvents FirstRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents SecondRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents ThirdRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents OptionCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents OptionGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents ScrollTrack As System.Windows.Forms.TrackBar
-    Friend WithEvents StatusLabel As System.Windows.Forms.Label
-    Friend WithEvents ModeCombo As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboLabel As System.Windows.Forms.Label
-    Friend WithEvents RunButton As System.Windows.Forms.Button
-    Friend WithEvents PathTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents PathLabel As System.Windows.Forms.Label
-    Friend WithEvents NameTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents NameLabel As System.Windows.Forms.Label
-    Friend WithEvents SizeTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents EnableCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents FilterLabel As System.Windows.Forms.Label
-    Friend WithEvents FileMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents OptionPanel As System.Windows.Forms.GroupBox
-    Friend WithEvents OpenDialog As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents BrowseButton As System.Windows.Forms.Button
-    Friend WithEvents PreviewBox As System.Windows.Forms.PictureBox
-    Friend WithEvents OutputTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ExportButton As System.Windows.Forms.Button
-    Friend WithEvents ThumbBox As System.Windows.Forms.PictureBox
-    Friend WithEvents SaveDialog As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents HelpMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents EnableOption As System.Windows.Forms.CheckBox
-    Friend WithEvents ShowCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents HideCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents LockCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents StatusTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
-    Friend WithEvents CloseButton As System.Windows.Forms.Button
-    Friend WithEvents InputTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents InfoLabel As System.Windows.Forms.Label
-    Friend WithEvents IconBox As System.Windows.Forms.PictureBox
-    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents LeftDownRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents RightUpRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents LeftUpRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents WatermarkCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents SaveGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents JpegQualityTrack As System.Windows.Forms.TrackBar
+    Friend WithEvents JpegQualityLabel As System.Windows.Forms.Label
+    Friend WithEvents FormatCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents FormatLabel As System.Windows.Forms.Label
+    Friend WithEvents BrowseFolderButton As System.Windows.Forms.Button
+    Friend WithEvents SaveFolderTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SaveFolderLabel As System.Windows.Forms.Label
+    Friend WithEvents ResizeHeightTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ResizeTimesLabel As System.Windows.Forms.Label
+    Friend WithEvents ResizeWidthTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ResizeCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents PrefixTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PrefixLabel As System.Windows.Forms.Label
+    Friend WithEvents EditorMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ProgramGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents EditorDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents TemplateHelpButton As System.Windows.Forms.Button
+    Friend WithEvents LogoBox As System.Windows.Forms.PictureBox
+    Friend WithEvents CursorTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CursorButton As System.Windows.Forms.Button
+    Friend WithEvents CursorBox As System.Windows.Forms.PictureBox
+    Friend WithEvents CursorDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents BrowserMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents CursorCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents AltSCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoStartCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents F12Check As System.Windows.Forms.CheckBox
+    Friend WithEvents LanguageTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents AutoShotTimer As System.Windows.Forms.Timer
+    Friend WithEvents TimedShotsButton As System.Windows.Forms.Button
+    Friend WithEvents JabberTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents JabberLabel As System.Windows.Forms.Label
+    Friend WithEvents JabberIconBox As System.Windows.Forms.PictureBox
+    Friend WithEvents MsnLabel As System.Windows.Forms.Label
     Friend WithEvents BannerBox As System.Windows.Forms.PictureBox
-    Friend WithEvents DetailTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ApplyButton As System.Windows.Forms.Button
-    Friend WithEvents AutoCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents ReadOnlyCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents HintLabel As System.Windows.Forms.Label
-    Friend WithEvents ActiveCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents VolumeTrack As System.Windows.Forms.TrackBar
-    Friend WithEvents MuteCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents CaptionLabel As System.Windows.Forms.Label
-    Friend WithEvents ThumbnailBox As System.Windows.Forms.PictureBox
+    Friend WithEvents MsnTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EditorButton As System.Windows.Forms.Button
+    Friend WithEvents ClipboardCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents FileCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents LeftSeparatorLabel As System.Windows.Forms.Label
+    Friend WithEvents PercentCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents PercentTrack As System.Windows.Forms.TrackBar
+    Friend WithEvents AllMonitorsCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents RightSeparatorLabel As System.Windows.Forms.Label
+    Friend WithEvents IcqIconBox As System.Windows.Forms.PictureBox
 
     ''' <summary>
     ''' One Random serves the form for its whole life. Instances created in quick succession can
@@ -124,13 +124,13 @@ Partial Friend Class MainForm
 
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents CancelActionButton As System.Windows.Forms.Button
-    Friend WithEvents OkButton As System.Windows.Forms.Button
-    Friend WithEvents HelpActionButton As System.Windows.Forms.Button
+    Friend WithEvents HelpFileButton As System.Windows.Forms.Button
+    Friend WithEvents HideButton As System.Windows.Forms.Button
+    Friend WithEvents ExitButton As System.Windows.Forms.Button
     Friend WithEvents PollTimer As System.Windows.Forms.Timer
     Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents RowContextMenu As System.Windows.Forms.ContextMenu
-    Friend WithEvents ViewMenuItem As System.Windows.Forms.MenuItem
-    Friend WithEvents EditMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents TrayMenu As System.Windows.Forms.ContextMenu
+    Friend WithEvents OpenMenuItem As System.Windows.Forms.MenuItem
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.MenuItem
 #End Region
 End Class

@@ -74,7 +74,7 @@ Partial Friend Class MainForm
     Protected Sub CaptureScreen()
         On Error Resume Next
         ' In this mode nothing is grabbed through GDI. TakeScreenshot reads the clipboard instead.
-        If MuteCheck.Checked = True Then
+        If AllMonitorsCheck.Checked = True Then
             Exit Sub
         End If
         _screenDC = CreateDC("DISPLAY", "", "", "")
@@ -113,8 +113,8 @@ Partial Friend Class MainForm
         ' While _ready is False, PollHotkeys starts no new shot. It is set back only at the end of
         ' this method.
         _ready = False
-        Tray.Icon = Image2.Icon
-        If MuteCheck.Checked = True Then
+        Tray.Icon = TrayBusyIcon.Icon
+        If AllMonitorsCheck.Checked = True Then
             _imageControl.ImportFromClipboard()
         Else
             _imageControl.SetPicture(Compatibility.VB6.Support.ImageToIPicture(CType(_screenImage, Image)))
@@ -123,66 +123,66 @@ Partial Friend Class MainForm
 L0:
 
 100:
-        If EnableOption.Checked = True Then
+        If CursorCheck.Checked = True Then
             ' The cursor image is drawn at the position recorded by CaptureActiveWindowInfo, which
             ' is read after the screen grab.
-            _imageControl.DrawImage(SaveDialog.FileName, _cursorPosition.X, _cursorPosition.Y)
+            _imageControl.DrawImage(CursorDialog.FileName, _cursorPosition.X, _cursorPosition.Y)
         End If
         ' The crop uses the window rectangle in screen coordinates. An image taken from the
         ' clipboard is never cropped.
-        If _activeWindowOnly = True And RefreshTimer.Enabled = False Then
-            If MuteCheck.Checked = True Then
+        If _activeWindowOnly = True And AutoShotTimer.Enabled = False Then
+            If AllMonitorsCheck.Checked = True Then
             Else
                 _imageControl.Crop(_windowLeft, _windowTop, _windowWidth, _windowHeight)
             End If
         End If
-        If CheckBox4.Checked = True Then
-            _imageControl.Sharpen(TrackBar3.Value)
+        If SharpenCheck.Checked = True Then
+            _imageControl.Sharpen(SharpenTrack.Value)
         End If
-        If CheckBox5.Checked = True Then
-            _imageControl.GaussianBlur(TrackBar4.Value)
+        If SmoothCheck.Checked = True Then
+            _imageControl.GaussianBlur(SmoothTrack.Value)
         End If
-        If CheckBox6.Checked = True Then
+        If NegativeCheck.Checked = True Then
             _imageControl.Negative()
         End If
-        If CheckBox7.Checked = True Then
+        If EmbossCheck.Checked = True Then
             _imageControl.Emboss()
         End If
-        If CheckBox11.Checked = True Then
-            _imageControl.saturation(TrackBar7.Value)
+        If SaturationCheck.Checked = True Then
+            _imageControl.saturation(SaturationTrack.Value)
         End If
-        If CheckBox12.Checked = True Then
+        If FocusRestorationCheck.Checked = True Then
             _imageControl.FocusRestoration()
         End If
-        If CheckBox13.Checked = True Then
+        If HueCheck.Checked = True Then
             ' RGB packs R + G*256 + B*65536, so pure green (0,255,0) gives 65280.
-            _imageControl.Sepia(TrackBar8.Value, Convert.ToUInt32(RGB(ColorD.Color.R, ColorD.Color.G, ColorD.Color.B)))
+            _imageControl.Sepia(HueTrack.Value, Convert.ToUInt32(RGB(HueColorDialog.Color.R, HueColorDialog.Color.G, HueColorDialog.Color.B)))
         End If
-        If CheckBox9.Checked = True Then
-            _imageControl.brightness(TrackBar5.Value)
+        If BrightnessCheck.Checked = True Then
+            _imageControl.brightness(BrightnessTrack.Value)
         End If
-        If CheckBox10.Checked = True Then
-            _imageControl.contrast(TrackBar6.Value)
+        If ContrastCheck.Checked = True Then
+            _imageControl.contrast(ContrastTrack.Value)
         End If
-        If ActiveCheck.Checked = True Then
+        If PercentCheck.Checked = True Then
             ' The sizes are scaled by a percentage. For example, 1920x1080 at 50% gives 960x540.
-            _imageControl.Resize(CInt(_imageControl.width * VolumeTrack.Value / 100), CInt(_imageControl.height * VolumeTrack.Value / 100))
+            _imageControl.Resize(CInt(_imageControl.width * PercentTrack.Value / 100), CInt(_imageControl.height * PercentTrack.Value / 100))
         End If
-        If EnableCheck.Checked = True Then
+        If ResizeCheck.Checked = True Then
             On Error Resume Next
-            If Len(SizeTextBox.Text) + Len(NameTextBox.Text) >= 2 Then
+            If Len(ResizeWidthTextBox.Text) + Len(ResizeHeightTextBox.Text) >= 2 Then
                 ' Width comes from the size box and height from the name box. When both resizes
                 ' are enabled, this one sets the final size.
-                _imageControl.Resize(CInt(SizeTextBox.Text), CInt(NameTextBox.Text))
+                _imageControl.Resize(CInt(ResizeWidthTextBox.Text), CInt(ResizeHeightTextBox.Text))
             End If
         End If
 
         ' Combo index to format: 0 jpg, 1 png, 2 tga, 3 tif, 4 bmp, 5 gif. Any other index keeps
         ' the previous format and suffix. Only JPEG takes the quality slider.
-        Select Case ModeCombo.SelectedIndex
+        Select Case FormatCombo.SelectedIndex
             Case 0
                 _imageControl.SaveFormat = 1
-                _imageControl.SaveJPEGQuality = ScrollTrack.Value
+                _imageControl.SaveJPEGQuality = JpegQualityTrack.Value
                 _fileSuffix = ".jpg"
             Case 4
                 _imageControl.SaveFormat = 4
@@ -203,15 +203,15 @@ L0:
         BuildFileName()
         ' Nothing is drawn unless the watermark file exists. Radios are tested in a fixed order
         ' and the first checked one wins. With none checked, no watermark is drawn.
-        If OptionCheck.Checked = True Then
+        If WatermarkCheck.Checked = True Then
             If System.IO.File.Exists(OpenFileDialog1.FileName) = True Then
-                If ThirdRadio.Checked = True Then
+                If LeftUpRadio.Checked = True Then
                     DrawWatermarkTopLeft()
                 Else
-                    If FirstRadio.Checked = True Then
+                    If LeftDownRadio.Checked = True Then
                         DrawWatermarkBottomLeft()
                     Else
-                        If SecondRadio.Checked = True Then
+                        If RightUpRadio.Checked = True Then
                             DrawWatermarkTopRight()
                         Else
                             If RightDownRadio.Checked = True Then
@@ -223,20 +223,20 @@ L0:
             End If
         End If
 390:
-        If ReadOnlyCheck.Checked = True Then
+        If FileCheck.Checked = True Then
             _imageControl.SaveBitmap(_lastFilePath.ToString)
         End If
         ' Saving and clipboard export are independent, and both can happen. FreeBitmap runs after
         ' both.
-        If AutoCheck.Checked = True Then
+        If ClipboardCheck.Checked = True Then
             _imageControl.ExportToClipboard()
         End If
         _imageControl.FreeBitmap()
-        Tray.Icon = Image1.Icon
-        FileMenuItem.Enabled = True
+        Tray.Icon = TrayIdleIcon.Icon
+        EditorMenuItem.Enabled = True
         ' The editor is launched only when a file was saved, since it opens _lastFilePath. That
         ' path is quoted so spaces survive.
-        If ReadOnlyCheck.Checked = True Then
+        If FileCheck.Checked = True Then
             If My.Forms.EditorForm.AutoEditCheck.Checked = True Then
                 On Error Resume Next
                 Shell(My.Forms.EditorForm.EditorPathTextBox.Text & " """ & _lastFilePath & """", AppWinStyle.NormalFocus)
@@ -255,7 +255,7 @@ L0:
     ''' leaves that control at its current value. GetSetting and SaveSetting use the per-user VB
     ''' program-settings registry area.
     ''' </summary>
-    Public Sub LoadSettings2()
+    Public Sub LoadSettings()
         On Error Resume Next
         Dim setin As String, osa As RegistryKey
         Dim soat As Integer
@@ -265,40 +265,40 @@ L0:
         _initialized = False
         _isLoaded = False
         _lastFilePath = ""
-        ScrollTrack.Value = CInt(GetSetting("AutoScreen", "Main", "Jpeg", "90"))
+        JpegQualityTrack.Value = CInt(GetSetting("AutoScreen", "Main", "Jpeg", "90"))
         ' A stored quality of 0 is raised to 1.
-        If ScrollTrack.Value = 0 Then
-            ScrollTrack.Value = 1
+        If JpegQualityTrack.Value = 0 Then
+            JpegQualityTrack.Value = 1
         End If
-        StatusLabel.Text = "Качество Jpeg-изображения: " & CStr(ScrollTrack.Value) & "%"
-        EnableCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(EnableCheck.Checked)))
-        FilterTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text))
-        SizeTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
-        NameTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
-        _resizeWidth = SizeTextBox.Text
-        _resizeHeight = NameTextBox.Text
-        SizeTextBox.ReadOnly = False
-        NameTextBox.ReadOnly = False
-        CheckBox4.Checked = CBool(GetSetting("AutoScreen", "Filters", "Sharpen", CStr(CheckBox4.Checked)))
-        TrackBar3.Value = CInt(GetSetting("AutoScreen", "Filters", "SharpenV", CStr(TrackBar3.Value)))
-        CheckBox5.Checked = CBool(GetSetting("AutoScreen", "Filters", "Smooth", CStr(CheckBox5.Checked)))
-        TrackBar4.Value = CInt(GetSetting("AutoScreen", "Filters", "SmoothV", CStr(TrackBar4.Value)))
-        CheckBox6.Checked = CBool(GetSetting("AutoScreen", "Filters", "Negative", CStr(CheckBox6.Checked)))
-        CheckBox7.Checked = CBool(GetSetting("AutoScreen", "Filters", "Emboss", CStr(CheckBox7.Checked)))
-        CheckBox9.Checked = CBool(GetSetting("AutoScreen", "Filters", "Brightness", CStr(CheckBox9.Checked)))
-        TrackBar5.Value = CInt(GetSetting("AutoScreen", "Filters", "BrightnessVal", CStr(TrackBar5.Value)))
-        CheckBox10.Checked = CBool(GetSetting("AutoScreen", "Filters", "Contrast", CStr(CheckBox10.Checked)))
-        TrackBar6.Value = CInt(GetSetting("AutoScreen", "Filters", "ContrastVal", CStr(TrackBar6.Value)))
-        CheckBox11.Checked = CBool(GetSetting("AutoScreen", "Filters", "Saturation", CStr(CheckBox11.Checked)))
-        TrackBar7.Value = CInt(GetSetting("AutoScreen", "Filters", "SaturationVal", CStr(TrackBar7.Value)))
-        CheckBox12.Checked = CBool(GetSetting("AutoScreen", "Filters", "FocusRestoration", CStr(CheckBox12.Checked)))
-        CheckBox13.Checked = CBool(GetSetting("AutoScreen", "Filters", "Hue", CStr(CheckBox13.Checked)))
-        TrackBar8.Value = CInt(GetSetting("AutoScreen", "Filters", "HueVal", CStr(TrackBar8.Value)))
-        ColorD.Color = Color.FromArgb(255, CInt(GetSetting("AutoScreen", "Filters", "HueR", "0")), CInt(GetSetting("AutoScreen", "Filters", "HueG", "255")), CInt(GetSetting("AutoScreen", "Filters", "HueB", "0")))
-        PictureBox2.BackColor = ColorD.Color
-        LockCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "F12", CStr(LockCheck.Checked)))
-        EnableOption.Checked = CBool(GetSetting("AutoScreen", "Main", "CursorC", CStr(EnableOption.Checked)))
-        ModeCombo.SelectedIndex = CInt(GetSetting("AutoScreen", "Main", "Format", "0"))
+        JpegQualityLabel.Text = "Качество Jpeg-изображения: " & CStr(JpegQualityTrack.Value) & "%"
+        ResizeCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(ResizeCheck.Checked)))
+        PrefixTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text))
+        ResizeWidthTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
+        ResizeHeightTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
+        _resizeWidth = ResizeWidthTextBox.Text
+        _resizeHeight = ResizeHeightTextBox.Text
+        ResizeWidthTextBox.ReadOnly = False
+        ResizeHeightTextBox.ReadOnly = False
+        SharpenCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Sharpen", CStr(SharpenCheck.Checked)))
+        SharpenTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "SharpenV", CStr(SharpenTrack.Value)))
+        SmoothCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Smooth", CStr(SmoothCheck.Checked)))
+        SmoothTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "SmoothV", CStr(SmoothTrack.Value)))
+        NegativeCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Negative", CStr(NegativeCheck.Checked)))
+        EmbossCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Emboss", CStr(EmbossCheck.Checked)))
+        BrightnessCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Brightness", CStr(BrightnessCheck.Checked)))
+        BrightnessTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "BrightnessVal", CStr(BrightnessTrack.Value)))
+        ContrastCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Contrast", CStr(ContrastCheck.Checked)))
+        ContrastTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "ContrastVal", CStr(ContrastTrack.Value)))
+        SaturationCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Saturation", CStr(SaturationCheck.Checked)))
+        SaturationTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "SaturationVal", CStr(SaturationTrack.Value)))
+        FocusRestorationCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "FocusRestoration", CStr(FocusRestorationCheck.Checked)))
+        HueCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Hue", CStr(HueCheck.Checked)))
+        HueTrack.Value = CInt(GetSetting("AutoScreen", "Filters", "HueVal", CStr(HueTrack.Value)))
+        HueColorDialog.Color = Color.FromArgb(255, CInt(GetSetting("AutoScreen", "Filters", "HueR", "0")), CInt(GetSetting("AutoScreen", "Filters", "HueG", "255")), CInt(GetSetting("AutoScreen", "Filters", "HueB", "0")))
+        HueColorBox.BackColor = HueColorDialog.Color
+        F12Check.Checked = CBool(GetSetting("AutoScreen", "Main", "F12", CStr(F12Check.Checked)))
+        CursorCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "CursorC", CStr(CursorCheck.Checked)))
+        FormatCombo.SelectedIndex = CInt(GetSetting("AutoScreen", "Main", "Format", "0"))
         ' FRun1 defaults to "1", so only the first run writes the Run entry and then flips the
         ' flag. Later runs only reflect whether that entry still exists.
         If GetSetting("AutoScreen", "Main", "FRun1", "1") = "1" Then
@@ -309,23 +309,23 @@ L0:
             osa = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' A missing value gives an empty string here and counts as off.
             If Len(CStr(osa.GetValue("AutoScreen"))) > 2 Then
-                HideCheck.Checked = True
+                AutoStartCheck.Checked = True
             Else
-                HideCheck.Checked = False
+                AutoStartCheck.Checked = False
             End If
         End If
 10:
         osa.Close()
         osa = Nothing
         _isLoaded = True
-        RunButton.Top = PathTextBox.Top
-        RunButton.Height = PathTextBox.Height
-        FilterTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text))
-        PathTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
-        If GetChar(PathTextBox.Text, Len(PathTextBox.Text)) <> "\" Then
-            GetInstance().PathTextBox.Text = PathTextBox.Text & "\"
-            PathTextBox.Text = PathTextBox.Text & "\"
-            SaveSetting("AutoScreen", "Main", "Patch", PathTextBox.Text)
+        BrowseFolderButton.Top = SaveFolderTextBox.Top
+        BrowseFolderButton.Height = SaveFolderTextBox.Height
+        PrefixTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text))
+        SaveFolderTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
+        If GetChar(SaveFolderTextBox.Text, Len(SaveFolderTextBox.Text)) <> "\" Then
+            GetInstance().SaveFolderTextBox.Text = SaveFolderTextBox.Text & "\"
+            SaveFolderTextBox.Text = SaveFolderTextBox.Text & "\"
+            SaveSetting("AutoScreen", "Main", "Patch", SaveFolderTextBox.Text)
         End If
 
         soat = 0
@@ -347,43 +347,43 @@ L0:
         If GetSetting("AutoScreen", "Main", "Language", "") = vbNullString Then
             LoadLanguages()
             On Error Resume Next
-            My.Forms.LanguageForm.ListBox1.SelectedItem = "English"
+            My.Forms.LanguageForm.LanguageList.SelectedItem = "English"
             My.Forms.LanguageForm.Show()
             My.Forms.LanguageForm.Focus()
             My.Forms.LanguageForm.Activate()
         Else
             LoadLanguages()
-            My.Forms.LanguageForm.Label2.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
-            _languageName = My.Forms.LanguageForm.Label2.Text
+            My.Forms.LanguageForm.LanguageFileLabel.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
+            _languageName = My.Forms.LanguageForm.LanguageFileLabel.Text
             ApplyLanguage()
         End If
-        ShowCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(ShowCheck.Checked)))
+        AltSCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(AltSCheck.Checked)))
         PollTimer.Enabled = True
-        _hideOnStart = False
-        ' _hideOnStart is False only while CheckBox2 is loaded from settings.
-        CheckBox2.Checked = CBool(GetSetting("AutoScreen", "Main", "Hide", "True"))
-        _hideOnStart = True
-        If CheckBox2.Checked = False Then
-            ClockTimer.Enabled = True
-            ClockTimer.Start()
+        _hideSettingLoaded = False
+        ' While HideAtStartCheck is loaded from settings, its stored value is not written back.
+        HideAtStartCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "Hide", "True"))
+        _hideSettingLoaded = True
+        If HideAtStartCheck.Checked = False Then
+            StartupTimer.Enabled = True
+            StartupTimer.Start()
         End If
-        ThirdRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftUp", CStr(ThirdRadio.Checked)))
-        SecondRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightUp", CStr(SecondRadio.Checked)))
-        FirstRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftDown", CStr(FirstRadio.Checked)))
+        LeftUpRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftUp", CStr(LeftUpRadio.Checked)))
+        RightUpRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightUp", CStr(RightUpRadio.Checked)))
+        LeftDownRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "LeftDown", CStr(LeftDownRadio.Checked)))
         RightDownRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(RightDownRadio.Checked)))
         MarginUpDown.Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(MarginUpDown.Value)))
-        OptionCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(OptionCheck.Checked)))
+        WatermarkCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(WatermarkCheck.Checked)))
         OpenFileDialog1.FileName = CStr(GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory.ToString & "\watermark.png"))
         LoadWatermarkImage()
 15:
         ' If the stored cursor image is missing but arrow1.png exists, the default is stored and
         ' this block is read again. The second pass finds the file, so it does not loop. If
         ' neither exists, the block falls through.
-        SaveDialog.FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
-        OutputTextBox.Text = SaveDialog.FileName
-        If FileIO.FileSystem.FileExists(SaveDialog.FileName) = True Then
-            ThumbBox.ImageLocation = SaveDialog.FileName
-            SaveSetting("AutoScreen", "Main", "Cursor", SaveDialog.FileName)
+        CursorDialog.FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
+        CursorTextBox.Text = CursorDialog.FileName
+        If FileIO.FileSystem.FileExists(CursorDialog.FileName) = True Then
+            CursorBox.ImageLocation = CursorDialog.FileName
+            SaveSetting("AutoScreen", "Main", "Cursor", CursorDialog.FileName)
         Else
             If FileIO.FileSystem.FileExists(Application.StartupPath & "\arrow1.png") = True Then
                 SaveSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png")
@@ -391,13 +391,13 @@ L0:
             End If
         End If
         WatermarkTextBox.Text = OpenFileDialog1.FileName
-        If System.IO.Directory.Exists(PathTextBox.Text.ToString) = False Then
-            System.IO.Directory.CreateDirectory(PathTextBox.Text.ToString)
+        If System.IO.Directory.Exists(SaveFolderTextBox.Text.ToString) = False Then
+            System.IO.Directory.CreateDirectory(SaveFolderTextBox.Text.ToString)
         End If
         _settingsLoaded = True
         ' Numbering starts from the count of files already in the folder, with a minimum of 1. For
         ' example, 5 files give 5, while 0 or 1 files both give 1.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(PathTextBox.Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text.ToString).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
@@ -405,13 +405,13 @@ L0:
         My.Forms.EditorForm.EditorPathTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Path", My.Forms.EditorForm.EditorPathTextBox.Text))
         My.Forms.EditorForm.EditorNameTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Name", My.Forms.EditorForm.EditorNameTextBox.Text))
         My.Forms.EditorForm.AutoEditCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "AutoED", CStr(My.Forms.EditorForm.AutoEditCheck.Checked)))
-        ReadOnlyCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(ReadOnlyCheck.Checked)))
-        AutoCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(AutoCheck.Checked)))
-        VolumeTrack.Value = CInt(GetSetting("AutoScreen", "Main", "PercRes", CStr(VolumeTrack.Value)))
-        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
-        ActiveCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "PercResEn", CStr(ActiveCheck.Checked)))
-        MuteCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "OtherMonitors", CStr(MuteCheck.Checked)))
-        LoadSettings()
+        FileCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(FileCheck.Checked)))
+        ClipboardCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(ClipboardCheck.Checked)))
+        PercentTrack.Value = CInt(GetSetting("AutoScreen", "Main", "PercRes", CStr(PercentTrack.Value)))
+        PercentCheck.Text = GetResourceText("Effects", 13) & " " & PercentTrack.Value.ToString & "%"
+        PercentCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "PercResEn", CStr(PercentCheck.Checked)))
+        AllMonitorsCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "OtherMonitors", CStr(AllMonitorsCheck.Checked)))
+        ReadTimedShotSettings()
     End Sub
 
     ''' <summary>
@@ -425,13 +425,13 @@ L0:
         End If
         Dim soat As Integer = 0
         For soat = 0 To CInt(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng").Count - 1)
-            My.Forms.LanguageForm.ListBox2.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
+            My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
         Next
         soat = 0
-        For soat = 0 To CInt(My.Forms.LanguageForm.ListBox2.Items.Count - 1)
-            _languageName = My.Forms.LanguageForm.ListBox2.Items(soat).ToString
+        For soat = 0 To CInt(My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1)
+            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(soat).ToString
             FetchTranslation("About", 7)
-            My.Forms.LanguageForm.ListBox1.Items.Insert(soat, _translatedText)
+            My.Forms.LanguageForm.LanguageList.Items.Insert(soat, _translatedText)
         Next
         _languagesPending = False
     End Sub
@@ -441,7 +441,7 @@ L0:
     ''' process at once without further form events. The icon is hidden first because End skips its
     ''' disposal.
     ''' </summary>
-    Private Sub OnMainFormResize(ByVal openi As Object, ByVal oso As EventArgs) Handles HelpActionButton.Click
+    Private Sub SaveAndExit(ByVal openi As Object, ByVal oso As EventArgs) Handles ExitButton.Click
         If Me.WindowState = FormWindowState.Normal Then
             SaveSetting("AutoScreen", "Main", "Top", Me.Top)
             SaveSetting("AutoScreen", "Main", "Left", Me.Left)
@@ -454,8 +454,8 @@ L0:
             SaveSetting("AutoScreen", "Main", "Left", Me.Left)
         End If
 
-        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
-        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeX", ResizeWidthTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", ResizeHeightTextBox.Text)
         Tray.Visible = False
         End
     End Sub
@@ -463,15 +463,15 @@ L0:
     ''' <summary>
     ''' The quality label and slider are enabled only for JPEG, index 0.
     ''' </summary>
-    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles ModeCombo.SelectedIndexChanged
-        If ModeCombo.SelectedIndex <> 0 Then
-            StatusLabel.Enabled = False
-            ScrollTrack.Enabled = False
+    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles FormatCombo.SelectedIndexChanged
+        If FormatCombo.SelectedIndex <> 0 Then
+            JpegQualityLabel.Enabled = False
+            JpegQualityTrack.Enabled = False
         Else
-            StatusLabel.Enabled = True
-            ScrollTrack.Enabled = True
+            JpegQualityLabel.Enabled = True
+            JpegQualityTrack.Enabled = True
         End If
-        SaveSetting("AutoScreen", "Main", "Format", CStr(ModeCombo.SelectedIndex))
+        SaveSetting("AutoScreen", "Main", "Format", CStr(FormatCombo.SelectedIndex))
     End Sub
 
     ''' <summary>
@@ -505,12 +505,12 @@ L0:
             Exit Sub
         End If
 
-        ' Ctrl+PrintScreen toggles between Start2 and Stop2 depending on _running. The two-second
-        ' wait gives time to release the keys before the next poll.
+        ' Ctrl+PrintScreen toggles between StartTimedShots and StopTimedShots depending on _running.
+        ' The two-second wait gives time to release the keys before the next poll.
         If _running = False And _ctrlDown = True Then
             If _printScreenDown = True Then
                 _activeWindowOnly = _altDown
-                Start2()
+                StartTimedShots()
                 WaitTwoSeconds()
             Else
                 ' If Ctrl is held without PrintScreen, control falls through to the single-shot
@@ -519,7 +519,7 @@ L0:
             End If
         ElseIf _running = True And _ctrlDown = True AndAlso _printScreenDown = True Then
             _activeWindowOnly = _altDown
-            Stop2()
+            StopTimedShots()
             WaitTwoSeconds()
         Else
 10:         If _ready = True And _running = False Then
@@ -527,7 +527,7 @@ L0:
                     _activeWindowOnly = _altDown
                     TakeScreenshot()
                 Else
-                    If LockCheck.Checked = True AndAlso _f12Down = True Then
+                    If F12Check.Checked = True AndAlso _f12Down = True Then
                         _activeWindowOnly = _altDown
                         If _altDown = True Then
                             SendAltPrintScreen()
@@ -537,7 +537,7 @@ L0:
                         ' Re-polls at once so the injected key can be read as a PrintScreen press
                         ' and handled by the PrintScreen branch in the same tick.
                         GoTo 1
-                    ElseIf ShowCheck.Checked = True AndAlso (_leftAltDown And _sDown) Then
+                    ElseIf AltSCheck.Checked = True AndAlso (_leftAltDown And _sDown) Then
                         ' Clearing _altArmed forces Alt off on the next poll, so the injected
                         ' PrintScreen takes a full-screen shot even though Left Alt is still held.
                         _altArmed = False
@@ -564,29 +564,29 @@ L0:
         NativeMethods.keybd_event(Keys.PrintScreen, 0, 2, 0)
         NativeMethods.keybd_event(Keys.Menu, 0, 2, 0)
     End Sub
-    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs) Handles RunButton.Click
-        FolderDialog.SelectedPath = PathTextBox.Text
+    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs) Handles BrowseFolderButton.Click
+        FolderDialog.SelectedPath = SaveFolderTextBox.Text
         If FolderDialog.ShowDialog() = DialogResult.OK Then
-            PathTextBox.Text = FolderDialog.SelectedPath
-            If GetChar(PathTextBox.Text, Len(PathTextBox.Text)) <> "\" Then
-                PathTextBox.Text = PathTextBox.Text + "\"
+            SaveFolderTextBox.Text = FolderDialog.SelectedPath
+            If GetChar(SaveFolderTextBox.Text, Len(SaveFolderTextBox.Text)) <> "\" Then
+                SaveFolderTextBox.Text = SaveFolderTextBox.Text + "\"
             End If
-            SaveSetting("AutoScreen", "Main", "Patch", PathTextBox.Text)
+            SaveSetting("AutoScreen", "Main", "Patch", SaveFolderTextBox.Text)
         End If
         ' The shot number is recounted even when the dialog is cancelled.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(PathTextBox.Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text.ToString).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
     End Sub
-    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar3.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(TrackBar3.Value))
+    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SharpenTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(SharpenTrack.Value))
     End Sub
-    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles CheckBox5.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Smooth", CStr(CheckBox5.Checked))
+    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SmoothCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Smooth", CStr(SmoothCheck.Checked))
     End Sub
-    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles TrackBar4.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(TrackBar4.Value))
+    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SmoothTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(SmoothTrack.Value))
     End Sub
 
 End Class

@@ -18,10 +18,10 @@ Imports App.Settings
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveHideSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
-        If _hideOnStart Then SaveSetting("AutoScreen", "Main", "Hide", CheckBox2.Checked)
+    Private Sub SaveHideSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideAtStartCheck.CheckedChanged
+        If _hideSettingLoaded Then SaveSetting("AutoScreen", "Main", "Hide", HideAtStartCheck.Checked)
     End Sub
-    Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub SavePositionAndHide(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideButton.Click
         ' The position is saved before hiding. RestoreWindow later reads these values back. Only a
         ' normal window is saved, since a minimized one reports off-screen coordinates.
         If WindowState = FormWindowState.Normal Then
@@ -31,12 +31,12 @@ Partial Friend Class MainForm
         Visible = False
         System.GC.Collect()
     End Sub
-    Private Sub ToggleAutoStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideCheck.CheckedChanged
+    Private Sub ToggleAutoStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoStartCheck.CheckedChanged
         ' Changes made while the form is still loading are not written to the Run key.
         If _isLoaded Then
             Dim Startup As RegistryKey
             Startup = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            If HideCheck.Checked Then
+            If AutoStartCheck.Checked Then
                 ' CreateSubKey opens the key if it exists, so the writable handle is used for the
                 ' new value. The value named AutoScreen holds the executable path and starts the
                 ' program at logon.
@@ -50,7 +50,7 @@ Partial Friend Class MainForm
             Startup = Nothing
         End If
     End Sub
-    Private Sub OpenTextFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelActionButton.Click
+    Private Sub OpenHelpFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpFileButton.Click
         ' The file name comes from the translation, so each language can point at its own file
         ' under the startup folder.
         FetchTranslation("Other", 4)
@@ -58,16 +58,16 @@ Partial Friend Class MainForm
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub ShowListWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles LanguageButton.Click
+    Private Sub ShowLanguageForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles LanguageButton.Click
         Hide()
         On Error Resume Next
-        AppHost.GetForms().GetLanguageForm().ListBox1.SelectedItem = StatusTextBox.Text
-        AppHost.GetForms().GetLanguageForm().Show()
-        AppHost.GetForms().GetLanguageForm().Focus()
+        AppHost.Forms.LanguageForm.LanguageList.SelectedItem = LanguageTextBox.Text
+        AppHost.Forms.LanguageForm.Show()
+        AppHost.Forms.LanguageForm.Focus()
     End Sub
     Public Sub ApplyLanguage()
-        _languageName = AppHost.GetForms().GetLanguageForm().Label2.Text
-        StatusTextBox.Text = GetResourceText("About", 7)
+        _languageName = AppHost.Forms.LanguageForm.LanguageFileLabel.Text
+        LanguageTextBox.Text = GetResourceText("About", 7)
         ' The banner is shown only when the language entry is exactly "1".
         If GetResourceText("Other", 6) = "1" Then
             BannerBox.Visible = True
@@ -75,74 +75,74 @@ Partial Friend Class MainForm
             BannerBox.Visible = False
         End If
         TabControl1.TabPages(0).Text = GetResourceText("Picture", 1)
-        PathLabel.Text = GetResourceText("Picture", 2)
-        ComboLabel.Text = GetResourceText("Picture", 3)
-        StatusLabel.Text = GetResourceText("Picture", 4) & " " & ScrollTrack.Value.ToString & "%"
-        EnableCheck.Text = GetResourceText("Picture", 5)
-        FilterLabel.Text = GetResourceText("Picture", 6)
+        SaveFolderLabel.Text = GetResourceText("Picture", 2)
+        FormatLabel.Text = GetResourceText("Picture", 3)
+        JpegQualityLabel.Text = GetResourceText("Picture", 4) & " " & JpegQualityTrack.Value.ToString & "%"
+        ResizeCheck.Text = GetResourceText("Picture", 5)
+        PrefixLabel.Text = GetResourceText("Picture", 6)
         TabControl1.TabPages(1).Text = GetResourceText("Effects", 1)
-        CheckBox4.Text = GetResourceText("Effects", 2)
-        CheckBox5.Text = GetResourceText("Effects", 3)
-        CheckBox6.Text = GetResourceText("Effects", 4)
-        CheckBox7.Text = GetResourceText("Effects", 5)
-        CheckBox9.Text = GetResourceText("Effects", 6)
-        CheckBox10.Text = GetResourceText("Effects", 7)
-        CheckBox11.Text = GetResourceText("Effects", 8)
-        CheckBox12.Text = GetResourceText("Effects", 9)
-        CheckBox13.Text = GetResourceText("Effects", 10)
-        Label8.Text = GetResourceText("Effects", 11)
-        Button7.Text = GetResourceText("Effects", 12)
+        SharpenCheck.Text = GetResourceText("Effects", 2)
+        SmoothCheck.Text = GetResourceText("Effects", 3)
+        NegativeCheck.Text = GetResourceText("Effects", 4)
+        EmbossCheck.Text = GetResourceText("Effects", 5)
+        BrightnessCheck.Text = GetResourceText("Effects", 6)
+        ContrastCheck.Text = GetResourceText("Effects", 7)
+        SaturationCheck.Text = GetResourceText("Effects", 8)
+        FocusRestorationCheck.Text = GetResourceText("Effects", 9)
+        HueCheck.Text = GetResourceText("Effects", 10)
+        HuePercentLabel.Text = GetResourceText("Effects", 11)
+        HueColorButton.Text = GetResourceText("Effects", 12)
         TabControl1.TabPages(2).Text = GetResourceText("Settings", 1)
-        ShowCheck.Text = GetResourceText("Settings", 2)
+        AltSCheck.Text = GetResourceText("Settings", 2)
         LanguageButton.Text = GetResourceText("Settings", 3)
-        HideCheck.Text = GetResourceText("Settings", 4)
-        CheckBox2.Text = GetResourceText("Settings", 5)
-        OptionCheck.Text = GetResourceText("Settings", 6)
+        AutoStartCheck.Text = GetResourceText("Settings", 4)
+        HideAtStartCheck.Text = GetResourceText("Settings", 5)
+        WatermarkCheck.Text = GetResourceText("Settings", 6)
         MarginLabel.Text = GetResourceText("Settings", 7)
-        LockCheck.Text = GetResourceText("Settings", 8)
-        EnableOption.Text = GetResourceText("Settings", 10)
-        CloseButton.Text = GetResourceText("Settings", 15)
+        F12Check.Text = GetResourceText("Settings", 8)
+        CursorCheck.Text = GetResourceText("Settings", 10)
+        TimedShotsButton.Text = GetResourceText("Settings", 15)
         TabControl1.TabPages(3).Text = GetResourceText("Buttons", 1)
-        CancelActionButton.Text = GetResourceText("Buttons", 2)
-        HelpActionButton.Text = GetResourceText("Buttons", 3)
-        OkButton.Text = GetResourceText("Buttons", 4)
-        ViewMenuItem.Text = GetResourceText("Menu", 1)
-        HelpMenuItem.Text = GetResourceText("Menu", 2)
-        Label11.Text = GetResourceText("Other", 1)
+        HelpFileButton.Text = GetResourceText("Buttons", 2)
+        ExitButton.Text = GetResourceText("Buttons", 3)
+        HideButton.Text = GetResourceText("Buttons", 4)
+        OpenMenuItem.Text = GetResourceText("Menu", 1)
+        BrowserMenuItem.Text = GetResourceText("Menu", 2)
+        IntroLabel.Text = GetResourceText("Other", 1)
         LicenseLink.Text = GetResourceText("About", 4)
-        Label13.Text = GetResourceText("About", 1) & " " & _versionNumber & ControlChars.CrLf & _
+        VersionLabel.Text = GetResourceText("About", 1) & " " & _versionNumber & ControlChars.CrLf & _
         "AutoScreen .NET © " & GetResourceText("About", 9) & ", 2005-2008"
         HistoryLink.Text = GetResourceText("About", 2)
         AboutLabel.Text = GetResourceText("About", 3)
         LicenseLink.Text = GetResourceText("About", 4)
-        Label15.Text = GetResourceText("About", 5)
-        Label16.Text = GetResourceText("About", 6)
+        SiteLabel.Text = GetResourceText("About", 5)
+        MailLabel.Text = GetResourceText("About", 6)
         GetResourceText("About", 8)
         ' Literal "\n" sequences in the translated text become real line breaks.
         _translatedText = _translatedText.Replace("\n", ControlChars.CrLf)
         AboutLabel.Text += ControlChars.CrLf & _translatedText
         IcqTextBox.Text = "123456789"
-        FileMenuItem.Text = GetResourceText("Menu", 6) & " " & GetSetting("AutoScreen", "Editor", "Name", "MSPaint")
+        EditorMenuItem.Text = GetResourceText("Menu", 6) & " " & GetSetting("AutoScreen", "Editor", "Name", "MSPaint")
         ' The menu caption follows the poll timer state. It must stay in step with ToggleTimer and
         ' ToggleMenuText.
         If PollTimer.Enabled Then MenuDisable.Text = GetResourceText("Menu", 3) Else MenuDisable.Text = GetResourceText("Menu", 4)
-        EditMenuItem.Text = GetResourceText("Menu", 5)
-        BrowseButton.Text = GetResourceText("Picture", 7)
+        ExitMenuItem.Text = GetResourceText("Menu", 5)
+        TemplateHelpButton.Text = GetResourceText("Picture", 7)
         WatermarkGroup.Text = GetResourceText("Frames", 1)
-        OptionGroup.Text = GetResourceText("Frames", 2)
-        OptionPanel.Text = GetResourceText("Frames", 3)
-        AppHost.GetForms().GetAutoshotForm().Text = GetResourceText("Frames", 4)
-        AppHost.GetForms().GetAutoshotForm().EditorPathLabel.Text = GetResourceText("Settings", 11)
-        AppHost.GetForms().GetAutoshotForm().EditorNameLabel.Text = GetResourceText("Settings", 12)
-        AppHost.GetForms().GetAutoshotForm().AutoEditCheck.Text = GetResourceText("Settings", 14)
-        AppHost.GetForms().GetAutoshotForm().IntervalLabel.Text = GetResourceText("Autoshots", 6)
-        AppHost.GetForms().GetAutoshotForm().StopCountLabel.Text = GetResourceText("Autoshots", 7)
+        SaveGroup.Text = GetResourceText("Frames", 2)
+        ProgramGroup.Text = GetResourceText("Frames", 3)
+        AppHost.Forms.EditorForm.Text = GetResourceText("Frames", 4)
+        AppHost.Forms.EditorForm.EditorPathLabel.Text = GetResourceText("Settings", 11)
+        AppHost.Forms.EditorForm.EditorNameLabel.Text = GetResourceText("Settings", 12)
+        AppHost.Forms.EditorForm.AutoEditCheck.Text = GetResourceText("Settings", 14)
+        AppHost.Forms.EditorForm.IntervalLabel.Text = GetResourceText("Autoshots", 6)
+        AppHost.Forms.EditorForm.StopCountLabel.Text = GetResourceText("Autoshots", 7)
 
-        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
-        MuteCheck.Text = GetResourceText("Settings", 13)
-        AutoCheck.Text = GetResourceText("Settings", 16)
-        ReadOnlyCheck.Text = GetResourceText("Settings", 17)
-        ApplyButton.Text = GetResourceText("Settings", 18)
+        PercentCheck.Text = GetResourceText("Effects", 13) & " " & PercentTrack.Value.ToString & "%"
+        AllMonitorsCheck.Text = GetResourceText("Settings", 13)
+        ClipboardCheck.Text = GetResourceText("Settings", 16)
+        FileCheck.Text = GetResourceText("Settings", 17)
+        EditorButton.Text = GetResourceText("Settings", 18)
         Tray.Visible = True
     End Sub
 
@@ -155,69 +155,69 @@ Partial Friend Class MainForm
         _translator.LoadLanguage(_languageName)
         _translatedText = _translator.GetString(section, index)
     End Sub
-    Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Brightness", CheckBox9.Checked)
+    Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrightnessCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Brightness", BrightnessCheck.Checked)
     End Sub
 
-    Private Sub SaveBrightnessValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar5.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "BrightnessVal", TrackBar5.Value)
+    Private Sub SaveBrightnessValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrightnessTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "BrightnessVal", BrightnessTrack.Value)
     End Sub
-    Private Sub SaveContrastChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Contrast", CheckBox10.Checked)
+    Private Sub SaveContrastChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContrastCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Contrast", ContrastCheck.Checked)
     End Sub
-    Private Sub SaveContrastValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar6.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "ContrastVal", TrackBar6.Value)
+    Private Sub SaveContrastValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContrastTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "ContrastVal", ContrastTrack.Value)
     End Sub
-    Private Sub SaveSaturationChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Saturation", CheckBox11.Checked)
+    Private Sub SaveSaturationChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaturationCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Saturation", SaturationCheck.Checked)
     End Sub
-    Private Sub SaveSaturationValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar7.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "SaturationVal", TrackBar7.Value)
+    Private Sub SaveSaturationValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaturationTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "SaturationVal", SaturationTrack.Value)
     End Sub
-    Private Sub SaveHueChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Hue", CheckBox13.Checked)
+    Private Sub SaveHueChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles HueCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Hue", HueCheck.Checked)
     End Sub
-    Private Sub SaveHueValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar8.ValueChanged
-        SaveSetting("AutoScreen", "Filters", "HueVal", TrackBar8.Value)
+    Private Sub SaveHueValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles HueTrack.ValueChanged
+        SaveSetting("AutoScreen", "Filters", "HueVal", HueTrack.Value)
     End Sub
-    Private Sub PickHueColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click, PictureBox2.Click
+    Private Sub PickHueColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles HueColorButton.Click, HueColorBox.Click
         ' The dialog result is not checked. On cancel the dialog keeps its previous colour, and
         ' that colour is saved again.
-        ColorD.ShowDialog()
-        PictureBox2.BackColor = ColorD.Color
+        HueColorDialog.ShowDialog()
+        HueColorBox.BackColor = HueColorDialog.Color
         ' Each channel is stored as its own string from 0 to 255.
-        SaveSetting("AutoScreen", "Filters", "HueR", PictureBox2.BackColor.R.ToString)
-        SaveSetting("AutoScreen", "Filters", "HueG", PictureBox2.BackColor.G.ToString)
-        SaveSetting("AutoScreen", "Filters", "HueB", PictureBox2.BackColor.B.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueR", HueColorBox.BackColor.R.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueG", HueColorBox.BackColor.G.ToString)
+        SaveSetting("AutoScreen", "Filters", "HueB", HueColorBox.BackColor.B.ToString)
 
     End Sub
     ''' <summary>
     ''' The raw value is saved before a zero is raised to 1. The label therefore never shows 0%.
     ''' </summary>
-    Private Sub SaveJpegQuality(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScrollTrack.ValueChanged
-        SaveSetting("AutoScreen", "Main", "Jpeg", ScrollTrack.Value)
-        If ScrollTrack.Value = 0 Then ScrollTrack.Value = 1
+    Private Sub SaveJpegQuality(ByVal sender As Object, ByVal e As System.EventArgs) Handles JpegQualityTrack.ValueChanged
+        SaveSetting("AutoScreen", "Main", "Jpeg", JpegQualityTrack.Value)
+        If JpegQualityTrack.Value = 0 Then JpegQualityTrack.Value = 1
         FetchTranslation("Picture", 4)
-        StatusLabel.Text = _translatedText & " " & ScrollTrack.Value.ToString & "%"
+        JpegQualityLabel.Text = _translatedText & " " & JpegQualityTrack.Value.ToString & "%"
     End Sub
-    Private Sub SaveNegativeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Negative", CheckBox6.Checked)
+    Private Sub SaveNegativeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles NegativeCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Negative", NegativeCheck.Checked)
     End Sub
-    Private Sub SaveEmbossSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Emboss", CheckBox7.Checked)
+    Private Sub SaveEmbossSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EmbossCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Emboss", EmbossCheck.Checked)
     End Sub
-    Private Sub SaveFocusRestorationSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "FocusRestoration", CheckBox12.Checked)
+    Private Sub SaveFocusRestorationSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FocusRestorationCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "FocusRestoration", FocusRestorationCheck.Checked)
     End Sub
-    Private Sub SaveSharpenSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Sharpen", CheckBox4.Checked)
+    Private Sub SaveSharpenSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles SharpenCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Sharpen", SharpenCheck.Checked)
     End Sub
-    Private Sub OpenAuthorSite(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub OpenAuthorSite(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles SiteLink.LinkClicked
         On Error Resume Next
         System.Diagnostics.Process.Start("http://author-site.example")
     End Sub
 
-    Private Sub OpenAuthorEmail(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+    Private Sub OpenAuthorEmail(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles MailLink.LinkClicked
         On Error Resume Next
         System.Diagnostics.Process.Start("mailto:author@author-site.example")
     End Sub
@@ -264,35 +264,35 @@ Partial Friend Class MainForm
         If PollTimer.Enabled Then
             PollTimer.Stop()
             PollTimer.Enabled = False
-            Tray.Icon = Image3.Icon
+            Tray.Icon = TrayOffIcon.Icon
             FetchTranslation("Menu", 4)
             MenuDisable.Text = _translatedText
         Else
             PollTimer.Start()
             PollTimer.Enabled = True
-            Tray.Icon = Image1.Icon
+            Tray.Icon = TrayIdleIcon.Icon
             FetchTranslation("Menu", 3)
             MenuDisable.Text = _translatedText
         End If
-        ' If the refresh timer is running, toggling also stops it through Stop2 and sets
+        ' If the timed-shot timer is running, toggling also stops it through StopTimedShots and sets
         ' _autoStopEnabled.
-        If RefreshTimer.Enabled Then
+        If AutoShotTimer.Enabled Then
             _autoStopEnabled = True
-            Stop2()
+            StopTimedShots()
         End If
     End Sub
-    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditMenuItem.Click
+    Private Sub ExitApplication(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
         ' The resize fields are written here because End stops the program at once. Any later save
         ' step would never run.
-        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
-        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeX", ResizeWidthTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", ResizeHeightTextBox.Text)
         ' The tray icon is hidden first so it does not stay in the notification area after the
         ' process ends.
         Tray.Visible = False
         End
     End Sub
 
-    Private Sub RestoreFromMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewMenuItem.Click
+    Private Sub RestoreFromMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
         RestoreWindow()
     End Sub
     Public Sub MinimizeToTray()
@@ -302,14 +302,14 @@ Partial Friend Class MainForm
         InitializeForm(Me, EventArgs.Empty)
         CreateControl()
 
-        AppHost.GetForms().GetSplashForm().Dispose()
+        AppHost.Forms.SplashForm.Dispose()
 
     End Sub
 
     Private Sub ActivateFromTaskbar(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' While the main form is disabled behind the dialog form, activating the main form passes
         ' focus on to the dialog.
-        If AppHost.GetForms().GetDialogForm().Visible = True And Me.Enabled = False Then AppHost.GetForms().GetDialogForm().Activate()
+        If AppHost.Forms.EditorForm.Visible = True And Me.Enabled = False Then AppHost.Forms.EditorForm.Activate()
     End Sub
 
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -328,17 +328,17 @@ Partial Friend Class MainForm
         _versionNumber = "5.1"
 
         Text = "AutoScreen .NET " & _versionNumber & " from Sample Author"
-        Tray.Icon = Image1.Icon
+        Tray.Icon = TrayIdleIcon.Icon
         Tray.Text = "AutoScreen .NET " & _versionNumber & ControlChars.CrLf & "author-site.example"
         _currentProcess = Process.GetCurrentProcess
         If Application.StartupPath.ToString = "" Then Application.Restart()
-        SaveDialog.InitialDirectory = Application.StartupPath
+        CursorDialog.InitialDirectory = Application.StartupPath
         ' The maximum is set before the minimum so the minimum never exceeds the maximum when it
         ' is assigned. The limits are 8,000,000 and 3,000,000 bytes.
         System.Diagnostics.Process.GetCurrentProcess.MaxWorkingSet = CType(8000000, IntPtr)
         System.Diagnostics.Process.GetCurrentProcess.MinWorkingSet = CType(3000000, IntPtr)
         ClampWindowPosition()
-        LoadSettings2()
+        LoadSettings()
         System.GC.Collect()
     End Sub
     Public Sub ClampWindowPosition()
@@ -396,7 +396,7 @@ Partial Friend Class MainForm
     ''' after the path is set.
     ''' </summary>
     Public Sub BuildFileName()
-        _fileNameTemplate = FilterTextBox.Text
+        _fileNameTemplate = PrefixTextBox.Text
         _fileNameTemplate = Replace(_fileNameTemplate, "[T]", TimeOfDay)
         _fileNameTemplate = Replace(_fileNameTemplate, "[C]", _captionText)
         _fileNameTemplate = Replace(_fileNameTemplate, "[N]", _shotNumber)
@@ -421,30 +421,30 @@ Partial Friend Class MainForm
         _fileNameTemplate = Replace(_fileNameTemplate, "<", ".")
         _fileNameTemplate = Replace(_fileNameTemplate, ">", ".")
         _fileNameTemplate = Replace(_fileNameTemplate, "*", ".")
-        _fileNameTemplate = PathTextBox.Text & _fileNameTemplate
+        _fileNameTemplate = SaveFolderTextBox.Text & _fileNameTemplate
         ' The cut to 254 characters happens before _fileSuffix is appended, so the final path can
         ' be longer than 254 by the suffix length.
         If Len(_fileNameTemplate) >= 254 Then _fileNameTemplate = Strings.Left(_fileNameTemplate, 254)
         _lastFilePath = _fileNameTemplate.ToString & _fileSuffix.ToString
         _shotNumber = _shotNumber + 1
     End Sub
-    Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LockCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "F12", LockCheck.Checked)
+    Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles F12Check.CheckedChanged
+        SaveSetting("AutoScreen", "Main", "F12", F12Check.Checked)
         _f12Pressed = True
     End Sub
-    Private Sub OpenHelpPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HistoryLink.LinkClicked
+    Private Sub OpenHistoryFile(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles HistoryLink.LinkClicked
         On Error Resume Next
         FetchTranslation("Other", 3)
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub OpenSupportPage(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LicenseLink.LinkClicked
+    Private Sub OpenLicenseFile(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LicenseLink.LinkClicked
         On Error Resume Next
         FetchTranslation("Other", 5)
         System.Diagnostics.Process.Start(Application.StartupPath & "\" & _translatedText.ToString)
     End Sub
 
-    Private Sub RestoreStartupPosition(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClockTimer.Tick
+    Private Sub RestoreStartupPosition(ByVal sender As Object, ByVal e As System.EventArgs) Handles StartupTimer.Tick
         ' The window is restored only when FRun1 is stored as "0". A missing value defaults to
         ' "1", and the block is skipped.
         If GetSetting("AutoScreen", "Main", "FRun1", "1") = "0" Then
@@ -465,8 +465,8 @@ Partial Friend Class MainForm
             ClampWindowPosition()
         End If
         ' The timer is switched off so this routine runs only once.
-        ClockTimer.Enabled = False
-        ClockTimer.Stop()
+        StartupTimer.Enabled = False
+        StartupTimer.Stop()
     End Sub
     Private Sub OpenBlogSite(ByVal sender As Object, ByVal e As System.EventArgs) Handles BannerBox.Click
         On Error Resume Next
@@ -484,7 +484,7 @@ Partial Friend Class MainForm
         If BannerBox.BorderStyle = BorderStyle.FixedSingle Then BannerBox.BorderStyle = BorderStyle.None
     End Sub
 
-    Private Sub ToggleMenuText(ByVal sender As Object, ByVal e As System.EventArgs) Handles RowContextMenu.Popup
+    Private Sub ToggleMenuText(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrayMenu.Popup
         If PollTimer.Enabled Then
             FetchTranslation("Menu", 3)
             MenuDisable.Text = _translatedText
@@ -494,36 +494,36 @@ Partial Friend Class MainForm
         End If
     End Sub
 
-    Private Sub SaveA4TechSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowCheck.CheckedChanged
+    Private Sub SaveA4TechSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles AltSCheck.CheckedChanged
         ' The write is skipped until _settingsLoaded is set. Setting the box from stored values
         ' during loading then does not write them back.
-        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "A4Tech", ShowCheck.Checked)
+        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "A4Tech", AltSCheck.Checked)
     End Sub
 
-    Private Sub SaveCursorCSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableOption.CheckedChanged
-        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "CursorC", EnableOption.Checked)
+    Private Sub SaveCursorCSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles CursorCheck.CheckedChanged
+        If _settingsLoaded Then SaveSetting("AutoScreen", "Main", "CursorC", CursorCheck.Checked)
     End Sub
 
-    Private Sub SavePrefixSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterTextBox.TextChanged
+    Private Sub SavePrefixSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrefixTextBox.TextChanged
         ' This uses _isLoaded, a different flag from the one guarding the other Main checkboxes.
         If _isLoaded Then
-            SaveSetting("AutoScreen", "Main", "Prefix", FilterTextBox.Text)
+            SaveSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text)
         End If
     End Sub
 
-    Private Sub OpenLastScreenshot(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileMenuItem.Click
+    Private Sub OpenLastScreenshot(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorMenuItem.Click
         On Error Resume Next
         ' The editor is launched only if the last saved file still exists.
         If Microsoft.VisualBasic.FileIO.FileSystem.FileExists(_lastFilePath) Then
             ' The screenshot path is wrapped in quotes so spaces in it survive the command line.
             ' Shell returns without waiting for the editor.
-            Shell(AppHost.GetForms().GetAutoshotForm().EditorPathTextBox.Text & " " & Chr(34) & _lastFilePath & Chr(34), AppWinStyle.NormalFocus, False)
+            Shell(AppHost.Forms.EditorForm.EditorPathTextBox.Text & " " & Chr(34) & _lastFilePath & Chr(34), AppWinStyle.NormalFocus, False)
         End If
     End Sub
 
-    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
+    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles TemplateHelpButton.Click
         FetchTranslation("Other", 7)
-        MsgBox(_translatedText, MsgBoxStyle.Information, BrowseButton.Text)
+        MsgBox(_translatedText, MsgBoxStyle.Information, TemplateHelpButton.Text)
     End Sub
 
     Private Sub SelectWatermark(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkButton.Click
@@ -538,56 +538,56 @@ Partial Friend Class MainForm
         LoadWatermarkImage()
     End Sub
 
-    Private Sub SaveResizeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles EnableCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Filters", "Resize", EnableCheck.Checked)
+    Private Sub SaveResizeSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResizeCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Filters", "Resize", ResizeCheck.Checked)
     End Sub
 
-    Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.OptionCheck.Checked)
+    Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkCheck.CheckedChanged
+        SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.WatermarkCheck.Checked)
     End Sub
 
-    Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "LeftDown", FirstRadio.Checked)
+    Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LeftDownRadio.CheckedChanged
+        SaveSetting("AutoScreen", "Main", "LeftDown", LeftDownRadio.Checked)
     End Sub
 
-    Private Sub SaveLeftUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "LeftUp", ThirdRadio.Checked)
+    Private Sub SaveLeftUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LeftUpRadio.CheckedChanged
+        SaveSetting("AutoScreen", "Main", "LeftUp", LeftUpRadio.Checked)
     End Sub
 
     Private Sub SaveRightDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles RightDownRadio.CheckedChanged
         SaveSetting("AutoScreen", "Main", "RightDown", RightDownRadio.Checked)
     End Sub
 
-    Private Sub SaveRightUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondRadio.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "RightUp", SecondRadio.Checked)
+    Private Sub SaveRightUpSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles RightUpRadio.CheckedChanged
+        SaveSetting("AutoScreen", "Main", "RightUp", RightUpRadio.Checked)
     End Sub
 
     Private Sub SaveWatermarkLeft(ByVal sender As Object, ByVal e As System.EventArgs) Handles MarginUpDown.ValueChanged
         SaveSetting("AutoScreen", "Main", "WaterMarkLeft", MarginUpDown.Value)
     End Sub
 
-    Private Sub SaveResizeX(ByVal sender As Object, ByVal e As System.EventArgs) Handles SizeTextBox.TextChanged
+    Private Sub SaveResizeX(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResizeWidthTextBox.TextChanged
         On Error Resume Next
-        SaveSetting("AutoScreen", "Filters", "ResizeX", SizeTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeX", ResizeWidthTextBox.Text)
     End Sub
 
-    Private Sub SaveResizeY(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.TextChanged
+    Private Sub SaveResizeY(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResizeHeightTextBox.TextChanged
         On Error Resume Next
-        SaveSetting("AutoScreen", "Filters", "ResizeY", NameTextBox.Text)
+        SaveSetting("AutoScreen", "Filters", "ResizeY", ResizeHeightTextBox.Text)
     End Sub
 
-    Private Sub SelectCursorFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportButton.Click
-        If SaveDialog.ShowDialog <> DialogResult.Cancel Then
-            OutputTextBox.Text = SaveDialog.FileName
-            ThumbBox.ImageLocation = SaveDialog.FileName
-            SaveSetting("AutoScreen", "Main", "Cursor", SaveDialog.FileName)
+    Private Sub SelectCursorFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles CursorButton.Click
+        If CursorDialog.ShowDialog <> DialogResult.Cancel Then
+            CursorTextBox.Text = CursorDialog.FileName
+            CursorBox.ImageLocation = CursorDialog.FileName
+            SaveSetting("AutoScreen", "Main", "Cursor", CursorDialog.FileName)
         End If
     End Sub
 
 
-    Private Sub ShowOptionsWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpMenuItem.Click
-        AppHost.GetForms().GetOptionsForm().LoadFileList()
-        AppHost.GetForms().GetOptionsForm().Show()
-        AppHost.GetForms().GetOptionsForm().Activate()
+    Private Sub ShowScreenshotBrowser(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrowserMenuItem.Click
+        AppHost.Forms.ScreenshotBrowserForm.LoadFileList()
+        AppHost.Forms.ScreenshotBrowserForm.Show()
+        AppHost.Forms.ScreenshotBrowserForm.Activate()
     End Sub
 End Class

@@ -5,10 +5,10 @@ Partial Friend Class MainForm
     ''' Reads the timer options from the registry. Each default comes from the matching control
     ''' on the settings window, so a missing key falls back to what that window shows.
     ''' </summary>
-    Public Sub LoadSettings()
-        _autoSeconds = GetSetting("AutoScreen", "Main", "AutoSec", Global.App.Settings.AppHost.e.v().IntervalUpDown.Value)
-        _autoStopCount = GetSetting("AutoScreen", "Main", "AutoStop", Global.App.Settings.AppHost.e.v().StopCountUpDown.Value)
-        Dim setting As String = GetSetting("AutoScreen", "Main", "AutoSnd", Global.App.Settings.AppHost.e.v().SoundsCheck.Checked)
+    Public Sub ReadTimedShotSettings()
+        _autoSeconds = GetSetting("AutoScreen", "Main", "AutoSec", Global.App.Settings.AppHost.Forms.EditorForm.IntervalUpDown.Value)
+        _autoStopCount = GetSetting("AutoScreen", "Main", "AutoStop", Global.App.Settings.AppHost.Forms.EditorForm.StopCountUpDown.Value)
+        Dim setting As String = GetSetting("AutoScreen", "Main", "AutoSnd", Global.App.Settings.AppHost.Forms.EditorForm.SoundsCheck.Checked)
         ' Booleans are stored as the text "True" or "False", so any other value counts as off,
         ' including a missing or edited one.
         If setting = "True" Then
@@ -17,7 +17,7 @@ Partial Friend Class MainForm
             _playSounds = False
         End If
 
-        setting = GetSetting("AutoScreen", "Main", "AutoStopEn", Global.App.Settings.AppHost.e.v().AutoStopCheck.Checked)
+        setting = GetSetting("AutoScreen", "Main", "AutoStopEn", Global.App.Settings.AppHost.Forms.EditorForm.AutoStopCheck.Checked)
         If setting = "True" Then
             _autoStopEnabled = True
         Else
@@ -25,7 +25,7 @@ Partial Friend Class MainForm
         End If
         setting = Nothing
         ' Interval is in milliseconds, so 5 seconds gives 5000.
-        RefreshTimer.Interval = _autoSeconds * 1000
+        AutoShotTimer.Interval = _autoSeconds * 1000
     End Sub
 
 #Region "Timers"
@@ -47,7 +47,7 @@ Partial Friend Class MainForm
         Return result
     End Function
 
-    Public Sub Start2()
+    Public Sub StartTimedShots()
         ' Errors here are ignored, so a missing sound file does not keep the timer from
         ' starting.
         On Error Resume Next
@@ -58,24 +58,24 @@ Partial Friend Class MainForm
             mciExecute("play " & GetShortPath(Application.StartupPath & "\start.mp3"))
         End If
 
-        RefreshTimer.Enabled = True
+        AutoShotTimer.Enabled = True
 
         PollTimer.Interval = 5
     End Sub
-    Public Sub Stop2()
+    Public Sub StopTimedShots()
         On Error Resume Next
         _running = False
 
         If _playSounds = True Then mciExecute("play " & GetShortPath(Application.StartupPath & "\stop.mp3"))
 
-        RefreshTimer.Enabled = False
-        RefreshTimer.Stop()
+        AutoShotTimer.Enabled = False
+        AutoShotTimer.Stop()
         PollTimer.Interval = 10
 
         ' Reset so the next run counts its shots from zero.
         _shotCount = 0
     End Sub
-    Private Sub OnTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
+    Private Sub TakeTimedShot(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoShotTimer.Tick
         ' With auto-stop on, exactly _autoStopCount shots are taken and the following tick
         ' stops the run. A count of 3 shoots on ticks one to three and stops on tick four, and
         ' a count of 0 stops on the first tick without a shot.
@@ -86,7 +86,7 @@ Partial Friend Class MainForm
                 TakeScreenshot()
 
             ElseIf _shotCount >= _autoStopCount Then
-                Stop2()
+                StopTimedShots()
 
             End If
         ElseIf _autoStopEnabled = False Then
@@ -123,66 +123,66 @@ Partial Friend Class MainForm
         Dim Y As Integer
     End Structure
 
-    Private Sub ShowSettingsForm(ByVal sender As Object, ByVal e As EventArgs) Handles CloseButton.Click
-        Global.App.Settings.AppHost.e.v().Left = Me.Left + 100
-        Global.App.Settings.AppHost.e.v().Top = Me.Top + 100
+    Private Sub ShowTimedShotSettings(ByVal sender As Object, ByVal e As EventArgs) Handles TimedShotsButton.Click
+        Global.App.Settings.AppHost.Forms.EditorForm.Left = Me.Left + 100
+        Global.App.Settings.AppHost.Forms.EditorForm.Top = Me.Top + 100
 
         Me.Enabled = False
-        Global.App.Settings.AppHost.e.v().Show()
-        Global.App.Settings.AppHost.e.v().Activate()
+        Global.App.Settings.AppHost.Forms.EditorForm.Show()
+        Global.App.Settings.AppHost.Forms.EditorForm.Activate()
     End Sub
 
 
-    Private Sub ShowEditorForm(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
+    Private Sub ShowEditorForm(ByVal sender As Object, ByVal e As EventArgs) Handles EditorButton.Click
         ' The current text is the default, so a missing key leaves the field unchanged.
-        Global.App.Settings.AppHost.e.t().EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", (Global.App.Settings.AppHost.e.t().EditorPathTextBox.Text))
-        Global.App.Settings.AppHost.e.t().EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", (Global.App.Settings.AppHost.e.t().EditorNameTextBox.Text))
+        Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", (Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text))
+        Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", (Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text))
 
-        Global.App.Settings.AppHost.e.t().AutoEditCheck.Checked = GetSetting("AutoScreen", "Main", "AutoED", Global.App.Settings.AppHost.e.t.AutoEditCheck.Checked)
+        Global.App.Settings.AppHost.Forms.EditorForm.AutoEditCheck.Checked = GetSetting("AutoScreen", "Main", "AutoED", Global.App.Settings.AppHost.Forms.EditorForm.AutoEditCheck.Checked)
 
-        Global.App.Settings.AppHost.e.t().Left = Me.Left + 100
-        Global.App.Settings.AppHost.e.t().Top = Me.Top + 100
+        Global.App.Settings.AppHost.Forms.EditorForm.Left = Me.Left + 100
+        Global.App.Settings.AppHost.Forms.EditorForm.Top = Me.Top + 100
 
         Me.Enabled = False
-        Global.App.Settings.AppHost.e.t().Show()
-        Global.App.Settings.AppHost.e.t().Activate()
+        Global.App.Settings.AppHost.Forms.EditorForm.Show()
+        Global.App.Settings.AppHost.Forms.EditorForm.Activate()
     End Sub
 
-    Private Sub SaveFileOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadOnlyCheck.CheckedChanged
+    Private Sub SaveFileOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileCheck.CheckedChanged
         ' Saving is skipped until settings are loaded, so change events raised while the
         ' controls are filled do not write values back.
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "SFile", ReadOnlyCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "SFile", FileCheck.Checked)
         End If
     End Sub
 
-    Private Sub SaveClipboardOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoCheck.CheckedChanged
+    Private Sub SaveClipboardOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClipboardCheck.CheckedChanged
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "SClipboard", AutoCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "SClipboard", ClipboardCheck.Checked)
         End If
     End Sub
 
-    Private Sub OnPercentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles VolumeTrack.ValueChanged
-        ActiveCheck.Text = GetResourceText("Effects", 13) & " " & VolumeTrack.Value.ToString & "%"
+    Private Sub OnPercentChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentTrack.ValueChanged
+        PercentCheck.Text = GetResourceText("Effects", 13) & " " & PercentTrack.Value.ToString & "%"
 
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "PercRes", VolumeTrack.Value)
+            SaveSetting("AutoScreen", "Main", "PercRes", PercentTrack.Value)
         End If
     End Sub
 
-    Private Sub SavePercentOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles ActiveCheck.CheckedChanged
+    Private Sub SavePercentOption(ByVal sender As Object, ByVal e As System.EventArgs) Handles PercentCheck.CheckedChanged
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "PercResEn", ActiveCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "PercResEn", PercentCheck.Checked)
         End If
     End Sub
 
-    Private Sub OnOtherMonitorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MuteCheck.CheckedChanged
-        EnableOption.Enabled = Not MuteCheck.Checked
-        OutputTextBox.Enabled = Not MuteCheck.Checked
-        ExportButton.Enabled = Not MuteCheck.Checked
+    Private Sub OnOtherMonitorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllMonitorsCheck.CheckedChanged
+        CursorCheck.Enabled = Not AllMonitorsCheck.Checked
+        CursorTextBox.Enabled = Not AllMonitorsCheck.Checked
+        CursorButton.Enabled = Not AllMonitorsCheck.Checked
 
         If _settingsLoaded = True Then
-            SaveSetting("AutoScreen", "Main", "OtherMonitors", MuteCheck.Checked)
+            SaveSetting("AutoScreen", "Main", "OtherMonitors", AllMonitorsCheck.Checked)
         End If
     End Sub
 

@@ -74,7 +74,7 @@ Partial Friend Class MainForm
     Friend WithEvents Button4 As System.Windows.Forms.Button
     Friend WithEvents Button5 As System.Windows.Forms.Button
     Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents ClockTimer As System.Windows.Forms.Timer
+    Friend WithEvents StartupTimer As System.Windows.Forms.Timer
     Friend WithEvents Folder1 As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
@@ -95,7 +95,7 @@ Partial Friend Class MainForm
     Private _translatedText As String
     Private _hotKey As Integer
     Private _soundFile As String
-    Private _hideOnStart As Boolean
+    Private _hideSettingLoaded As Boolean
     Private _fileNameTemplate As String
     Private _isLoading As Boolean
     Private _currentProcess As System.Diagnostics.Process
@@ -149,12 +149,6 @@ Partial Friend Class MainForm
     Private _screenWidth, _screenHeight, _apiResult, _windowLeft, _windowTop As Integer
     Private _previousHandle, _handleValue, _step, _elapsed As Integer
     Private _startupPath, _resizeWidth, _resizeHeight As String
-    ''' <summary>
-    ''' The save folder box, under the name the screenshot browser reads it by.
-    ''' </summary>
-    Friend Function SaveFolderTextBox() As TextBox
-        Return PathTextBox
-    End Function
 
     ''' <summary>
     ''' Declare statements without Ansi or Unicode marshal strings as ANSI. The command text and

@@ -33,7 +33,7 @@ Partial Class ScreenshotBrowserForm
         CType(Me.PreviewPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'ListBox1
+        'FileListBox
         '
         Me.FileListBox.DisplayMember = "Name"
         Me.FileListBox.FormattingEnabled = True
@@ -44,7 +44,7 @@ Partial Class ScreenshotBrowserForm
         Me.FileListBox.Sorted = True
         Me.FileListBox.TabIndex = 0
         '
-        'PictureBox1
+        'PreviewPictureBox
         '
         Me.PreviewPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PreviewPictureBox.ErrorImage = CType(resources.GetObject("PictureBox1.ErrorImage"), System.Drawing.Image)
@@ -56,7 +56,7 @@ Partial Class ScreenshotBrowserForm
         Me.PreviewPictureBox.TabIndex = 1
         Me.PreviewPictureBox.TabStop = False
         '
-        'Label1
+        'InfoLabel
         '
         Me.InfoLabel.Location = New System.Drawing.Point(322, 185)
         Me.InfoLabel.Name = "Label1"
@@ -64,7 +64,7 @@ Partial Class ScreenshotBrowserForm
         Me.InfoLabel.TabIndex = 2
         Me.InfoLabel.Text = "Тут могла бы быть ваша реклама, но я решил вставить инфу о файле"
         '
-        'Button1
+        'OpenInEditorButton
         '
         Me.OpenInEditorButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.OpenInEditorButton.Location = New System.Drawing.Point(12, 305)
@@ -74,7 +74,7 @@ Partial Class ScreenshotBrowserForm
         Me.OpenInEditorButton.Text = "Открыть в редакторе"
         Me.OpenInEditorButton.UseVisualStyleBackColor = True
         '
-        'Button2
+        'DeleteButton
         '
         Me.DeleteButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.DeleteButton.Location = New System.Drawing.Point(165, 305)
@@ -84,7 +84,7 @@ Partial Class ScreenshotBrowserForm
         Me.DeleteButton.Text = "Удалить"
         Me.DeleteButton.UseVisualStyleBackColor = True
         '
-        'Button3
+        'MoveButton
         '
         Me.MoveButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.MoveButton.Location = New System.Drawing.Point(165, 279)
@@ -94,7 +94,7 @@ Partial Class ScreenshotBrowserForm
         Me.MoveButton.Text = "Переместить"
         Me.MoveButton.UseVisualStyleBackColor = True
         '
-        'Button4
+        'ExitButton
         '
         Me.ExitButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.ExitButton.Location = New System.Drawing.Point(438, 305)
@@ -104,12 +104,12 @@ Partial Class ScreenshotBrowserForm
         Me.ExitButton.Text = "Выход"
         Me.ExitButton.UseVisualStyleBackColor = True
         '
-        'RenFile
+        'RenameFileDialog
         '
         Me.RenameFileDialog.FileName = "Save screenshot"
         Me.RenameFileDialog.Filter = "All files|*.*"
         '
-        'Button5
+        'RefreshButton
         '
         Me.RefreshButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.RefreshButton.Location = New System.Drawing.Point(12, 279)
@@ -119,7 +119,7 @@ Partial Class ScreenshotBrowserForm
         Me.RefreshButton.Text = "Обновить"
         Me.RefreshButton.UseVisualStyleBackColor = True
         '
-        'Button6
+        'OpenFolderButton
         '
         Me.OpenFolderButton.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.OpenFolderButton.Location = New System.Drawing.Point(317, 305)
@@ -129,7 +129,7 @@ Partial Class ScreenshotBrowserForm
         Me.OpenFolderButton.Text = "Открыть папку"
         Me.OpenFolderButton.UseVisualStyleBackColor = True
         '
-        'Form4
+        'ScreenshotBrowserForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

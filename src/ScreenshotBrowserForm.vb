@@ -26,7 +26,7 @@ Public Class ScreenshotBrowserForm
         ' надстройка для приведения вкладок к единообразию )))
         On Error Resume Next
 
-        rgt.LoadLanguage(AppHost.Forms.LanguageForm.Label2.Text.ToString)
+        rgt.LoadLanguage(AppHost.Forms.LanguageForm.LanguageFileLabel.Text.ToString)
         GetCaption = rgt.GetString("Browser", man.ToString)
     End Function
 
@@ -79,7 +79,7 @@ Public Class ScreenshotBrowserForm
 
         GC.Collect()
         Me.Text = GetCaption(1)
-        OpenInEditorButton.Text = GetCaption(2) & " " & AppHost.Forms.SettingsForm.EditorNameTextBox.Text
+        OpenInEditorButton.Text = GetCaption(2) & " " & AppHost.Forms.EditorForm.EditorNameTextBox.Text
         DeleteButton.Text = GetCaption(3)
         MoveButton.Text = GetCaption(4)
         ExitButton.Text = GetCaption(5)
@@ -179,7 +179,7 @@ Public Class ScreenshotBrowserForm
         If FileIO.FileSystem.FileExists(AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text) Then
             ' The file path is quoted so that a name with spaces reaches the editor as one
             ' argument.
-            Shell(AppHost.Forms.SettingsForm.EditorPathTextBox.Text & " """ & AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text & """", AppWinStyle.NormalFocus, False, -1)
+            Shell(AppHost.Forms.EditorForm.EditorPathTextBox.Text & " """ & AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text & """", AppWinStyle.NormalFocus, False, -1)
         End If
     End Sub
     Private Sub DeleteFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click

@@ -6,19 +6,19 @@ Public Class EditorTests
     Public Sub TheLastShotOpensInTheChosenEditorFromTheTrayMenuAndAfterSavingWhenAsked()
         Dim main As MainForm = Ui.Main
         Dim editor As String = Ui.Editor()
-        Run(Sub() AppHost.Forms.SettingsForm.EditorPathTextBox.Text = editor)
+        Run(Sub() AppHost.Forms.EditorForm.EditorPathTextBox.Text = editor)
         Dim shot As String = Assert.Single(Ui.Shoot("edit", 1, "Print"))
-        Run(Sub() main.FileMenuItem.PerformClick())
+        Run(Sub() main.EditorMenuItem.PerformClick())
         Assert.True(WaitFor(Function() File.Exists(editor & ".opened")))
         Assert.Equal(shot, File.ReadAllText(editor & ".opened").Trim().Replace("\", "/"))
         File.Delete(editor & ".opened")
-        Run(Sub() AppHost.Forms.SettingsForm.AutoEditCheck.Checked = True)
+        Run(Sub() AppHost.Forms.EditorForm.AutoEditCheck.Checked = True)
         Try
             shot = Assert.Single(Ui.Shoot("auto", 1, "Print"))
             Assert.True(WaitFor(Function() File.Exists(editor & ".opened")))
             Assert.Equal(shot, File.ReadAllText(editor & ".opened").Trim().Replace("\", "/"))
         Finally
-            Run(Sub() AppHost.Forms.SettingsForm.AutoEditCheck.Checked = False)
+            Run(Sub() AppHost.Forms.EditorForm.AutoEditCheck.Checked = False)
         End Try
     End Sub
 End Class
@@ -29,7 +29,7 @@ Public Class BrowserTests
         Dim main As MainForm = Ui.Main
         Dim folder As String = FolderWith("b.png", "a.png")
         Dim editor As String = Ui.Editor()
-        Run(Sub() AppHost.Forms.SettingsForm.EditorPathTextBox.Text = editor)
+        Run(Sub() AppHost.Forms.EditorForm.EditorPathTextBox.Text = editor)
         Dim browser As ScreenshotBrowserForm = Open(main, folder)
         Assert.Equal({"a.png", "b.png"}, Names(browser))
         Dim details As String = Run(Function() browser.InfoLabel.Text)
@@ -93,10 +93,10 @@ Public Class BrowserTests
     ''' </summary>
     Private Function Open(ByVal main As MainForm, ByVal folder As String) As ScreenshotBrowserForm
         Run(Sub()
-                main.PathTextBox.Text = folder & "\"
-                main.HelpMenuItem.PerformClick()
+                main.SaveFolderTextBox.Text = folder & "\"
+                main.BrowserMenuItem.PerformClick()
             End Sub)
-        Return Run(Function() AppHost.GetForms().GetOptionsForm())
+        Return Run(Function() AppHost.Forms.ScreenshotBrowserForm)
     End Function
 
     Private Function Names(ByVal browser As ScreenshotBrowserForm) As String()
@@ -117,16 +117,16 @@ Public Class TrayTests
         Run(Sub()
                 main.RestoreWindow()
                 main.Left = 123
-                main.OkButton.PerformClick()
+                main.HideButton.PerformClick()
             End Sub)
         Assert.False(Run(Function() main.Visible))
         Assert.Equal("123", GetSetting("AutoScreen", "Main", "Left", ""))
-        Run(Sub() main.ViewMenuItem.PerformClick())
+        Run(Sub() main.OpenMenuItem.PerformClick())
         Assert.True(Run(Function() main.Visible))
         Run(Sub() main.MenuDisable.PerformClick())
         Try
             Assert.Equal("Enable", Run(Function() main.MenuDisable.Text))
-            Assert.Same(Run(Function() main.Image3.Icon), Run(Function() main.Tray.Icon))
+            Assert.Same(Run(Function() main.TrayOffIcon.Icon), Run(Function() main.Tray.Icon))
             Assert.Empty(Ui.Shoot("disabled", 0, "Print"))
         Finally
             Run(Sub() main.MenuDisable.PerformClick())

@@ -15,7 +15,7 @@ Public Class LanguageTests
         End Try
         Assert.Equal("Effects", Run(Function() main.TabControl1.TabPages(1).Text))
         Assert.Equal("Disable", Run(Function() main.MenuDisable.Text))
-        Assert.Equal("Settings", Run(Function() AppHost.Forms.SettingsForm.Text))
+        Assert.Equal("Settings", Run(Function() AppHost.Forms.EditorForm.Text))
     End Sub
 
     ''' <summary>
@@ -27,11 +27,11 @@ Public Class LanguageTests
         Run(Sub() Ui.Click(main.LanguageButton, 2))
         Return Run(Function()
                        Dim names As New List(Of String)
-                       For Each item As Object In picker.ListBox1.Items
+                       For Each item As Object In picker.LanguageList.Items
                            names.Add(item.ToString())
                        Next
-                       picker.ListBox1.SelectedItem = name
-                       picker.Button1.PerformClick()
+                       picker.LanguageList.SelectedItem = name
+                       picker.OkButton.PerformClick()
                        Return names.ToArray()
                    End Function)
     End Function
@@ -51,7 +51,7 @@ Public Class LanguageTests
     <Fact>
     Public Sub TheTemplateHelpButtonShowsItsMessage()
         Dim main As MainForm = Ui.Main
-        Ui.Post(Sub() Ui.Click(main.BrowseButton, 0))
+        Ui.Post(Sub() Ui.Click(main.TemplateHelpButton, 0))
         Assert.True(Ui.Answer("^Help$"))
     End Sub
 End Class

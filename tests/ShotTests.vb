@@ -7,28 +7,28 @@ Public Class ShotTests
         Dim cursor As String = Ui.Picture(10, 10, Color.Lime, Color.Lime)
         Dim mark As String = Ui.Picture(10, 10, Color.Red, Color.Red)
         Run(Sub()
-                main.CheckBox6.Checked = True
-                main.VolumeTrack.Value = 50
-                main.ActiveCheck.Checked = True
-                main.EnableOption.Checked = True
-                main.SaveDialog.FileName = cursor
+                main.NegativeCheck.Checked = True
+                main.PercentTrack.Value = 50
+                main.PercentCheck.Checked = True
+                main.CursorCheck.Checked = True
+                main.CursorDialog.FileName = cursor
                 main.OpenFileDialog1.FileName = mark
                 main.LoadWatermarkImage()
-                main.OptionCheck.Checked = True
-                main.FirstRadio.Checked = True
+                main.WatermarkCheck.Checked = True
+                main.LeftDownRadio.Checked = True
                 main.MarginUpDown.Value = 2
-                main.ModeCombo.SelectedIndex = 1
-                main.AutoCheck.Checked = True
+                main.FormatCombo.SelectedIndex = 1
+                main.ClipboardCheck.Checked = True
             End Sub)
         Ui.Tool("xdotool", "mousemove 100 50")
         Dim files() As String = Ui.Shoot("shot [N]", 1, "Print")
         Run(Sub()
-                main.CheckBox6.Checked = False
-                main.ActiveCheck.Checked = False
-                main.EnableOption.Checked = False
-                main.OptionCheck.Checked = False
-                main.ModeCombo.SelectedIndex = 0
-                main.AutoCheck.Checked = False
+                main.NegativeCheck.Checked = False
+                main.PercentCheck.Checked = False
+                main.CursorCheck.Checked = False
+                main.WatermarkCheck.Checked = False
+                main.FormatCombo.SelectedIndex = 0
+                main.ClipboardCheck.Checked = False
             End Sub)
         Assert.Single(files)
         ' The same picture is back on the clipboard.
@@ -56,10 +56,10 @@ Public Class ShotTests
     Public Sub AFixedSizeThatIsNoNumberSkipsTheResizeAndTheEffectsRunOnce()
         Dim main As MainForm = Ui.Main
         Run(Sub()
-                main.CheckBox6.Checked = True
-                main.EnableCheck.Checked = True
-                main.SizeTextBox.Text = "abc"
-                main.ModeCombo.SelectedIndex = 1
+                main.NegativeCheck.Checked = True
+                main.ResizeCheck.Checked = True
+                main.ResizeWidthTextBox.Text = "abc"
+                main.FormatCombo.SelectedIndex = 1
             End Sub)
         Try
             Dim file As String = Assert.Single(Ui.Shoot("no number", 1, "Print"))
@@ -69,10 +69,10 @@ Public Class ShotTests
             End Using
         Finally
             Run(Sub()
-                    main.CheckBox6.Checked = False
-                    main.EnableCheck.Checked = False
-                    main.SizeTextBox.Text = "1024"
-                    main.ModeCombo.SelectedIndex = 0
+                    main.NegativeCheck.Checked = False
+                    main.ResizeCheck.Checked = False
+                    main.ResizeWidthTextBox.Text = "1024"
+                    main.FormatCombo.SelectedIndex = 0
                 End Sub)
         End Try
     End Sub
@@ -83,18 +83,18 @@ Public Class HotKeyTests
     Public Sub F12AndLeftAltSPressPrintScreenWhenTheirOptionsAreOn()
         Dim main As MainForm = Ui.Main
         Run(Sub()
-                main.LockCheck.Checked = True
-                main.ShowCheck.Checked = True
+                main.F12Check.Checked = True
+                main.AltSCheck.Checked = True
             End Sub)
         Try
             Assert.Single(Ui.Shoot("f12", 1, "F12"))
             Assert.Single(Ui.Shoot("alt s", 1, "Alt_L", "s"))
-            Run(Sub() main.LockCheck.Checked = False)
+            Run(Sub() main.F12Check.Checked = False)
             Assert.Empty(Ui.Shoot("f12 off", 0, "F12"))
         Finally
             Run(Sub()
-                    main.LockCheck.Checked = False
-                    main.ShowCheck.Checked = False
+                    main.F12Check.Checked = False
+                    main.AltSCheck.Checked = False
                 End Sub)
         End Try
     End Sub
@@ -116,9 +116,9 @@ Public Class HotKeyTests
             Dim files() As String = Ui.Shoot("timed [N]", 2, "ctrl", "Print")
             Thread.Sleep(2500)
             Assert.Equal(2, Directory.GetFiles(Path.GetDirectoryName(files(0))).Length)
-            Assert.False(Run(Function() main.RefreshTimer.Enabled))
+            Assert.False(Run(Function() main.AutoShotTimer.Enabled))
         Finally
-            Run(Sub() main.Stop2())
+            Run(Sub() main.StopTimedShots())
         End Try
     End Sub
 
@@ -128,12 +128,12 @@ Public Class HotKeyTests
         SetTimedShots(2, 1, False)
         Try
             Assert.Equal(2, Ui.Shoot("endless [N]", 2, "ctrl", "Print").Length)
-            Assert.True(Run(Function() main.RefreshTimer.Enabled))
+            Assert.True(Run(Function() main.AutoShotTimer.Enabled))
             Thread.Sleep(1000)
             Ui.Press("ctrl", "Print")
-            Assert.True(WaitFor(Function() Not Run(Function() main.RefreshTimer.Enabled), 5))
+            Assert.True(WaitFor(Function() Not Run(Function() main.AutoShotTimer.Enabled), 5))
         Finally
-            Run(Sub() main.Stop2())
+            Run(Sub() main.StopTimedShots())
         End Try
     End Sub
 
@@ -141,9 +141,9 @@ Public Class HotKeyTests
     ''' Sets the timed shots through the dialog, as the "set up timed shots" button opens it.
     ''' </summary>
     Private Sub SetTimedShots(ByVal seconds As Integer, ByVal count As Integer, ByVal autoStop As Boolean)
-        Run(Sub() Ui.Click(Ui.Main.CloseButton, 2))
+        Run(Sub() Ui.Click(Ui.Main.TimedShotsButton, 2))
         Run(Sub()
-                Dim dialog As EditorForm = App.Settings.AppHost.Forms.SettingsForm
+                Dim dialog As EditorForm = App.Settings.AppHost.Forms.EditorForm
                 dialog.IntervalUpDown.Value = seconds
                 dialog.StopCountUpDown.Value = count
                 dialog.AutoStopCheck.Checked = autoStop
@@ -172,15 +172,15 @@ Public Class NameAndFormatTests
         For Each name As String In {"1.txt", "2.txt", "3.txt"}
             File.WriteAllText(Path.Combine(folder, name), "")
         Next
-        Run(Sub() main.PathTextBox.Text = folder)
-        Ui.Post(Sub() Ui.Click(main.RunButton, 0))
+        Run(Sub() main.SaveFolderTextBox.Text = folder)
+        Ui.Post(Sub() Ui.Click(main.BrowseFolderButton, 0))
         Assert.True(Ui.Answer("Browse"))
-        Assert.True(WaitFor(Function() Run(Function() main.PathTextBox.Text) = folder & "\"))
+        Assert.True(WaitFor(Function() Run(Function() main.SaveFolderTextBox.Text) = folder & "\"))
         Assert.Equal(folder & "\", GetSetting("AutoScreen", "Main", "Patch", ""))
         Run(Sub()
-                main.MuteCheck.Checked = True
-                main.ReadOnlyCheck.Checked = True
-                main.FilterTextBox.Text = "[N]"
+                main.AllMonitorsCheck.Checked = True
+                main.FileCheck.Checked = True
+                main.PrefixTextBox.Text = "[N]"
             End Sub)
         Ui.ClipboardPicture(200, 100, Color.Blue)
         Ui.Press("Print")
@@ -194,19 +194,19 @@ Public Class NameAndFormatTests
         Dim kinds As New Dictionary(Of Integer, String) From {{1, ".png:89504E47"}, {2, ".tga:00000200"}, {3, ".tif:49492A00"}, {4, ".bmp:424D"}, {5, ".gif:47494638"}, {0, ".jpg:FFD8FF"}}
         Try
             For Each kind As KeyValuePair(Of Integer, String) In kinds
-                Run(Sub() main.ModeCombo.SelectedIndex = kind.Key)
+                Run(Sub() main.FormatCombo.SelectedIndex = kind.Key)
                 Dim file As String = Assert.Single(Ui.Shoot("format", 1, "Print"))
                 Assert.EndsWith(kind.Value.Split(":"c)(0), file)
                 Assert.StartsWith(kind.Value.Split(":"c)(1), BitConverter.ToString(IO.File.ReadAllBytes(file)).Replace("-", ""))
             Next
             ' Only JPEG takes the quality.
-            Run(Sub() main.ScrollTrack.Value = 5)
+            Run(Sub() main.JpegQualityTrack.Value = 5)
             Dim low As Long = New FileInfo(Ui.Shoot("low", 1, "Print")(0)).Length
-            Run(Sub() main.ScrollTrack.Value = 100)
+            Run(Sub() main.JpegQualityTrack.Value = 100)
             Assert.True(New FileInfo(Ui.Shoot("high", 1, "Print")(0)).Length > low)
             Assert.Equal("100", GetSetting("AutoScreen", "Main", "Jpeg", ""))
         Finally
-            Run(Sub() main.ScrollTrack.Value = 90)
+            Run(Sub() main.JpegQualityTrack.Value = 90)
         End Try
     End Sub
 End Class
@@ -215,13 +215,13 @@ Public Class WatermarkTests
     <Fact>
     Public Sub TheWatermarkStandsInTheCheckedCornerAtTheOffset()
         Dim main As MainForm = Ui.Main
-        Dim corners As New Dictionary(Of RadioButton, Point) From {{main.ThirdRadio, New Point(10, 10)}, {main.SecondRadio, New Point(189, 10)}, {main.RightDownRadio, New Point(189, 89)}}
+        Dim corners As New Dictionary(Of RadioButton, Point) From {{main.LeftUpRadio, New Point(10, 10)}, {main.RightUpRadio, New Point(189, 10)}, {main.RightDownRadio, New Point(189, 89)}}
         Run(Sub()
                 main.OpenFileDialog1.FileName = Ui.Picture(10, 10, Color.Red, Color.Red)
                 main.LoadWatermarkImage()
                 main.MarginUpDown.Value = 5
-                main.OptionCheck.Checked = True
-                main.ModeCombo.SelectedIndex = 1
+                main.WatermarkCheck.Checked = True
+                main.FormatCombo.SelectedIndex = 1
             End Sub)
         Try
             For Each corner As KeyValuePair(Of RadioButton, Point) In corners
@@ -232,8 +232,8 @@ Public Class WatermarkTests
             Next
         Finally
             Run(Sub()
-                    main.OptionCheck.Checked = False
-                    main.ModeCombo.SelectedIndex = 0
+                    main.WatermarkCheck.Checked = False
+                    main.FormatCombo.SelectedIndex = 0
                 End Sub)
         End Try
     End Sub

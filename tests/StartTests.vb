@@ -16,11 +16,11 @@ Public Class ChildTests
     Public Sub LaterRunAppliesTheStoredLanguageShowsTheWindowWhenNotHiddenAndExitEndsIt()
         Dim main As MainForm = Ui.Main
         Run(Sub()
-                main.CheckBox2.Checked = False
-                main.OkButton.PerformClick()
+                main.HideAtStartCheck.Checked = False
+                main.HideButton.PerformClick()
             End Sub)
         If GetSetting("AutoScreen", "Main", "Top", "") <> "" Then DeleteSetting("AutoScreen", "Main", "Top")
-        Using second As Process = Child.Launch("HelpActionButton")
+        Using second As Process = Child.Launch("ExitButton")
             Try
                 Assert.True(WaitFor(Function() Child.Windows("from Sample Author") <> "", 20))
                 Assert.Equal("", Child.Windows("Select the language"))
@@ -28,14 +28,14 @@ Public Class ChildTests
                 Assert.NotEqual("", GetSetting("AutoScreen", "Main", "Top", ""))
             Finally
                 If Not second.HasExited Then second.Kill()
-                Run(Sub() main.CheckBox2.Checked = True)
+                Run(Sub() main.HideAtStartCheck.Checked = True)
             End Try
         End Using
     End Sub
 
     <Fact>
     Public Sub TheTrayMenuExitEndsTheProgram()
-        Using second As Process = Child.Launch("EditMenuItem")
+        Using second As Process = Child.Launch("ExitMenuItem")
             Try
                 Assert.True(second.WaitForExit(20000))
                 Assert.Equal(0, second.ExitCode)

@@ -40,8 +40,8 @@ Friend Module Ui
         loopThread.SetApartmentState(ApartmentState.STA)
         loopThread.Start()
         ready.WaitOne()
-        FirstRunChoice = Run(Function() If(AppHost.Forms.LanguageForm.Visible, AppHost.Forms.LanguageForm.ListBox1.SelectedItem, Nothing))
-        Run(Sub() AppHost.Forms.LanguageForm.Button1.PerformClick())
+        FirstRunChoice = Run(Function() If(AppHost.Forms.LanguageForm.Visible, AppHost.Forms.LanguageForm.LanguageList.SelectedItem, Nothing))
+        Run(Sub() AppHost.Forms.LanguageForm.OkButton.PerformClick())
         FirstRunShowedMain = Run(Function() MainForm.GetInstance().Visible)
     End Sub
 
@@ -76,7 +76,7 @@ Friend Module Ui
     Friend Sub Reload()
         Run(Sub()
                 GetType(MainForm).GetField("_settingsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Main, False)
-                Main.LoadSettings2()
+                Main.LoadSettings()
             End Sub)
     End Sub
 
@@ -168,10 +168,10 @@ Friend Module Ui
     Friend Function Shoot(ByVal template As String, ByVal count As Integer, ByVal ParamArray keys() As String) As String()
         Dim folder As String = NewFolder()
         Run(Sub()
-                Main.MuteCheck.Checked = True
-                Main.ReadOnlyCheck.Checked = True
-                Main.PathTextBox.Text = folder & "\"
-                Main.FilterTextBox.Text = template
+                Main.AllMonitorsCheck.Checked = True
+                Main.FileCheck.Checked = True
+                Main.SaveFolderTextBox.Text = folder & "\"
+                Main.PrefixTextBox.Text = template
             End Sub)
         ClipboardPicture(200, 100, Color.Blue)
         Press(keys)
