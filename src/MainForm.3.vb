@@ -32,7 +32,6 @@ Partial Friend Class MainForm
         _defaultInstance = Val
     End Sub
 
-
     ''' <summary>
     ''' Under On Error Resume Next, a failing step leaves the later fields holding their previous
     ''' values. The args are ignored and the result is always "1".
@@ -49,25 +48,25 @@ Partial Friend Class MainForm
         _textLength = GetClassName(_windowHandle, _textBuffer.Value, 100)
         GetWindowRect(_windowHandle, _windowRect)
         ' For example, Left 100 and Right 900 give a width of 800.
-        _windowWidth = CInt(CStr(_windowRect.Right - _windowRect.Left))
-        _windowHeight = CInt(CStr(_windowRect.Bottom - _windowRect.Top))
-        _windowLeft = CInt(CStr(_windowRect.Left))
-        _windowTop = CInt(CStr(_windowRect.Top))
+        _windowWidth = _windowRect.Right - _windowRect.Left
+        _windowHeight = _windowRect.Bottom - _windowRect.Top
+        _windowLeft = _windowRect.Left
+        _windowTop = _windowRect.Top
         _foregroundWindow = GetForegroundWindow
         _processId = 0
         GetWindowThreadProcessId(_foregroundWindow, _processId)
         ' MainModule can throw for processes this one cannot inspect. _extensionText then keeps
         ' its old value.
-        _extensionText = System.Diagnostics.Process.GetProcessById(CInt(_processId)).MainModule.ModuleName
-        Return CStr(1)
+        _extensionText = System.Diagnostics.Process.GetProcessById(_processId).MainModule.ModuleName
+        Return "1"
     End Function
 
     ''' <summary>
     ''' The result is passed through the shared _translatedText field, so two overlapping calls
     ''' would overwrite each other.
     ''' </summary>
-    Public Function GetResourceText(ByVal min As String, ByVal paxta As Integer) As String
-        FetchTranslation(min, CInt(paxta.ToString))
+    Public Function GetResourceText(ByVal section As String, ByVal index As Integer) As String
+        FetchTranslation(section, index)
         Return _translatedText
     End Function
 
@@ -94,7 +93,6 @@ Partial Friend Class MainForm
         ' FromHbitmap builds a separate GDI+ bitmap, so the GDI handle is deleted right after.
         _screenImage = Image.FromHbitmap(New System.IntPtr(_bitmapHandle))
         DeleteObject(_bitmapHandle)
-50:
     End Sub
 
     ''' <summary>
@@ -117,12 +115,9 @@ Partial Friend Class MainForm
         If AllMonitorsCheck.Checked = True Then
             _imageControl.ImportFromClipboard()
         Else
-            _imageControl.SetPicture(Compatibility.VB6.Support.ImageToIPicture(CType(_screenImage, Image)))
+            _imageControl.SetPicture(Compatibility.VB6.Support.ImageToIPicture(_screenImage))
         End If
 
-L0:
-
-100:
         If CursorCheck.Checked = True Then
             ' The cursor image is drawn at the position recorded by CaptureActiveWindowInfo, which
             ' is read after the screen grab.
@@ -222,7 +217,6 @@ L0:
                 End If
             End If
         End If
-390:
         If FileCheck.Checked = True Then
             _imageControl.SaveBitmap(_lastFilePath.ToString)
         End If
@@ -242,10 +236,8 @@ L0:
                 Shell(My.Forms.EditorForm.EditorPathTextBox.Text & " """ & _lastFilePath & """", AppWinStyle.NormalFocus)
             End If
         End If
-400:
         GC.Collect()
         _captureFinished = True
-410:
         ' Setting _ready again re-enables hotkey shots.
         _ready = True
     End Sub
@@ -257,8 +249,7 @@ L0:
     ''' </summary>
     Public Sub LoadSettings()
         On Error Resume Next
-        Dim setin As String, osa As RegistryKey
-        Dim soat As Integer
+        Dim runKey As RegistryKey
         If _settingsLoaded = True Then
             Exit Sub
         End If
@@ -272,9 +263,9 @@ L0:
         End If
         JpegQualityLabel.Text = "Качество Jpeg-изображения: " & CStr(JpegQualityTrack.Value) & "%"
         ResizeCheck.Checked = CBool(GetSetting("AutoScreen", "Filters", "Resize", CStr(ResizeCheck.Checked)))
-        PrefixTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text))
-        ResizeWidthTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeX", "1024"))
-        ResizeHeightTextBox.Text = CStr(GetSetting("AutoScreen", "Filters", "ResizeY", "768"))
+        PrefixTextBox.Text = GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text)
+        ResizeWidthTextBox.Text = GetSetting("AutoScreen", "Filters", "ResizeX", "1024")
+        ResizeHeightTextBox.Text = GetSetting("AutoScreen", "Filters", "ResizeY", "768")
         _resizeWidth = ResizeWidthTextBox.Text
         _resizeHeight = ResizeHeightTextBox.Text
         ResizeWidthTextBox.ReadOnly = False
@@ -303,45 +294,41 @@ L0:
         ' flag. Later runs only reflect whether that entry still exists.
         If GetSetting("AutoScreen", "Main", "FRun1", "1") = "1" Then
             SaveSetting("AutoScreen", "Main", "FRun1", "0")
-            osa = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-            osa.SetValue("AutoScreen", Application.ExecutablePath)
+            runKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+            runKey.SetValue("AutoScreen", Application.ExecutablePath)
         Else
-            osa = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            runKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             ' A missing value gives an empty string here and counts as off.
-            If Len(CStr(osa.GetValue("AutoScreen"))) > 2 Then
+            If Len(CStr(runKey.GetValue("AutoScreen"))) > 2 Then
                 AutoStartCheck.Checked = True
             Else
                 AutoStartCheck.Checked = False
             End If
         End If
-10:
-        osa.Close()
-        osa = Nothing
+        runKey.Close()
+        runKey = Nothing
         _isLoaded = True
         BrowseFolderButton.Top = SaveFolderTextBox.Top
         BrowseFolderButton.Height = SaveFolderTextBox.Height
-        PrefixTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text))
-        SaveFolderTextBox.Text = CStr(GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures).ToString & "\AutoScreen screenshots\"))
+        PrefixTextBox.Text = GetSetting("AutoScreen", "Main", "Prefix", PrefixTextBox.Text)
+        SaveFolderTextBox.Text = GetSetting("AutoScreen", "Main", "Patch", System.Environment.GetFolderPath(Environment.SpecialFolder.MyPictures) & "\AutoScreen screenshots\")
         If GetChar(SaveFolderTextBox.Text, Len(SaveFolderTextBox.Text)) <> "\" Then
             GetInstance().SaveFolderTextBox.Text = SaveFolderTextBox.Text & "\"
             SaveFolderTextBox.Text = SaveFolderTextBox.Text & "\"
             SaveSetting("AutoScreen", "Main", "Patch", SaveFolderTextBox.Text)
         End If
 
-        soat = 0
-        setin = vbNullString
         _step = 1
         _captureFinished = True
         _elapsed = 0
         _counter = 0
         _initialized = True
-        _startupPath = Application.StartupPath.ToString
+        _startupPath = Application.StartupPath
         ' This runs on every load, so whenever the app runs outside the system directory the
         ' Watermark value read further down is always this startup-folder path.
         If _startupPath <> System.Environment.SystemDirectory Then
             SaveSetting("AutoScreen", "Main", "Watermark", _startupPath & "\watermark1.png")
         End If
-12:
         ' With no stored language, the picker opens with English preselected. Otherwise the stored
         ' language is applied directly.
         If GetSetting("AutoScreen", "Main", "Language", "") = vbNullString Then
@@ -353,7 +340,7 @@ L0:
             My.Forms.LanguageForm.Activate()
         Else
             LoadLanguages()
-            My.Forms.LanguageForm.LanguageFileLabel.Text = CStr(GetSetting("AutoScreen", "Main", "Language", ""))
+            My.Forms.LanguageForm.LanguageFileLabel.Text = GetSetting("AutoScreen", "Main", "Language", "")
             _languageName = My.Forms.LanguageForm.LanguageFileLabel.Text
             ApplyLanguage()
         End If
@@ -373,13 +360,13 @@ L0:
         RightDownRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(RightDownRadio.Checked)))
         MarginUpDown.Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(MarginUpDown.Value)))
         WatermarkCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(WatermarkCheck.Checked)))
-        OpenFileDialog1.FileName = CStr(GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory.ToString & "\watermark.png"))
+        OpenFileDialog1.FileName = GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory & "\watermark.png")
         LoadWatermarkImage()
 15:
         ' If the stored cursor image is missing but arrow1.png exists, the default is stored and
         ' this block is read again. The second pass finds the file, so it does not loop. If
         ' neither exists, the block falls through.
-        CursorDialog.FileName = CStr(GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png"))
+        CursorDialog.FileName = GetSetting("AutoScreen", "Main", "Cursor", Application.StartupPath & "\arrow1.png")
         CursorTextBox.Text = CursorDialog.FileName
         If FileIO.FileSystem.FileExists(CursorDialog.FileName) = True Then
             CursorBox.ImageLocation = CursorDialog.FileName
@@ -391,19 +378,19 @@ L0:
             End If
         End If
         WatermarkTextBox.Text = OpenFileDialog1.FileName
-        If System.IO.Directory.Exists(SaveFolderTextBox.Text.ToString) = False Then
-            System.IO.Directory.CreateDirectory(SaveFolderTextBox.Text.ToString)
+        If System.IO.Directory.Exists(SaveFolderTextBox.Text) = False Then
+            System.IO.Directory.CreateDirectory(SaveFolderTextBox.Text)
         End If
         _settingsLoaded = True
         ' Numbering starts from the count of files already in the folder, with a minimum of 1. For
         ' example, 5 files give 5, while 0 or 1 files both give 1.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
 
-        My.Forms.EditorForm.EditorPathTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Path", My.Forms.EditorForm.EditorPathTextBox.Text))
-        My.Forms.EditorForm.EditorNameTextBox.Text = CStr(GetSetting("AutoScreen", "Editor", "Name", My.Forms.EditorForm.EditorNameTextBox.Text))
+        My.Forms.EditorForm.EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", My.Forms.EditorForm.EditorPathTextBox.Text)
+        My.Forms.EditorForm.EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", My.Forms.EditorForm.EditorNameTextBox.Text)
         My.Forms.EditorForm.AutoEditCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "AutoED", CStr(My.Forms.EditorForm.AutoEditCheck.Checked)))
         FileCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SFile", CStr(FileCheck.Checked)))
         ClipboardCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "SClipboard", CStr(ClipboardCheck.Checked)))
@@ -423,15 +410,14 @@ L0:
         If _languagesPending = False Then
             Exit Sub
         End If
-        Dim soat As Integer = 0
-        For soat = 0 To CInt(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng").Count - 1)
-            My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(soat))
+        Dim index As Integer
+        For index = 0 To FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng").Count - 1
+            My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(index))
         Next
-        soat = 0
-        For soat = 0 To CInt(My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1)
-            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(soat).ToString
+        For index = 0 To My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1
+            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(index).ToString
             FetchTranslation("About", 7)
-            My.Forms.LanguageForm.LanguageList.Items.Insert(soat, _translatedText)
+            My.Forms.LanguageForm.LanguageList.Items.Insert(index, _translatedText)
         Next
         _languagesPending = False
     End Sub
@@ -441,7 +427,7 @@ L0:
     ''' process at once without further form events. The icon is hidden first because End skips its
     ''' disposal.
     ''' </summary>
-    Private Sub SaveAndExit(ByVal openi As Object, ByVal oso As EventArgs) Handles ExitButton.Click
+    Private Sub SaveAndExit(ByVal sender As Object, ByVal e As EventArgs) Handles ExitButton.Click
         If Me.WindowState = FormWindowState.Normal Then
             SaveSetting("AutoScreen", "Main", "Top", Me.Top)
             SaveSetting("AutoScreen", "Main", "Left", Me.Left)
@@ -463,7 +449,7 @@ L0:
     ''' <summary>
     ''' The quality label and slider are enabled only for JPEG, index 0.
     ''' </summary>
-    Private Sub OnFormatChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles FormatCombo.SelectedIndexChanged
+    Private Sub OnFormatChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FormatCombo.SelectedIndexChanged
         If FormatCombo.SelectedIndex <> 0 Then
             JpegQualityLabel.Enabled = False
             JpegQualityTrack.Enabled = False
@@ -486,7 +472,7 @@ L0:
         End If
     End Function
 
-    Private Sub PollHotkeys(ByVal naxi As Object, ByVal mav As EventArgs) Handles PollTimer.Tick
+    Private Sub PollHotkeys(ByVal sender As Object, ByVal e As EventArgs) Handles PollTimer.Tick
 1:
         _altDown = IsKeyPressed(GetAsyncKeyState(Keys.Menu))
         _sDown = IsKeyPressed(GetAsyncKeyState(Keys.S))
@@ -564,7 +550,7 @@ L0:
         NativeMethods.keybd_event(Keys.PrintScreen, 0, 2, 0)
         NativeMethods.keybd_event(Keys.Menu, 0, 2, 0)
     End Sub
-    Private Sub OnBrowseFolderClick(ByVal openi As Object, ByVal oso As EventArgs) Handles BrowseFolderButton.Click
+    Private Sub OnBrowseFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseFolderButton.Click
         FolderDialog.SelectedPath = SaveFolderTextBox.Text
         If FolderDialog.ShowDialog() = DialogResult.OK Then
             SaveFolderTextBox.Text = FolderDialog.SelectedPath
@@ -574,18 +560,18 @@ L0:
             SaveSetting("AutoScreen", "Main", "Patch", SaveFolderTextBox.Text)
         End If
         ' The shot number is recounted even when the dialog is cancelled.
-        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text.ToString).GetFiles.Length
+        _shotNumber = FileIO.FileSystem.GetDirectoryInfo(SaveFolderTextBox.Text).GetFiles.Length
         If _shotNumber = 0 Then
             _shotNumber = 1
         End If
     End Sub
-    Private Sub OnSharpenValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SharpenTrack.ValueChanged
+    Private Sub OnSharpenValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SharpenTrack.ValueChanged
         SaveSetting("AutoScreen", "Filters", "SharpenV", CStr(SharpenTrack.Value))
     End Sub
-    Private Sub OnSmoothChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SmoothCheck.CheckedChanged
+    Private Sub OnSmoothChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SmoothCheck.CheckedChanged
         SaveSetting("AutoScreen", "Filters", "Smooth", CStr(SmoothCheck.Checked))
     End Sub
-    Private Sub OnSmoothValueChanged(ByVal openi As Object, ByVal oso As EventArgs) Handles SmoothTrack.ValueChanged
+    Private Sub OnSmoothValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SmoothTrack.ValueChanged
         SaveSetting("AutoScreen", "Filters", "SmoothV", CStr(SmoothTrack.Value))
     End Sub
 

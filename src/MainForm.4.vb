@@ -331,7 +331,7 @@ Partial Friend Class MainForm
         Tray.Icon = TrayIdleIcon.Icon
         Tray.Text = "AutoScreen .NET " & _versionNumber & ControlChars.CrLf & "author-site.example"
         _currentProcess = Process.GetCurrentProcess
-        If Application.StartupPath.ToString = "" Then Application.Restart()
+        If Application.StartupPath = "" Then Application.Restart()
         CursorDialog.InitialDirectory = Application.StartupPath
         ' The maximum is set before the minimum so the minimum never exceeds the maximum when it
         ' is assigned. The limits are 8,000,000 and 3,000,000 bytes.
@@ -373,21 +373,21 @@ Partial Friend Class MainForm
         End If
     End Sub
     Public Sub DrawWatermarkTopLeft()
-        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomLeft()
         ' The Y position is image height minus watermark height minus offset. For a 768-high shot,
         ' a 50-high mark and offset 10 this is 708. _imageHeight must already hold the mark's size
         ' from LoadWatermarkImage.
-        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkTopRight()
         ' Right alignment works the same way. A 1024-wide shot, a 100-wide mark and offset 10 give
         ' x = 914.
-        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomRight()
-        _imageControl.DrawImage(OpenFileDialog1.FileName.ToString, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
+        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
     End Sub
     ''' <summary>
     ''' Builds the save path from the name template. Every placeholder is substituted before the
@@ -425,7 +425,7 @@ Partial Friend Class MainForm
         ' The cut to 254 characters happens before _fileSuffix is appended, so the final path can
         ' be longer than 254 by the suffix length.
         If Len(_fileNameTemplate) >= 254 Then _fileNameTemplate = Strings.Left(_fileNameTemplate, 254)
-        _lastFilePath = _fileNameTemplate.ToString & _fileSuffix.ToString
+        _lastFilePath = _fileNameTemplate & _fileSuffix.ToString
         _shotNumber = _shotNumber + 1
     End Sub
     Private Sub SaveF12Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles F12Check.CheckedChanged
@@ -543,7 +543,7 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub SaveWatermarkEnabled(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkCheck.CheckedChanged
-        SaveSetting("AutoScreen", "Main", "WaterEnabled", Me.WatermarkCheck.Checked)
+        SaveSetting("AutoScreen", "Main", "WaterEnabled", WatermarkCheck.Checked)
     End Sub
 
     Private Sub SaveLeftDownSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles LeftDownRadio.CheckedChanged

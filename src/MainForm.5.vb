@@ -135,8 +135,8 @@ Partial Friend Class MainForm
 
     Private Sub ShowEditorForm(ByVal sender As Object, ByVal e As EventArgs) Handles EditorButton.Click
         ' The current text is the default, so a missing key leaves the field unchanged.
-        Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", (Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text))
-        Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", (Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text))
+        Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text = GetSetting("AutoScreen", "Editor", "Path", Global.App.Settings.AppHost.Forms.EditorForm.EditorPathTextBox.Text)
+        Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text = GetSetting("AutoScreen", "Editor", "Name", Global.App.Settings.AppHost.Forms.EditorForm.EditorNameTextBox.Text)
 
         Global.App.Settings.AppHost.Forms.EditorForm.AutoEditCheck.Checked = GetSetting("AutoScreen", "Main", "AutoED", Global.App.Settings.AppHost.Forms.EditorForm.AutoEditCheck.Checked)
 

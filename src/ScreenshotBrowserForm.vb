@@ -10,7 +10,7 @@ Public Class ScreenshotBrowserForm
 
     Dim Pic$, H$, W$, Exts$, Dat$
     Dim Sz!
-    Dim rgt As Localizer = New Localizer
+    Dim _localizer As Localizer = New Localizer
     Public Sub New()
         ' Этот вызов является обязательным для конструктора форм.
         InitializeComponent()
@@ -19,57 +19,57 @@ Public Class ScreenshotBrowserForm
     End Sub
 
     ''' <summary>
-    ''' Looks up caption number man in the "Browser" section of the language chosen on LanguageForm.
+    ''' Looks up caption number index in the "Browser" section of the language chosen on LanguageForm.
     ''' If loading or lookup fails, Resume Next returns Nothing.
     ''' </summary>
-    Public Function GetCaption(ByVal man%) As String
+    Public Function GetCaption(ByVal index%) As String
         ' надстройка для приведения вкладок к единообразию )))
         On Error Resume Next
 
-        rgt.LoadLanguage(AppHost.Forms.LanguageForm.LanguageFileLabel.Text.ToString)
-        GetCaption = rgt.GetString("Browser", man.ToString)
+        _localizer.LoadLanguage(AppHost.Forms.LanguageForm.LanguageFileLabel.Text)
+        GetCaption = _localizer.GetString("Browser", index.ToString)
     End Function
 
     Public Sub LoadFileList()
         ' Resume Next lets the captions at the end still be set when the folder is missing or the
         ' list is empty.
         On Error Resume Next
-        Dim srch As DirectoryInfo
-        Dim dirf, dirb, dirp, dirg, dirt, dirta As FileInfo()
-        Dim _FNew As FileInfo
+        Dim folder As DirectoryInfo
+        Dim jpgFiles, bmpFiles, pngFiles, gifFiles, tifFiles, tgaFiles As FileInfo()
+        Dim found As FileInfo
 
         FileListBox.Items.Clear()
-        srch = New DirectoryInfo(AppHost.Forms.MainForm.SaveFolderTextBox.Text)
+        folder = New DirectoryInfo(AppHost.Forms.MainForm.SaveFolderTextBox.Text)
 
-        dirf = srch.GetFiles("*.jpg")
-        dirb = srch.GetFiles("*.bmp")
-        dirp = srch.GetFiles("*.png")
-        dirg = srch.GetFiles("*.gif")
-        dirt = srch.GetFiles("*.tif*")
-        dirta = srch.GetFiles("*.tga")
+        jpgFiles = folder.GetFiles("*.jpg")
+        bmpFiles = folder.GetFiles("*.bmp")
+        pngFiles = folder.GetFiles("*.png")
+        gifFiles = folder.GetFiles("*.gif")
+        tifFiles = folder.GetFiles("*.tif*")
+        tgaFiles = folder.GetFiles("*.tga")
 
-        For Each _FNew In dirf
-            FileListBox.Items.Add(_FNew)
+        For Each found In jpgFiles
+            FileListBox.Items.Add(found)
         Next
 
-        For Each _FNew In dirb
-            FileListBox.Items.Add(_FNew)
+        For Each found In bmpFiles
+            FileListBox.Items.Add(found)
         Next
 
-        For Each _FNew In dirp
-            FileListBox.Items.Add(_FNew)
+        For Each found In pngFiles
+            FileListBox.Items.Add(found)
         Next
 
-        For Each _FNew In dirg
-            FileListBox.Items.Add(_FNew)
+        For Each found In gifFiles
+            FileListBox.Items.Add(found)
         Next
 
-        For Each _FNew In dirt
-            FileListBox.Items.Add(_FNew)
+        For Each found In tifFiles
+            FileListBox.Items.Add(found)
         Next
 
-        For Each _FNew In dirta
-            FileListBox.Items.Add(_FNew)
+        For Each found In tgaFiles
+            FileListBox.Items.Add(found)
         Next
         FileListBox.Refresh()
 
@@ -96,7 +96,7 @@ Public Class ScreenshotBrowserForm
     End Sub
     Public Sub ShowFileDetails()
         On Error Resume Next
-        Dim HW As GflAx.GflAx
+        Dim image As GflAx.GflAx
 
         PreviewPictureBox.ImageLocation = AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text
 
@@ -104,16 +104,16 @@ Public Class ScreenshotBrowserForm
         Sz = 0
         H = ""
         W = ""
-        HW = New GflAx.GflAxClass
-        HW.LoadBitmap(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text)
+        image = New GflAx.GflAxClass
+        image.LoadBitmap(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text)
         Pic = FileListBox.Text
         ' Converts bytes to kilobytes and keeps three decimals. For example, 1500 bytes gives
         ' 1.46484375, shown as 1.465.
-        Sz = HW.OriginalSize / 1024
+        Sz = image.OriginalSize / 1024
         Sz = Math.Round(Sz, 3)
         Dat = FileIO.FileSystem.GetFileInfo(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text).LastWriteTime
-        H = CStr(HW.height)
-        W = CStr(HW.width)
+        H = CStr(image.height)
+        W = CStr(image.width)
         Exts = FileIO.FileSystem.GetFileInfo(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text).Extension
         ' Comparisons are case-sensitive, so an upper-case extension such as ".JPG" is shown raw.
         If Exts = ".jpg" Then
@@ -136,7 +136,7 @@ Public Class ScreenshotBrowserForm
                      GetCaption(10) & " " & Exts & vbCrLf & _
                      GetCaption(12) & " " & FileListBox.Items.Count
     End Sub
-    Private Sub RenameFiles(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveButton.Click
+    Private Sub MoveFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveButton.Click
         On Error Resume Next
         If FileListBox.SelectedIndex >= 0 Then
             RenameFileDialog.FileName = AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text
@@ -145,14 +145,13 @@ Public Class ScreenshotBrowserForm
                 FileIO.FileSystem.MoveFile(AppHost.Forms.MainForm.SaveFolderTextBox.Text & FileListBox.Text, RenameFileDialog.FileName)
                 ' A file that was not moved stays in the list.
                 If Err.Number <> 0 Then Exit Sub
-                Dim idndx%
+                Dim index%
                 ' After removal the previous item is selected. For example, removing index 3
                 ' selects 2. Removing index 0 gives -1, which the check below turns into 0.
                 If FileListBox.Items.Count > 1 Then
-                    idndx = FileListBox.SelectedIndex
+                    index = FileListBox.SelectedIndex
                     FileListBox.Items.RemoveAt(FileListBox.SelectedIndex)
-                    FileListBox.SelectedIndex = idndx - 1
-                    idndx = 0
+                    FileListBox.SelectedIndex = index - 1
                 Else
                     ' The list is now empty, so setting index 0 raises an error that Resume Next
                     ' skips.
@@ -187,26 +186,25 @@ Public Class ScreenshotBrowserForm
         FileIO.FileSystem.DeleteFile(AppHost.Forms.MainForm.SaveFolderTextBox.Text & "\" & FileListBox.Text)
         ' A file that was not deleted stays in the list.
         If Err.Number <> 0 Then Exit Sub
-        Dim idndx%
-        ' Reselection follows the same rules as in RenameFiles.
+        Dim index%
+        ' Reselection follows the same rules as in MoveFile.
         If FileListBox.Items.Count > 1 Then
-            idndx = FileListBox.SelectedIndex
+            index = FileListBox.SelectedIndex
             FileListBox.Items.RemoveAt(FileListBox.SelectedIndex)
-            FileListBox.SelectedIndex = idndx - 1
-            idndx = 0
+            FileListBox.SelectedIndex = index - 1
         Else
             FileListBox.Items.RemoveAt(FileListBox.SelectedIndex)
             FileListBox.SelectedIndex = 0
         End If
         If FileListBox.SelectedIndex < 0 Then FileListBox.SelectedIndex = 0
     End Sub
-    Private Sub Form4_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub ScreenshotBrowserForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If WindowState = FormWindowState.Normal Then
             SaveSetting("AutoScreen", "Main", "BrowserX", Left)
             SaveSetting("AutoScreen", "Main", "BrowserY", Top)
         End If
     End Sub
-    Private Sub Form4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ScreenshotBrowserForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If WindowState = FormWindowState.Normal Then
             ' With no stored value, the position set in the designer, (100, 100), is kept.
             Me.Left = GetSetting("AutoScreen", "Main", "BrowserX", Me.Location.X)
