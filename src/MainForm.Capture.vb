@@ -55,9 +55,9 @@ Partial Friend Class MainForm
         _foregroundWindow = GetForegroundWindow
         _processId = 0
         GetWindowThreadProcessId(_foregroundWindow, _processId)
-        ' MainModule can throw for processes this one cannot inspect. _extensionText then keeps
+        ' MainModule can throw for processes this one cannot inspect. _programName then keeps
         ' its old value.
-        _extensionText = System.Diagnostics.Process.GetProcessById(_processId).MainModule.ModuleName
+        _programName = System.Diagnostics.Process.GetProcessById(_processId).MainModule.ModuleName
         Return "1"
     End Function
 
@@ -199,7 +199,7 @@ Partial Friend Class MainForm
         ' Nothing is drawn unless the watermark file exists. Radios are tested in a fixed order
         ' and the first checked one wins. With none checked, no watermark is drawn.
         If WatermarkCheck.Checked = True Then
-            If System.IO.File.Exists(OpenFileDialog1.FileName) = True Then
+            If System.IO.File.Exists(WatermarkDialog.FileName) = True Then
                 If LeftUpRadio.Checked = True Then
                     DrawWatermarkTopLeft()
                 Else
@@ -341,7 +341,7 @@ Partial Friend Class MainForm
         Else
             LoadLanguages()
             My.Forms.LanguageForm.LanguageFileLabel.Text = GetSetting("AutoScreen", "Main", "Language", "")
-            _languageName = My.Forms.LanguageForm.LanguageFileLabel.Text
+            _languageFile = My.Forms.LanguageForm.LanguageFileLabel.Text
             ApplyLanguage()
         End If
         AltSCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "A4Tech", CStr(AltSCheck.Checked)))
@@ -360,7 +360,7 @@ Partial Friend Class MainForm
         RightDownRadio.Checked = CBool(GetSetting("AutoScreen", "Main", "RightDown", CStr(RightDownRadio.Checked)))
         MarginUpDown.Value = CDec(GetSetting("AutoScreen", "Main", "WaterMarkLeft", CStr(MarginUpDown.Value)))
         WatermarkCheck.Checked = CBool(GetSetting("AutoScreen", "Main", "WaterEnabled", CStr(WatermarkCheck.Checked)))
-        OpenFileDialog1.FileName = GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory & "\watermark.png")
+        WatermarkDialog.FileName = GetSetting("AutoScreen", "Main", "Watermark", System.Environment.CurrentDirectory & "\watermark.png")
         LoadWatermarkImage()
 15:
         ' If the stored cursor image is missing but arrow1.png exists, the default is stored and
@@ -377,7 +377,7 @@ Partial Friend Class MainForm
                 GoTo 15
             End If
         End If
-        WatermarkTextBox.Text = OpenFileDialog1.FileName
+        WatermarkTextBox.Text = WatermarkDialog.FileName
         If System.IO.Directory.Exists(SaveFolderTextBox.Text) = False Then
             System.IO.Directory.CreateDirectory(SaveFolderTextBox.Text)
         End If
@@ -404,7 +404,7 @@ Partial Friend Class MainForm
     ''' <summary>
     ''' Runs once while _languagesPending is True. Each .lng file under the startup folder, searched
     ''' recursively, adds one combo entry at the same index, named by its own About/7 text.
-    ''' Afterwards _languageName is left at the last file scanned.
+    ''' Afterwards _languageFile is left at the last file scanned.
     ''' </summary>
     Public Sub LoadLanguages()
         If _languagesPending = False Then
@@ -415,7 +415,7 @@ Partial Friend Class MainForm
             My.Forms.LanguageForm.LanguageFilesList.Items.Add(FileIO.FileSystem.GetFiles(_startupPath, FileIO.SearchOption.SearchAllSubDirectories, "*.lng")(index))
         Next
         For index = 0 To My.Forms.LanguageForm.LanguageFilesList.Items.Count - 1
-            _languageName = My.Forms.LanguageForm.LanguageFilesList.Items(index).ToString
+            _languageFile = My.Forms.LanguageForm.LanguageFilesList.Items(index).ToString
             FetchTranslation("About", 7)
             My.Forms.LanguageForm.LanguageList.Items.Insert(index, _translatedText)
         Next

@@ -121,7 +121,7 @@ Partial Class MainForm
         Me.LogoBox = New System.Windows.Forms.PictureBox
         Me.AboutLabel = New System.Windows.Forms.Label
         Me.IntroLabel = New System.Windows.Forms.Label
-        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+        Me.WatermarkDialog = New System.Windows.Forms.OpenFileDialog
         Me.StartupTimer = New System.Windows.Forms.Timer(Me.components)
         Me.PictureBox3 = New System.Windows.Forms.PictureBox
         Me.EditorDialog = New System.Windows.Forms.OpenFileDialog
@@ -1389,9 +1389,9 @@ Partial Class MainForm
         Me.IntroLabel.Text = "Просто нажимайте на кнопку Print Screen клавиатуры, а AutoScreen .NET все сделае" & _
             "т за Вас!"
         '
-        'OpenFileDialog1
+        'WatermarkDialog
         '
-        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        Me.WatermarkDialog.FileName = "OpenFileDialog1"
         '
         'StartupTimer
         '

@@ -66,7 +66,7 @@ Partial Friend Class MainForm
         AppHost.Forms.LanguageForm.Focus()
     End Sub
     Public Sub ApplyLanguage()
-        _languageName = AppHost.Forms.LanguageForm.LanguageFileLabel.Text
+        _languageFile = AppHost.Forms.LanguageForm.LanguageFileLabel.Text
         LanguageTextBox.Text = GetResourceText("About", 7)
         ' The banner is shown only when the language entry is exactly "1".
         If GetResourceText("Other", 6) = "1" Then
@@ -152,7 +152,7 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Sub FetchTranslation(ByVal section As String, ByVal index As Integer)
         On Error Resume Next
-        _translator.LoadLanguage(_languageName)
+        _translator.LoadLanguage(_languageFile)
         _translatedText = _translator.GetString(section, index)
     End Sub
     Private Sub SaveBrightnessChecked(ByVal sender As Object, ByVal e As System.EventArgs) Handles BrightnessCheck.CheckedChanged
@@ -363,31 +363,31 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Sub LoadWatermarkImage()
         On Error Resume Next
-        If File.Exists(OpenFileDialog1.FileName) Then
-            _imageControl.LoadBitmap(OpenFileDialog1.FileName)
-            _imageWidth = _imageControl.width
-            _imageHeight = _imageControl.height
-            WatermarkBox.ImageLocation = OpenFileDialog1.FileName
+        If File.Exists(WatermarkDialog.FileName) Then
+            _imageControl.LoadBitmap(WatermarkDialog.FileName)
+            _watermarkWidth = _imageControl.width
+            _watermarkHeight = _imageControl.height
+            WatermarkBox.ImageLocation = WatermarkDialog.FileName
             _imageControl.FreeBitmap()
             System.GC.Collect()
         End If
     End Sub
     Public Sub DrawWatermarkTopLeft()
-        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
+        _imageControl.DrawImage(WatermarkDialog.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomLeft()
         ' The Y position is image height minus watermark height minus offset. For a 768-high shot,
-        ' a 50-high mark and offset 10 this is 708. _imageHeight must already hold the mark's size
+        ' a 50-high mark and offset 10 this is 708. _watermarkHeight must already hold the mark's size
         ' from LoadWatermarkImage.
-        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
+        _imageControl.DrawImage(WatermarkDialog.FileName, Convert.ToInt32(MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _watermarkHeight - MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkTopRight()
         ' Right alignment works the same way. A 1024-wide shot, a 100-wide mark and offset 10 give
         ' x = 914.
-        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
+        _imageControl.DrawImage(WatermarkDialog.FileName, Convert.ToInt32(_imageControl.width - _watermarkWidth - MarginUpDown.Value), Convert.ToInt32(MarginUpDown.Value))
     End Sub
     Public Sub DrawWatermarkBottomRight()
-        _imageControl.DrawImage(OpenFileDialog1.FileName, Convert.ToInt32(_imageControl.width - _imageWidth - MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _imageHeight - MarginUpDown.Value))
+        _imageControl.DrawImage(WatermarkDialog.FileName, Convert.ToInt32(_imageControl.width - _watermarkWidth - MarginUpDown.Value), Convert.ToInt32(_imageControl.height - _watermarkHeight - MarginUpDown.Value))
     End Sub
     ''' <summary>
     ''' Builds the save path from the name template. Every placeholder is substituted before the
@@ -400,11 +400,11 @@ Partial Friend Class MainForm
         _fileNameTemplate = Replace(_fileNameTemplate, "[T]", TimeOfDay)
         _fileNameTemplate = Replace(_fileNameTemplate, "[C]", _captionText)
         _fileNameTemplate = Replace(_fileNameTemplate, "[N]", _shotNumber)
-        _fileNameTemplate = Replace(_fileNameTemplate, "[E]", _extensionText)
+        _fileNameTemplate = Replace(_fileNameTemplate, "[E]", _programName)
         _fileNameTemplate = Replace(_fileNameTemplate, "[t]", TimeOfDay)
         _fileNameTemplate = Replace(_fileNameTemplate, "[c]", _captionText)
         _fileNameTemplate = Replace(_fileNameTemplate, "[n]", _shotNumber)
-        _fileNameTemplate = Replace(_fileNameTemplate, "[e]", _extensionText)
+        _fileNameTemplate = Replace(_fileNameTemplate, "[e]", _programName)
         _fileNameTemplate = Replace(_fileNameTemplate, "[Y]", Today.Year)
         _fileNameTemplate = Replace(_fileNameTemplate, "[M]", Today.Month)
         _fileNameTemplate = Replace(_fileNameTemplate, "[D]", Today.Day)
@@ -527,13 +527,13 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub SelectWatermark(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatermarkButton.Click
-        OpenFileDialog1.Filter = "*.png; *.bmp; *.jpg; *.gif; *.tif | *.png; *.bmp; *.jpg; *.tif; *.jpeg; *.tiff; *.gif"
-        OpenFileDialog1.ShowDialog()
+        WatermarkDialog.Filter = "*.png; *.bmp; *.jpg; *.gif; *.tif | *.png; *.bmp; *.jpg; *.tif; *.jpeg; *.tiff; *.gif"
+        WatermarkDialog.ShowDialog()
         ' The path is stored only for an existing file. A cancelled dialog leaves the previous
         ' choice in place.
-        If File.Exists(OpenFileDialog1.FileName) Then
-            WatermarkTextBox.Text = OpenFileDialog1.FileName
-            SaveSetting("AutoScreen", "Main", "Watermark", OpenFileDialog1.FileName)
+        If File.Exists(WatermarkDialog.FileName) Then
+            WatermarkTextBox.Text = WatermarkDialog.FileName
+            SaveSetting("AutoScreen", "Main", "Watermark", WatermarkDialog.FileName)
         End If
         LoadWatermarkImage()
     End Sub

@@ -3,7 +3,7 @@ Partial Friend Class MainForm
     Private _screenImage As System.Drawing.Bitmap
     Private _offsetX As Integer
     Private _offsetY As Integer
-    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents WatermarkDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents HistoryLink As System.Windows.Forms.LinkLabel
     Friend WithEvents LicenseLink As System.Windows.Forms.LinkLabel
     Friend WithEvents AboutLabel As System.Windows.Forms.Label
@@ -81,8 +81,8 @@ Partial Friend Class MainForm
     Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
     Private Shared _defaultInstance As MainForm
     Private Shared _initializingDefaultInstance As Boolean
-    Private _imageWidth As Integer
-    Private _imageHeight As Integer
+    Private _watermarkWidth As Integer
+    Private _watermarkHeight As Integer
     Private _isCapturing As Boolean
     Private _lastFilePath As String
     Private _counter As Integer
@@ -91,7 +91,7 @@ Partial Friend Class MainForm
     Private _isLoaded As Boolean
     Private _tempPath As String
     Private _settingsPath As String
-    Private _languageName As String
+    Private _languageFile As String
     Private _translatedText As String
     Private _hotKey As Integer
     Private _soundFile As String
@@ -102,7 +102,7 @@ Partial Friend Class MainForm
     Private _keyPressed As Boolean
     Private _ctrlPressed As Boolean
     Private _altPressed As Boolean
-    Private _extensionText As String
+    Private _programName As String
     Private _captionText As String
     ''' <summary>
     ''' These GDI handles are Integer to match the Declare signatures below, so change both

@@ -12,7 +12,7 @@ Public Class ShotTests
                 main.PercentCheck.Checked = True
                 main.CursorCheck.Checked = True
                 main.CursorDialog.FileName = cursor
-                main.OpenFileDialog1.FileName = mark
+                main.WatermarkDialog.FileName = mark
                 main.LoadWatermarkImage()
                 main.WatermarkCheck.Checked = True
                 main.LeftDownRadio.Checked = True
@@ -217,7 +217,7 @@ Public Class WatermarkTests
         Dim main As MainForm = Ui.Main
         Dim corners As New Dictionary(Of RadioButton, Point) From {{main.LeftUpRadio, New Point(10, 10)}, {main.RightUpRadio, New Point(189, 10)}, {main.RightDownRadio, New Point(189, 89)}}
         Run(Sub()
-                main.OpenFileDialog1.FileName = Ui.Picture(10, 10, Color.Red, Color.Red)
+                main.WatermarkDialog.FileName = Ui.Picture(10, 10, Color.Red, Color.Red)
                 main.LoadWatermarkImage()
                 main.MarginUpDown.Value = 5
                 main.WatermarkCheck.Checked = True
