@@ -28,8 +28,8 @@ Partial Friend Class MainForm
     ''' Replaces the stored instance without disposing the old one. Passing Nothing makes the next
     ''' GetInstance build a new form.
     ''' </summary>
-    Public Shared Sub SetInstance(ByVal Val As MainForm)
-        _defaultInstance = Val
+    Public Shared Sub SetInstance(ByVal instance As MainForm)
+        _defaultInstance = instance
     End Sub
 
     ''' <summary>

@@ -35,7 +35,7 @@ Partial Friend Class MainForm
     ''' </summary>
     Public Function GetShortPath(ByRef longPath As String) As String
         Dim result As String
-        Dim length As String
+        Dim length As Integer
         Dim buffer As String
 
         buffer = Space(260)
